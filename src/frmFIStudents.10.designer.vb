@@ -1,0 +1,60 @@
+Partial Class frmFIStudents
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdCopyx94 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx93 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx92 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx91 As System.Windows.Forms.Button
+    Friend WithEvents lstSkills10 As System.Windows.Forms.ListBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lstBestsubs10 As System.Windows.Forms.ListBox
+    Friend WithEvents lstFavsubs10 As System.Windows.Forms.ListBox
+    Friend WithEvents txtQualities10 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIdeas10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents lstInterests10 As System.Windows.Forms.ListBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents TabPage25 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel11 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel31 As System.Windows.Forms.Panel
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Panel32 As System.Windows.Forms.Panel
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents grdAchievements10 As FlexCell.Grid
+    Friend WithEvents grdGoals10 As FlexCell.Grid
+    Friend WithEvents TabPage29 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel16 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel39 As System.Windows.Forms.Panel
+    Friend WithEvents TabControl8 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage30 As System.Windows.Forms.TabPage
+    Friend WithEvents lstValues9 As System.Windows.Forms.ListBox
+    Friend WithEvents cmdCopyx89 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx86 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx85 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx84 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx83 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx82 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx81 As System.Windows.Forms.Button
+    Friend WithEvents lstSkills9 As System.Windows.Forms.ListBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents lstBestsubs9 As System.Windows.Forms.ListBox
+    Friend WithEvents lstFavsubs9 As System.Windows.Forms.ListBox
+    Friend WithEvents txtQualities9 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIdeas9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents lstInterests9 As System.Windows.Forms.ListBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents TabPage31 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel17 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel40 As System.Windows.Forms.Panel
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Panel41 As System.Windows.Forms.Panel
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmFIStudents
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdCopyx101 As System.Windows.Forms.Button
+    Friend WithEvents lstSkills11 As System.Windows.Forms.ListBox
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents lstBestsubs11 As System.Windows.Forms.ListBox
+    Friend WithEvents lstFavsubs11 As System.Windows.Forms.ListBox
+    Friend WithEvents txtQualities11 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIdeas11 As System.Windows.Forms.TextBox
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents lstInterests11 As System.Windows.Forms.ListBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel7 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel24 As System.Windows.Forms.Panel
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Panel25 As System.Windows.Forms.Panel
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents grdAchievements11 As FlexCell.Grid
+    Friend WithEvents grdGoals11 As FlexCell.Grid
+    Friend WithEvents TabControl3 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage19 As System.Windows.Forms.TabPage
+    Friend WithEvents cmdCopyx116 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx115 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx114 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx113 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx112 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx111 As System.Windows.Forms.Button
+    Friend WithEvents lstSkills12 As System.Windows.Forms.ListBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents lstBestsubs12 As System.Windows.Forms.ListBox
+    Friend WithEvents lstFavsubs12 As System.Windows.Forms.ListBox
+    Friend WithEvents txtQualities12 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIdeas12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents lstInterests12 As System.Windows.Forms.ListBox
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents TabPage20 As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel8 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel26 As System.Windows.Forms.Panel
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Panel27 As System.Windows.Forms.Panel
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents grdAchievements12 As FlexCell.Grid
+    Friend WithEvents grdGoals12 As FlexCell.Grid
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel23 As System.Windows.Forms.Panel
+    Friend WithEvents TabControl4 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage21 As System.Windows.Forms.TabPage
+    Friend WithEvents cmdCopyx126 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx125 As System.Windows.Forms.Button
+    Friend WithEvents cmdCopyx124 As System.Windows.Forms.Button
+
+End Class
