@@ -35,7 +35,7 @@ Public Class frmFISplash
         ' Now verify that conversion has taken place and we have a file with the database details
         sDir = Dir$(sApppath & "\{fipath}.cfg")
         If sDir = "" Then
-            MsgBox("Unable to determine the path to the database" & Chr$(13) & _
+            MsgBox("Unable to determine the path to the database" & Chr(13) & _
             "Please contact Selbetor Software Ltd for assistance")
             End
         End If
@@ -86,11 +86,11 @@ Public Class frmFISplash
                 sAppman = Dir$(sApppath & "\" & "FINew.exe")
 
                 If sAppman = "" Then
-                    MsgBox("A more recent version of FI is available on the file server" & Chr$(13) & _
-                    "The program to automatically copy it to this terminal" & Chr$(13) & _
+                    MsgBox("A more recent version of FI is available on the file server" & Chr(13) & _
+                    "The program to automatically copy it to this terminal" & Chr(13) & _
                     "(FISUpdate.exe) cannot be found")
                 Else
-                    iAnswer = MsgBox("A more recent version of FI is available on the file server" & Chr$(13) & _
+                    iAnswer = MsgBox("A more recent version of FI is available on the file server" & Chr(13) & _
                         "Do you wish to copy it to this terminal?", MsgBoxStyle.YesNo)
                     If iAnswer = vbYes Then
                         Shell(sApppath & "\FINew.exe", vbMinimizedFocus)
@@ -183,9 +183,9 @@ Public Class frmFISplash
                     FileClose(iFile)
                     sDir = Dir$(sDbasepath & "\" & "fireg.lic")
                     If Not sDir = "" Then Kill(sDbasepath & "\" & "fireg.lic")
-                    MsgBox("Your registration file is not found." & Chr$(13) & _
-                    "The file is supplied by email from Selbetor Software Ltd." & Chr$(13) & _
-                    "The package will initially be registered as 'Selbetor Software'" & Chr$(13) & _
+                    MsgBox("Your registration file is not found." & Chr(13) & _
+                    "The file is supplied by email from Selbetor Software Ltd." & Chr(13) & _
+                    "The package will initially be registered as 'Selbetor Software'" & Chr(13) & _
                     "Please contact Selbetor Software Ltd to arrange for a registration file")
                     sSitename = "Selbetor Demonstration"
                     sData = "¶vªW«Þqh" & ChrW(129) & "¬³…¼•t·†¢—€Æ£Ç¤Èn" & ChrW(173) & "–™yºi²" & ChrW(143) & "¯ÿŸ¥µ±É£¦¢¯ž±µ¶³¶¶°‘oµ¿Ä½ÌÍÌ¶pl©Å¾®¿g¦‚zƒÀ˜´ÃË°{ŽÌÍÎmÏš›o§ÐdruÑ" & ChrW(144) & "ÿwÓÔÕx|Ö×¨Ø©ÙÚ" & ChrW(127) & "’ÛÜ‰‘" & ChrW(157) & "ÝÞŸ" & ChrW(160) & "ßàáºãäåæçÔ"
@@ -210,7 +210,7 @@ Public Class frmFISplash
             Next iData
 
             If iCheck <> lChecksum(5) Then
-                iAnswer = MsgBox("Illegal access attempted ..." & Chr$(13) & _
+                iAnswer = MsgBox("Illegal access attempted ..." & Chr(13) & _
                         "Overwriting program...", MsgBoxStyle.Exclamation)
 
                 ' Remove the registration file and exit
@@ -361,7 +361,7 @@ Public Class frmFISplash
                                 sBuff = sBuff & Asc(Mid$(sCode, iValue, 1)) & " "
                             Next
 
-                            MsgBox("Please contact Selbetor Software and supply the codes : " & sBuff & Chr$(13) & _
+                            MsgBox("Please contact Selbetor Software and supply the codes : " & sBuff & Chr(13) & _
                             "Given suitable identification the password will be deciphered for you.")
                             fwd.Dispose()
                             End

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports FlexCell.Grid
 Imports FlexCell.Design
 Imports C1.C1PrintDocument
 Imports C1.C1Preview
