@@ -6,7 +6,7 @@ Partial Public Class frmFIConfig
         Me.Dispose()
     End Sub
 
-    Private Sub frmFIConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmFIConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tabConfig.SelectedIndex = 7
         ' A tab height of 1 pixel flattens the headers, so pages are changed by setting
         ' SelectedIndex, as the button handlers do.
@@ -28,7 +28,7 @@ Partial Public Class frmFIConfig
         bSetting = False
     End Sub
 
-    Private Sub frmFIConfig_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmFIConfig_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Me.Left = 0
         Me.Top = 0
         Me.Width = frmFIMain.Width

@@ -6,6 +6,8 @@ Imports System.Drawing.Printing
 Partial Public Class frmFIConfig
     Inherits System.Windows.Forms.Form
 
+    Private bWarning_given As Boolean
+
 #Region "Form Code"
     ''' <summary>
     ''' Loads this year's student permissions. Keys are "Student &lt;area&gt; " &amp; sYear.

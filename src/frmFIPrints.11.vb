@@ -10,15 +10,6 @@ Imports C1.Win.C1PrintPreview
 Partial Public Class frmFIPrints
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents grdFields As FlexCell.Grid
-    Friend WithEvents grdList As FlexCell.Grid
-    Friend WithEvents grdUDLists As FlexCell.Grid
-    Friend WithEvents txtListtitle As System.Windows.Forms.TextBox
-    Friend WithEvents optLandscape As System.Windows.Forms.RadioButton
-    Friend WithEvents optPortrait As System.Windows.Forms.RadioButton
-
-    Dim lUDListrec As Long
-    Dim bLoading As Boolean
     ''' <summary>
     ''' Builds the pick list of fields. Row 0 and column 0 are hidden; column 0 holds each field's
     ''' code, which is saved into list definitions. Changing a code breaks lists that already use

@@ -86,6 +86,7 @@ Partial Public Class frmFIPrints
         bStarted = False
         bGo = False
         ' This resets running totals 0 to 10 before either report path starts.
+        ReDim sTotals(Math.Max(10, grdList.Cols))
         For i = 0 To 10
             sTotals(i) = 0
         Next i
@@ -189,6 +190,7 @@ Partial Public Class frmFIPrints
         rsKids = New DataTable
         ' The totals are cleared for each group, so each group's total row covers only its own
         ' students.
+        ReDim sTotals(Math.Max(10, grdList.Cols))
         For i = 0 To 10
             sTotals(i) = 0
         Next i

@@ -15,7 +15,8 @@ Partial Public Class frmFIPrints
         Dim iNum As Integer
         Dim iFile As Integer
         ' Each set starts as "|" so that a search for "|code|" matches whole codes only and finds
-        ' nothing in an unused set. sStandards must have index 10 before this runs.
+        ' nothing in an unused set.
+        ReDim sStandards(10)
         For iNum = 1 To 10
             sStandards(iNum) = "|"
         Next

@@ -71,10 +71,13 @@ Partial Public Class frmFIPrints
     ''' wide gives a width of 1014.
     ''' </summary>
     Private Sub frmFIPrints_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' A maximized MDI child already fills the main form; resizing it again loops on Mono.
+        If Me.WindowState <> FormWindowState.Maximized Then
         Me.Left = 0
         Me.Top = 0
         Me.Width = frmFIMain.Width - 10
         Me.Height = frmFIMain.Height - frmFIMain.Panel1.Height - frmFIMain.MenuStrip1.Height - 40
+        End If
         SplitContainer1.SplitterDistance = 136
         Panel13.Height = 33
     End Sub

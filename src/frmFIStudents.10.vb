@@ -498,7 +498,6 @@ Partial Public Class frmFIStudents
             sDetails(187) = "" & rsStudent.Rows(0).Item(146)
             sDetails(188) = "" & rsStudent.Rows(0).Item(147)
             sDetails(189) = "" & rsStudent.Rows(0).Item(148)
-            sDetails(190) = "" & rsStudent.Rows(0).Item(149)
 
             sDetails(202) = "" & rsStudent.Rows(0).Item(151)
 

@@ -159,6 +159,7 @@ Partial Public Class frmFIStudents
 
         txtLogon.Text = ""
         txtPassword.Text = ""
+        lblPassword.Text = ""
         lblSMSNumber.Text = ""
         rtbGeneralNotes.Text = ""
         rtbSensitive.Text = ""
@@ -167,6 +168,17 @@ Partial Public Class frmFIStudents
         lStudentrec = 0
 
         sStudentname = ""
+        ' copyover asks its question again for each student.
+        j = False
+        h = False
+        txtDest7.Text = ""
+        txtDest8.Text = ""
+        txtDest9.Text = ""
+        txtDest10.Text = ""
+        txtDest11.Text = ""
+        txtDest12.Text = ""
+        txtDest13.Text = ""
+        txtDest14.Text = ""
 
         'Lock tabs
         cmdYear7.Enabled = False
@@ -311,13 +323,14 @@ Partial Public Class frmFIStudents
         'Search for the row
         LowRow = 1
         HighRow = vsfStudents.Rows - 1
-        ' The loop does not stop at a match. The grid ends scrolled to the last row whose column 2
-        ' starts with the typed text, compared without regard to case.
+        ' The grid scrolls to the first row whose column 2 starts with the typed text, compared
+        ' without regard to case.
         For r = 1 To HighRow
             If UCase(sLeft(vsfStudents.Cell(r, 2).Text, Len(txtlook.Text))) = UCase(txtlook.Text) Then
                 ' Scrolls so the matching row sits eight rows below the top of the view.
-                vsfStudents.TopRow = r - 8
+                vsfStudents.TopRow = Math.Max(1, r - 8)
                 vsfStudents.LeftCol = 0
+                Exit For
             End If
         Next r
 
@@ -617,6 +630,7 @@ Partial Public Class frmFIStudents
             End If
 
             get_smsnumber()
+            lblSMSNumber.Text = sDetails(1)
             ' Set after get_smsnumber and before the save, at the same index fill_sdetails uses
             ' for the family name.
             sDetails(2) = txtFamilyname.Text

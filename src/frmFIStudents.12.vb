@@ -94,7 +94,7 @@ Partial Public Class frmFIStudents
         End If
     End Sub
     ''' <summary>
-    ''' Same steps as lstSkills8_Click. Slot 63 goes with [Bestsubjects8].
+    ''' Same steps as lstSkills8_Click. Slot 73 goes with [Bestsubjects8].
     ''' </summary>
     Private Sub lstBestsubs8_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstBestsubs8.Click
         Dim i As Integer
@@ -121,7 +121,7 @@ Partial Public Class frmFIStudents
             For i = 0 To lstBestsubs8.Items.Count - 1
                 ssave = ssave & lstBestsubs8.Items(i) & "|"
             Next i
-            sDetails(63) = ssave
+            sDetails(73) = ssave
             Dim wDB As WDABase
             wDB = New WDABase
             wDB.save_student(lStudentrec, "[Family name],[Bestsubjects8]")

@@ -345,7 +345,7 @@ Partial Public Class frmFIStudents
             displayall("Skills", "11", sDetails(98), bstarted)
             displayall("Skills", "12", sDetails(107), bstarted)
             displayall("Skills", "13", sDetails(116), bstarted)
-            displayall("Skills", "14", sDetails(132), bstarted)
+            displayall("Skills", "14", sDetails(192), bstarted)
             bstarted = False
             displayall("Favourite subjects", "7", sDetails(63), bstarted)
             displayall("Favourite subjects", "8", sDetails(72), bstarted)
@@ -354,7 +354,7 @@ Partial Public Class frmFIStudents
             displayall("Favourite subjects", "11", sDetails(99), bstarted)
             displayall("Favourite subjects", "12", sDetails(108), bstarted)
             displayall("Favourite subjects", "13", sDetails(117), bstarted)
-            displayall("Favourite subjects", "14", sDetails(133), bstarted)
+            displayall("Favourite subjects", "14", sDetails(193), bstarted)
             bstarted = False
             displayall("Best subjects", "7", sDetails(64), bstarted)
             displayall("Best subjects", "8", sDetails(73), bstarted)
@@ -363,7 +363,7 @@ Partial Public Class frmFIStudents
             displayall("Best subjects", "11", sDetails(100), bstarted)
             displayall("Best subjects", "12", sDetails(109), bstarted)
             displayall("Best subjects", "13", sDetails(118), bstarted)
-            displayall("Best subjects", "14", sDetails(134), bstarted)
+            displayall("Best subjects", "14", sDetails(194), bstarted)
             bstarted = False
             displayall("Qualities", "7", sDetails(65), bstarted)
             displayall("Qualities", "8", sDetails(74), bstarted)

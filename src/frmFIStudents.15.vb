@@ -46,11 +46,11 @@ Partial Public Class frmFIStudents
         ' Only years 7 to 13 get year-specific handling; the range test uses Val but the cases
         ' below match the exact text.
         If Val(txtYear.Text) > 6 And Val(txtYear.Text) < 14 Then
-            ' Tab 9 shows the import button; tabs below 7 and tab 13 show the year display.
+            ' Tab 9 shows the import button; tabs below 7 and tab 16 (Year 9) show the year display.
             If TabControl1.SelectedIndex = 9 Then
                 check_import_button()
 
-            ElseIf TabControl1.SelectedIndex < 7 Or TabControl1.SelectedIndex = 13 Then
+            ElseIf TabControl1.SelectedIndex < 7 Or TabControl1.SelectedIndex = 16 Then
                 Select Case txtYear.Text
                     Case "7"
                         display7()

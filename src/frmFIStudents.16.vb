@@ -28,8 +28,7 @@ Partial Public Class frmFIStudents
             Dim msg As String
             Dim det As Integer
             ' The prompt appears only while j is False, and j becomes True whatever the answer.
-            ' This method never sets j or h back, so after the first prompt, later calls skip the
-            ' question and act on the h already set.
+            ' clear_student sets j and h back, so the question is asked once per student.
             If j = False Then
                 Dim ans As Integer
                 ' The prompt runs before iyear and iArea are checked. A call with a year or area

@@ -499,7 +499,7 @@ Partial Public Class frmFIStudents
         Me.TabPage35.Name = "TabPage35"
         Me.TabPage35.Size = New System.Drawing.Size(520, 729)
         Me.TabPage35.TabIndex = 19
-        Me.TabPage35.Text = "TabPage35"
+        Me.TabPage35.Text = "Year 14"
         Me.TabPage35.UseVisualStyleBackColor = True
         '
         'TableLayoutPanel19

@@ -133,7 +133,7 @@ Partial Public Class frmFIStudents
         Loop
 
         ''  year 12 options
-        sRemain = sDetails(200)
+        sRemain = sDetails(190)
         iNow = 0
         iTilda = InStr(sRemain, "~")
         Do While iTilda > 0

@@ -404,14 +404,13 @@ Partial Public Class frmFIStudents
         cmbDestination.Items.Clear()
         If sType = "" Then
             sType = "Unknown" & "|"
-        Else
+        End If
             ileft = InStr(sType, "|")
             Do While ileft > 0
                 cmbDestination.Items.Add(sLeft(sType, ileft - 1))
                 sType = sRight(sType, Len(sType) - ileft)
                 ileft = InStr(sType, "|")
             Loop
-        End If
     End Sub
 
     ''' <summary>

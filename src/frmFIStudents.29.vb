@@ -39,7 +39,7 @@ Partial Public Class frmFIStudents
         ifile = FreeFile()
         sfd1.Filter = "txt files|*.txt"
         sfd1.FileName = fn & ".txt"
-        sfd1.ShowDialog()
+        If sfd1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         ' OpenMode.Output replaces any existing file of the chosen name rather than adding to it.
         ' The file is opened with OpenShare.Shared.

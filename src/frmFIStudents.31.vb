@@ -358,6 +358,7 @@ Partial Public Class frmFIStudents
                                 Impdata(iPlacement, 8) = dtPlacement.Rows(k).Item(6).ToString 'Duration
                                 Impdata(iPlacement, 9) = dtPlacement.Rows(k).Item(8).ToString 'Times
                                 Impdata(iPlacement, 10) = dtPlacement.Rows(k).Item(9).ToString 'Comment
+                                Impdata(iPlacement, 11) = CStr(i) 'Year of the Gateway file
                             End If
 
                         Next
@@ -407,7 +408,7 @@ Partial Public Class frmFIStudents
                 irow = 0
 
                 For l = 1 To .Rows - 1
-                    If grdWork.Cell(l, 1).Text = Impdata(k, 1) And grdWork.Cell(l, 2).Text = Impdata(k, 2) And grdWork.Cell(l, 4).Text = Impdata(k, 4) Then
+                    If grdWork.Cell(l, 1).Text = Impdata(k, 1) And grdWork.Cell(l, 2).Text = Impdata(k, 2) And grdWork.Cell(l, 5).Text = Impdata(k, 4) Then
                         irow = l
                         Exit For
                     End If
@@ -460,12 +461,13 @@ Partial Public Class frmFIStudents
 
                     If dtResults.Rows.Count > 0 Then
                         bNewEmployer = True
+                        .Cell(irow, 4).Text = "" & dtResults.Rows(0).Item(0)
                     End If
                     dtResults.Dispose()
                     WDA.Dispose()
 
                     If Not bNewEmployer Then
-                        sYear = sGatewayPath & "\gw" & Year(Date.Today) & ".mdb"
+                        sYear = sGatewayPath & "\gw" & Impdata(k, 11) & ".mdb"
                         sContactDetails = ""
 
                         oConnection = New System.Data.OleDb.OleDbConnection _

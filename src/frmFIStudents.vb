@@ -481,4 +481,7 @@ Partial Public Class frmFIStudents
     ''' Strict Off.
     ''' </summary>
     Private lCodelen As Long
+    ' copyover: j = the replace question has been asked, h = it was answered Yes.
+    Private j As Boolean
+    Private h As Boolean
 End Class

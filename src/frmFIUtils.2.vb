@@ -47,7 +47,7 @@ Partial Public Class frmFIUtils
         tabUtils.ItemSize = New System.Drawing.Size(90, 1)
 
         ' A stored value of 0 falls back to 50 addresses.
-        iEmailmax = get_default("Maximum email addresses")
+        iEmailmax = Val(get_default("Maximum email addresses"))
         If iEmailmax = 0 Then
             iEmailmax = 50
         End If
@@ -99,6 +99,8 @@ Partial Public Class frmFIUtils
     ''' its Panel1.
     ''' </summary>
     Private Sub frmFIUtilities(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' A maximized MDI child already fills the main form; resizing it again loops on Mono.
+        If Me.WindowState = FormWindowState.Maximized Then Exit Sub
 
         Me.Left = 0
         Me.Top = 0

@@ -8,6 +8,9 @@ Imports System.Data.OleDb
 Partial Public Class frmFIUtils
 	Inherits System.Windows.Forms.Form
 	
+	Dim sFromdbase, sTodbase As String
+	Dim sStudents As String
+	
 	''' <summary>
 	''' Year filter for grdDbase1. CheckBox1 to CheckBox7 stand for year levels 7 to 13 and
 	''' CheckBox23 for year 14. A row height of 0 is how a row is hidden, and the transfer and
@@ -372,6 +375,7 @@ Partial Public Class frmFIUtils
 		Else 
 			sTodbase = cmbDBase2.Text
 		End If
+		If sFromdbase = sTodbase Then MsgBox("Please choose two different databases") : Exit Sub
 		
 		txtWho.Visible = True
 		' Shared counters are cleared before each batch.
@@ -419,6 +423,7 @@ Partial Public Class frmFIUtils
 		Else 
 			sFromdbase = cmbDBase2.Text
 		End If
+		If sFromdbase = sTodbase Then MsgBox("Please choose two different databases") : Exit Sub
 		
 		txtWho.Visible = True
 		sStudents = ""

@@ -10,6 +10,9 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class frmFISchedule
     Inherits System.Windows.Forms.Form
 
+    Dim bInit As Boolean
+    Dim iMonthslots(31, 1) As Integer
+
 #Region " display_week "
     Private Sub display_week()
 
