@@ -3,8 +3,6 @@
 Imports System.ComponentModel
 Imports System.Drawing.Printing
 Imports System.Globalization
-Imports System.IO
-Imports System.Text
 
 Namespace C1.C1PrintDocument
 
@@ -258,7 +256,7 @@ Namespace C1.C1PrintDocument
                 End If
                 If it.Image IsNot Nothing Then g.DrawImage(it.Image, b)
                 Dim y = TextTop(it)
-                Using br As New SolidBrush(it.ForeColor), sf = Format(it.Align)
+                Using br As New SolidBrush(it.ForeColor), sf = MakeFormat(it.Align)
                     For Each line In it.Lines
                         g.DrawString(line, it.Font, br, New RectangleF(b.X + it.Pad, y, b.Width - 2 * it.Pad, it.LineHeight * 2), sf)
                         y += it.LineHeight
@@ -281,7 +279,7 @@ Namespace C1.C1PrintDocument
             End Select
         End Function
 
-        Friend Shared Function Format(ByVal a As AlignHorzEnum) As StringFormat
+        Friend Shared Function MakeFormat(ByVal a As AlignHorzEnum) As StringFormat
             Dim sf = CType(StringFormat.GenericTypographic.Clone, StringFormat)
             sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.MeasureTrailingSpaces Or StringFormatFlags.NoWrap Or StringFormatFlags.NoClip
             sf.Alignment = If(a = AlignHorzEnum.Center, StringAlignment.Center, If(a = AlignHorzEnum.Right, StringAlignment.Far, StringAlignment.Near))
@@ -289,7 +287,7 @@ Namespace C1.C1PrintDocument
         End Function
 
         Friend Shared Function Measure(ByVal s As String, ByVal f As Font) As Single
-            Using sf = Format(AlignHorzEnum.Left)
+            Using sf = MakeFormat(AlignHorzEnum.Left)
                 SyncLock Measurer
                     Return Measurer.MeasureString(s, f, PointF.Empty, sf).Width
                 End SyncLock
@@ -311,10 +309,12 @@ Namespace C1.C1PrintDocument
         ' The font sized in world units (hundredths of an inch); pixel-sized fonts are taken at 96 pixels an inch.
         Private Shared Function Fix(ByVal f As Font) As Font
             Dim w As Font = Nothing
-            If Not WorldFonts.TryGetValue(f, w) Then
-                w = New Font(f.FontFamily, If(f.Unit = GraphicsUnit.Pixel, f.Size * 100 / 96, f.SizeInPoints * 100 / 72), f.Style, GraphicsUnit.World)
-                WorldFonts(f) = w
-            End If
+            SyncLock WorldFonts
+                If Not WorldFonts.TryGetValue(f, w) Then
+                    w = New Font(f.FontFamily, If(f.Unit = GraphicsUnit.Pixel, f.Size * 100 / 96, f.SizeInPoints * 100 / 72), f.Style, GraphicsUnit.World)
+                    WorldFonts(f) = w
+                End If
+            End SyncLock
             Return w
         End Function
 

@@ -1,0 +1,42 @@
+' A data folder made in a temporary folder for each test: a copy of the fibase.mdb that the build
+' makes, standards.txt, and modFI's paths pointing at it, as the splash sets them.
+Friend Module TestSupport
+    Friend Function new_data_folder(Optional ByVal sStandards As String = "") As String
+        Dim sFolder As String = Path.Combine(Path.GetTempPath(), "fitest" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(sFolder)
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(TestSupport).Assembly.Location), "fibase.mdb"), Path.Combine(sFolder, "fi.mdb"))
+        File.WriteAllText(Path.Combine(sFolder, "standards.txt"), "NZQA standards 20240101" & vbCrLf & sStandards)
+        fi.modFI.sApppath = sFolder
+        fi.modFI.sDbasepath = sFolder
+        fi.modFI.dbname = sFolder & "\fi.mdb"
+        Return sFolder
+    End Function
+
+    ' A data folder whose fi.mdb has been through test_structure, as after the first logon.
+    Friend Function new_database(Optional ByVal sStandards As String = "") As String
+        Dim sFolder As String = new_data_folder(sStandards)
+        fi.modFI.test_structure(fi.modFI.dbname)
+        Return sFolder
+    End Function
+
+    Friend Function query(ByVal sSQL As String, ByVal ParamArray oValues() As Object) As DataTable
+        Dim wda As New fi.WDABase
+        Dim dt As New DataTable
+        Try
+            wda.SQL = sSQL
+            wda.InitialiseCommand()
+            For Each o As Object In oValues
+                wda.Command.Parameters.AddWithValue("?", o)
+            Next
+            wda.FillDataTable(dt)
+        Finally
+            wda.Dispose()
+        End Try
+        Return dt
+    End Function
+
+    ' Calls a form's event handler the way its control's event does.
+    Friend Sub raise(ByVal oForm As Object, ByVal sHandler As String, Optional ByVal e As EventArgs = Nothing)
+        oForm.GetType().GetMethod(sHandler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(oForm, New Object() {oForm, If(e, EventArgs.Empty)})
+    End Sub
+End Module
