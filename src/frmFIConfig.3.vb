@@ -29,6 +29,8 @@ Partial Public Class frmFIConfig
     End Sub
 
     Private Sub frmFIConfig_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        ' A maximized MDI child already fills the main form; resizing it again loops on Mono.
+        If Me.WindowState = FormWindowState.Maximized Then Exit Sub
         Me.Left = 0
         Me.Top = 0
         Me.Width = frmFIMain.Width

@@ -160,6 +160,8 @@ Partial Public Class frmFISchedule
     Private Sub frmFISchedule_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Position and size come only from frmFIMain, so any resize by the user is undone and the
         ' form stays at the top left.
+        ' A maximized MDI child already fills the main form; resizing it again loops on Mono.
+        If Me.WindowState = FormWindowState.Maximized Then Exit Sub
         Me.Left = 0
         Me.Top = 0
         Me.Width = frmFIMain.Width - 10

@@ -74,7 +74,7 @@ Namespace FlexCell
                 Return RowList.Count
             End Get
             Set(ByVal value As Integer)
-                EndEdit(True, False)
+                EndEdit(True, True)
                 value = Math.Max(0, value)
                 If value < RowList.Count Then RowList.RemoveRange(value, RowList.Count - value)
                 While RowList.Count < value
@@ -89,7 +89,7 @@ Namespace FlexCell
                 Return ColList.Count
             End Get
             Set(ByVal value As Integer)
-                EndEdit(True, False)
+                EndEdit(True, True)
                 value = Math.Max(0, value)
                 If value < ColList.Count Then
                     Dim n = ColList.Count - value
@@ -175,7 +175,7 @@ Namespace FlexCell
         End Sub
 
         Friend Sub DeleteRows(ByVal r1 As Integer, ByVal r2 As Integer)
-            EndEdit(True, False)
+            EndEdit(True, True)
             For r = Math.Min(r2, RowList.Count - 1) To Math.Max(r1, 0) Step -1
                 RowList.RemoveAt(r)
             Next
@@ -183,7 +183,7 @@ Namespace FlexCell
         End Sub
 
         Friend Sub SortBy(ByVal c As Integer, ByVal desc As Boolean)
-            EndEdit(True, False)
+            EndEdit(True, True)
             Dim nf = Math.Min(fixR, RowList.Count)
             Dim key = Function(x As Row) x.Cells(c).txt
             Dim sorted = RowList.Skip(nf).OrderBy(Function(x) If(IsNumeric(key(x)), 0, 1)).ThenBy(Function(x) If(IsNumeric(key(x)), Val(key(x)), 0)).
@@ -343,7 +343,7 @@ Namespace FlexCell
 
         Private Sub ScrollTo(ByVal r As Integer, ByVal c As Integer)
             If inScroll Then Return
-            EndEdit(True, False)
+            EndEdit(True, True)
             topR = r : leftC = c : Invalidate()
         End Sub
 
@@ -536,7 +536,6 @@ Namespace FlexCell
 
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             EndEdit(True, False)
-            If actR >= fixR AndAlso actR < Rows AndAlso actC >= fixC AndAlso actC < Cols Then RaiseEvent LeaveCell(Me, New LeaveCellEventArgs(actR, actC))
             MyBase.OnLeave(e)
         End Sub
 
