@@ -112,7 +112,7 @@ Partial Module modFI
 		Join = s1 & s2
 	End Function
 	
-  Function TableToArray(ByVal Src As String, ByVal n As Integer, ByVal Arr() As String) As Long
+  Function TableToArray(ByVal Src As String, ByRef n As Integer, ByRef Arr() As String) As Long
     q = VB.InStr(Src, "\f" & (n + 1))
     If q <> 0 Then
       n = n + 1

@@ -38,7 +38,7 @@ Partial Module modFI
 
             If appdt.Rows.Count > 0 Then
                 iAppointments = appdt.Rows.Count
-                ReDim sAppointments(iAppointments, 15)
+                ReDim sAppointments(iAppointments, iAppointmentfields)
                 For i = 1 To iAppointments
                     For j = 0 To iAppointmentfields
                         sAppointments(i, j) = "" & appdt.Rows(i - 1)(j).ToString
@@ -56,7 +56,7 @@ Partial Module modFI
 
     End Sub
 
-    Public Sub delete_student(ByVal lrecid As Long, ByVal sFromdbase As String, ByVal bSuccess As Boolean)
+    Public Sub delete_student(ByVal lrecid As Long, ByVal sFromdbase As String, ByRef bSuccess As Boolean)
 
         Try
 
@@ -86,7 +86,7 @@ Partial Module modFI
 
     End Sub
 
-    Public Sub delete_appointments(ByVal lrecid As Long, ByVal sFromdbase As String, ByVal bSuccess As Boolean)
+    Public Sub delete_appointments(ByVal lrecid As Long, ByVal sFromdbase As String, ByRef bSuccess As Boolean)
 
         Try
 
@@ -117,7 +117,7 @@ exit_delete_appointments:
 
     End Sub
 
-    Public Sub save_total_student(ByRef lrecid As Long, ByVal sTodbase As String, ByVal bSuccess As Boolean)
+    Public Sub save_total_student(ByRef lrecid As Long, ByVal sTodbase As String, ByRef bSuccess As Boolean)
 
         Dim var As System.Data.DataTable
         Dim howmany As Integer

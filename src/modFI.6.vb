@@ -126,6 +126,7 @@ Partial Module modFI
         sStudentfields(47) = "Dest13"
         sStudentfields(200) = "Dest14"
 
+        sStudentfields(48) = "Medical"
         sStudentfields(49) = "NZQA"
         sStudentfields(51) = "General_notes"
         sStudentfields(52) = "Events"
@@ -235,7 +236,7 @@ Partial Module modFI
         sStudentfields(174) = "CG2Add2"
         sStudentfields(175) = "CG2Add3"
         sStudentfields(176) = "CG2Add4"
-        sStudentfields(177) = "CGComments "
+        sStudentfields(177) = "CGComments"
 
         sStudentfields(178) = "Date left"
         sStudentfields(179) = "Destination"
