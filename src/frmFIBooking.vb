@@ -49,10 +49,10 @@ Public Class frmFIBooking
         oDB.Command.ExecuteNonQuery()
         oDB.Dispose()
         MsgBox("Your request has been sent to " & sTeacher)
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 End Class

@@ -105,6 +105,7 @@ Partial Public Class frmFIConfig
             RadioButton1.Checked = True
         End If
         With cmbAlarm
+            .Items.Clear()
             .Items.Add("5")
             .Items.Add("10")
             .Items.Add("15")

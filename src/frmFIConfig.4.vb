@@ -257,11 +257,10 @@ Partial Public Class frmFIConfig
         Dim bCheck As Boolean
         iRow = vsfSched.MouseRow
         iCol = vsfSched.MouseCol
-        MsgBox("Yep")
-        If vsfSched.Cell(iRow, iCol).Text <> "" & sDatain Then
+        If iCol > 0 Then
             If iRow > -1 Then
                 If e.Button <> 1 Then
-                    If e.Button = 2 Then
+                    If e.Button = MouseButtons.Right Then
                         If iRow > 0 And iRow < 47 Then
                             If Trim(vsfSched.Cell(iRow, iCol).Text) = "" Then
                                 'Determine if anything in column below

@@ -58,6 +58,7 @@ Partial Public Class frmFIConfig
         txtName.Text = ""
         txtEntrycode.Text = ""
         txtPassword.Text = ""
+        lblPassword.Text = ""
         CheckBox8.Checked = False
         CheckBox9.Checked = False
         chkSchedules.Checked = False

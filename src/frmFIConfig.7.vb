@@ -6,6 +6,7 @@ Partial Public Class frmFIConfig
     Private Sub cmdChoices_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChoices.Click
         tabConfig.SelectedIndex = 12
 
+        ListBox1.Items.Clear()
         ListBox1.Items.Add("Interests")
         ListBox1.Items.Add("Skills")
         ListBox1.Items.Add("Favourite Subjects")

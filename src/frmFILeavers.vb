@@ -21,11 +21,11 @@ Public Class frmFILeavers
             Exit Sub
         End If
         sFile = "fiarchive" & txtYear.Text & ".mdb"
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         sFile = ""
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 End Class

@@ -325,8 +325,7 @@ Partial Public Class frmFIPrints
     End Sub
 
     ''' <summary>
-    ''' These labels are matched exactly against [Yearlevel] in the export query, so they must match
-    ''' the stored text.
+    ''' The export query matches these labels, less "Year", against [Yearlevel].
     ''' </summary>
     Private Sub display_year_levels()
         With lstPrintGroup
@@ -449,7 +448,7 @@ Partial Public Class frmFIPrints
             If optYearlevels.Checked = True Then
                 ' Within each selected item, students are exported in family-name and then
                 ' first-name order.
-                sSQL = "Select [ID] from [Students] where [Yearlevel] = '" & s & "' order by [Family name], [First names]"
+                sSQL = "Select [ID] from [Students] where [Yearlevel] = '" & Trim(Replace(s, "Year", "")) & "' order by [Family name], [First names]"
             ElseIf optByClass.Checked = True Then
                 sSQL = "Select [ID] from [Students] where [Class] = '" & s & "' order by [Family name], [First names]"
             Else

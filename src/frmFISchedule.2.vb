@@ -6,7 +6,7 @@ Partial Public Class frmFISchedule
     Inherits System.Windows.Forms.Form
 
     Dim sDatain As String
-    Dim sDaydates() As String
+    Dim sDaydates(7) As String
     Dim lDatecolwidth As Long
 
     Friend WithEvents lblDatemade As System.Windows.Forms.Label

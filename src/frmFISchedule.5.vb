@@ -62,6 +62,7 @@ Partial Public Class frmFISchedule
                                     ' to 8 otherwise take the same-numbered columns of the source
                                     ' row.
                                     ReDim sAppDetails(17)
+                                    sAppDetails(14) = slUsername : sAppDetails(9) = "True" : sAppDetails(13) = "True"
                                     sAppDetails(1) = sDate
                                     For iCtr1 = 2 To 8
                                         If iCtr1 = 5 Then

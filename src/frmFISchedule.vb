@@ -53,6 +53,7 @@ Partial Public Class frmFISchedule
     Dim iRowFirst, iRowLast As Integer
 
     Private Sub frmFISchedule_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        cDatenow = Date.Today
         ' Get username
         slUsername = sUsername
         sAppuser = slUsername
@@ -130,9 +131,9 @@ Partial Public Class frmFISchedule
 
         load_alarms()
 
-        ' The 21st character of sRights (Mid counts from 1) decides whether the user list is
+        ' The 22nd character of sRights (Mid counts from 1) decides whether the user list is
         ' offered.
-        If Mid(sRights, 21, 1) = "1" Then
+        If Mid(sRights, 22, 1) = "1" Then
             load_users()
         Else
             Me.cmbUsers.Visible = False
@@ -325,7 +326,6 @@ setup_vsfday_end:
                             Me.vsfDay.Cell(iRow, 14).Text = "" & thisAppearance(0).ToString
                             Me.vsfDay.Cell(iRow, 15).Text = "" & thisAppearance(9).ToString
                             Me.vsfDay.Cell(iRow, 16).Text = "" & thisAppearance(13).ToString
-                            Me.vsfDay.Cell(iRow, 16).Text = "" & thisAppearance(15)   ' Class
                         End If
                     Next
                 Next
@@ -467,18 +467,17 @@ show_appointments_setup:
                 lTempAppID = Val(vsfDay.Cell(iRow, 14).Text)
                 If lTempAppID > 0 Then
                     Dim Reply As Integer
-                    Reply = MsgBox("Delete this appointment for " & txtStudent.Text & "?", MsgBoxStyle.YesNo)
+                    Reply = MsgBox("Delete this appointment for " & vsfDay.Cell(iRow, 1).Text & "?", MsgBoxStyle.YesNo)
                     If Reply = MsgBoxResult.Yes Then
                         Dim sStudent As String
-                        sStudent = txtStudent.Text
+                        sStudent = vsfDay.Cell(iRow, 1).Text
                         i = iRow - 1
                         bDone = False
                         Do Until bDone
                             i = i + 1
                             ' Deletion runs from the clicked row down through consecutive rows
-                            ' whose student equals txtStudent.Text. It stops at the first
-                            ' different row or the grid's last row, so if the clicked row holds
-                            ' another student nothing is deleted.
+                            ' of the clicked row's student. It stops at the first different row
+                            ' or the grid's last row.
                             If vsfDay.Cell(i, 1).Text = sStudent Then
                                 Dim app As New WDABase
                                 app.delete_appointment(Val(vsfDay.Cell(i, 14).Text))

@@ -785,6 +785,7 @@ Partial Class frmFIStudents
         '
         'Panel1
         '
+        Me.Panel1.Controls.Add(Me.PictureBox1)
         Me.Panel1.Controls.Add(Me.CheckBox8)
         Me.Panel1.Controls.Add(Me.CheckBox7)
         Me.Panel1.Controls.Add(Me.CheckBox6)
@@ -798,7 +799,6 @@ Partial Class frmFIStudents
         Me.Panel1.Controls.Add(Me.cmdSearch)
         Me.Panel1.Controls.Add(Me.txtlook)
         Me.Panel1.Controls.Add(Me.vsfStudents)
-        Me.Panel1.Controls.Add(Me.PictureBox1)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Left
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"

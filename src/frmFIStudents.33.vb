@@ -448,9 +448,13 @@ Partial Public Class frmFIStudents
 #End Region
 #Region "Session notes"
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
-        ' Panel4 is kept at 24 (collapsed); this opens it to its designed height for notes.
+        ' Panel4 is kept at 24 (collapsed); this opens it to show the notes and their buttons.
         If Panel4.Height = 24 Then
-            Panel4.Height = 251
+            Panel4.Height = 265
+            Button8.Top = 238
+            Button9.Top = 238
+            Button10.Top = 238
+            cmdEmailelse.Top = 238
             rtbNotes.Focus()
         Else
             Panel4.Height = 24

@@ -353,11 +353,14 @@ Partial Public Class frmFIStudents
     ''' </summary>
     Private Sub frmFIStudents_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
 
+        ' A maximized form keeps its place (Windows ignores these while maximized; Mono resizes again).
+        If Me.WindowState <> FormWindowState.Maximized Then
         Me.Left = 0
         Me.Top = 0
 
         Me.Width = lMainsizex
         Me.Height = lMainsizey
+        End If
         Panel4.Height = 24
 
     End Sub

@@ -129,8 +129,8 @@ Partial Public Class frmFIUtils
         ' file whose name contains "2023" counts as that archive.
         Dim iIndex As Integer = Val(Year(Now)) - 1
 
-        ' Only files matching fi*.mdb in the database folder are offered. Each click appends to
-        ' both lists without clearing them first.
+        ' Only files matching fi*.mdb in the database folder are offered.
+        cmbDBase1.Items.Clear() : cmbDBase2.Items.Clear()
         sFilename = Dir(sDbasepath & "\fi*.mdb")
         Do Until sFilename = ""
 

@@ -62,6 +62,7 @@ Partial Class frmFIWebs
         '
         'lstProviders
         '
+        Me.lstProviders.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lstProviders.FormattingEnabled = True
         Me.lstProviders.Location = New System.Drawing.Point(15, 54)
         Me.lstProviders.Name = "lstProviders"
@@ -71,6 +72,7 @@ Partial Class frmFIWebs
         '
         'lstLinks
         '
+        Me.lstLinks.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lstLinks.FormattingEnabled = True
         Me.lstLinks.Location = New System.Drawing.Point(293, 54)
         Me.lstLinks.Name = "lstLinks"
@@ -79,6 +81,7 @@ Partial Class frmFIWebs
         '
         'lblLink
         '
+        Me.lblLink.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblLink.Location = New System.Drawing.Point(290, 456)
         Me.lblLink.Name = "lblLink"
         Me.lblLink.Size = New System.Drawing.Size(403, 13)
@@ -87,6 +90,7 @@ Partial Class frmFIWebs
         '
         'cmdOpen
         '
+        Me.cmdOpen.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.cmdOpen.Location = New System.Drawing.Point(553, 476)
         Me.cmdOpen.Name = "cmdOpen"
         Me.cmdOpen.Size = New System.Drawing.Size(140, 26)
@@ -96,6 +100,7 @@ Partial Class frmFIWebs
         '
         'cmdClose
         '
+        Me.cmdClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.cmdClose.Location = New System.Drawing.Point(15, 476)
         Me.cmdClose.Name = "cmdClose"
         Me.cmdClose.Size = New System.Drawing.Size(100, 26)

@@ -233,6 +233,7 @@ Partial Public Class frmFISchedule
         Dim myLeft As Integer
         Dim myTop As Integer
 
+        ReDim iMonthslots(31, 1)
         Dim oGrid As FlexCell.Grid = vsfmonth
         oGrid.Width = 0.8 * Panel9.Width
         lstApps2.Width = 0.19 * Panel9.Width
@@ -416,7 +417,7 @@ Partial Public Class frmFISchedule
             sline = sLeft(sentry, iline - 1)
             ' lstApps gets a one-character prefix on some lines. The loop below copies the lines
             ' to lstApps2 with a leading "0" or "x" removed.
-            If sLeft(sline, 1) = "8" Or sLeft(sline, 1) = "9" Or sLeft(sline, 2) = "2." Then
+            If sLeft(sline, 1) = "8" Or sLeft(sline, 1) = "9" Then
                 sline = "0" & sline
             ElseIf sLeft(sline, 2) = "1." Or sLeft(sline, 2) = "2." Or sLeft(sline, 2) = "3." Or sLeft(sline, 2) = "4." Or sLeft(sline, 2) = "5." Then
                 sline = "x" & sline

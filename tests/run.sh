@@ -6,7 +6,7 @@ cd "$(dirname "$0")/.."
 dotnet build tests/fi.Tests.vbproj -nologo -clp:ErrorsOnly || exit 1
 runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe
 xml=$(mktemp)
-MONO_IOMAP=all LANG=en_NZ.UTF-8 xvfb-run -a -s "-screen 0 1280x1024x24" \
+MONO_IOMAP=all LANG=en_NZ.UTF-8 timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" \
     mono "$runner" tests/bin/Debug/net48/fi.Tests.dll -noappdomain -parallel none -xml "$xml"
 rc=$?
 passed=$(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)
