@@ -12,8 +12,8 @@ Public Class frmFIChangeddata
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         sDothis = "Delete"
-        ' Hide keeps the form and its fields available after ShowDialog returns.
-        Me.Hide()
+        ' A dialog closed after ShowDialog keeps its fields available to the caller.
+        Me.Close()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -49,7 +49,7 @@ Public Class frmFIChangeddata
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub txtChanges_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtChanges.TextChanged

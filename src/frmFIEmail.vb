@@ -12,7 +12,7 @@ Public Class frmFIEmail
     Public sPurpose As String
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
@@ -54,11 +54,11 @@ Public Class frmFIEmail
         Try
             mySmtpClient.Send(myMessage)
         Catch
-            ' A failure only shows a message, and the form hides either way.
+            ' A failure only shows a message, and the form closes either way.
             MsgBox("For some reason the email failed to be sent") 'notify user
         End Try
 
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The result is passed back through the public fields. The form hides rather than closes, so the
-''' caller can still read them. lRecid 0 means nothing was chosen.
+''' The result is passed back through the public fields. A dialog closed after ShowDialog is kept,
+''' so the caller can still read them. lRecid 0 means nothing was chosen.
 ''' </summary>
 Public Class frmFISearch
     Public lRecid As Long
@@ -19,7 +19,7 @@ Public Class frmFISearch
             ' Drops the leading number and its space, up to the first space.
             sStudentname = sRight(sStudentname, Len(sStudentname) - InStr(sStudentname, " "))
             sClass = vsfFound.Cell(0, 2).Text
-            Hide()
+            Close()
             Exit Sub
         End If
         ' Keys 1 to 9 pick the row with that number. Keys outside that set give 0 and are ignored.
@@ -30,7 +30,7 @@ Public Class frmFISearch
             sStudentname = vsfFound.Cell(I, 1).Text
             sStudentname = sRight(sStudentname, Len(sStudentname) - InStr(sStudentname, " "))
             sClass = vsfFound.Cell(I, 2).Text
-            Hide()
+            Close()
             Exit Sub
         End If
     End Sub
@@ -67,7 +67,7 @@ Public Class frmFISearch
                     sStudentname = sRight(sStudentname, Len(sStudentname) - InStr(sStudentname, " "))
                 End If
                 sClass = vsfFound.Cell(1, 2).Text
-                Hide()
+                Close()
             End If
         End If
     End Sub
@@ -127,7 +127,7 @@ Public Class frmFISearch
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         lRecid = 0
         sStudentname = ""
-        Hide()
+        Close()
     End Sub
 
     Private Sub vsfFound_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles vsfFound.Click
@@ -142,7 +142,7 @@ Public Class frmFISearch
                 If InStr("0123456789", sLeft(sStudentname, 1)) > 0 Then
                     sStudentname = sRight(sStudentname, Len(sStudentname) - InStr(sStudentname, " "))
                 End If
-                Hide()
+                Close()
             End If
         End If
     End Sub

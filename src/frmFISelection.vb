@@ -75,8 +75,8 @@ Public Class frmFISelection
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Hiding keeps the form and its lists alive for the next showing.
-        Me.Hide()
+        ' A dialog closed after ShowDialog keeps its lists for the next showing.
+        Me.Close()
     End Sub
 
     Private Sub ListBox3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox3.MouseDown

@@ -486,4 +486,37 @@ Partial Public Class frmFIStudents
     End Sub
 #End Region
 
+    ' Address lines 1, 3 and 4 and the postcode are saved on leaving, as line 2 is.
+    Private Sub txtAddress_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAddress1.LostFocus, txtAddress3.LostFocus, txtAddress4.LostFocus, txtPostcode.LostFocus
+        Dim iSlot As Integer = 18 + Array.IndexOf(New Object() {txtAddress1, txtAddress2, txtAddress3, txtAddress4, txtPostcode}, sender)
+        If Trim$(txtFamilyname.Text) <> "" Then
+            sDetails(iSlot) = sender.Text
+            Dim w As New WDABase
+            If lStudentrec = 0 Then
+                lStudentrec = -999
+            End If
+            w.save_student(lStudentrec, "[" & sStudentfields(iSlot) & "],[SMS Number]")
+            w.Dispose()
+        Else
+            MsgBox("No Family Name specified")
+            sender.Text = ""
+        End If
+    End Sub
+
+    Private Sub cmdAllyears_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAllyears.Click
+        clear_buttons()
+        Me.cmdAllyears.BackColor = Color.FromArgb(255, 0, 105, 255)
+        Me.cmdAllyears.ForeColor = Color.White
+        Me.TabControl1.SelectedTab = Me.TabPage8
+        Me.lblYeartop.Text = "All years for " & sStudentname
+    End Sub
+
+    Private Sub cmdAppointments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAppointments.Click
+        clear_buttons()
+        Me.cmdAppointments.BackColor = Color.FromArgb(255, 0, 105, 255)
+        Me.cmdAppointments.ForeColor = Color.White
+        Me.TabControl1.SelectedTab = Me.TabPage9
+        Me.lblYeartop.Text = "Appointments for " & sStudentname
+    End Sub
+
 End Class

@@ -1,7 +1,7 @@
 Public Class frmFIText
     ''' <summary>
-    ''' Box text after Close, "" after Cancel. The form only hides, so callers read it after
-    ''' ShowDialog.
+    ''' Box text after Close, "" after Cancel. A dialog closed after ShowDialog is
+    ''' kept, so callers read it afterwards.
     ''' </summary>
     Public stexttogo As String
 
@@ -13,11 +13,11 @@ Public Class frmFIText
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         stexttogo = ""
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         stexttogo = txtText.Text
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class
