@@ -222,15 +222,15 @@ Partial Public Class frmFIFinder
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim i As Integer
         If sLeft(sSitename, 22) = "Selbetor Demonstration" Then
-            MsgBox("You may not print from the demonstration version" & Chr(13) & "Contact Selbetor Software for further information")
+            MsgBox("You may not print from the demonstration version")
             Exit Sub
         End If
         If grdFound.Rows < 2 Then
             MsgBox("There are no students to print")
             Exit Sub
         End If
-        C1PrintDocument1.PageHeader.Height = 20
-        C1PrintDocument1.PageFooter.Height = 20
+        C1PrintDocument1.PageHeader.Height = 0.5
+        C1PrintDocument1.PageFooter.Height = 0.5
         C1PrintDocument1.PageHeader.RenderText.Style.TextAlignHorz = C1.C1PrintDocument.AlignHorzEnum.Near
         C1PrintDocument1.PageHeader.RenderText.Text = sSitename & "        " & "Students found"
         C1PrintDocument1.PageFooter.RenderText.Style.TextAlignHorz = C1.C1PrintDocument.AlignHorzEnum.Near

@@ -166,8 +166,8 @@ Public Class frmFIMessages
         Dim Sline As String
         C1Doc.DefaultUnit = C1.C1PrintDocument.UnitTypeEnum.Inch
 
-        C1Doc.PageHeader.Height = 20
-        C1Doc.PageFooter.Height = 20
+        C1Doc.PageHeader.Height = 0.5
+        C1Doc.PageFooter.Height = 0.5
 
         C1Doc.PageHeader.RenderText.Style.TextAlignHorz = C1.C1PrintDocument.AlignHorzEnum.Near
         C1Doc.PageHeader.RenderText.Text = sSitename & "        " & "Message from student"

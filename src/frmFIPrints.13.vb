@@ -458,6 +458,8 @@ Partial Public Class frmFIPrints
     Private Sub cmdPrintAnalyses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintAnalyses.Click
 
         ' With no selection (-1) or an index above 3, nothing is printed.
+        iPurpose = 0
+        cpd1.PageFooter.RenderText.Text = ""
         If lstAnalyses.SelectedIndex = 0 Then
             print_Interests()
         ElseIf lstAnalyses.SelectedIndex = 1 Then

@@ -393,6 +393,7 @@ Partial Public Class frmFIPrints
     Private Sub cmdPrintLists_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrintLists.Click
         ' The indexes must match the item order in lstLists. With nothing selected, nothing is
         ' printed.
+        cpd1.PageFooter.RenderText.Text = ""
         If lstLists.SelectedIndex = 0 Then
             print_passwords()
         ElseIf lstLists.SelectedIndex = 1 Then

@@ -157,7 +157,6 @@ Public Class frmFISendemail
             MsgBox("You have not yet specified your school's email provider" & Chr(13) _
                     & "This can be done via Configuration / Sending emails")
             Me.Close()
-            Me.Dispose()
             Exit Sub
         End If
         sSchoolemail = get_default("School email address")
@@ -165,7 +164,6 @@ Public Class frmFISendemail
             MsgBox("You have not yet specified your school's email address" & Chr(13) _
                     & "This can be done via Configuration / Sending emails")
             Me.Close()
-            Me.Dispose()
             Exit Sub
         End If
 
