@@ -49,10 +49,10 @@ Public Class frmFIBooking
         oDB.Command.ExecuteNonQuery()
         oDB.Dispose()
         MsgBox("Your request has been sent to " & sTeacher)
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
     End Sub
 End Class

@@ -220,8 +220,7 @@ Partial Public Class frmFIConfig
                     rt = ""
                     Call encode_password(txtPassword.Text, rt, lockuser)
                     db.Command.Parameters.AddWithValue("Password", rt)
-                    sRights = build_rights()
-                    db.Command.Parameters.AddWithValue("Rights", sRights)
+                    db.Command.Parameters.AddWithValue("Rights", build_rights())
                     db.Command.Parameters.AddWithValue("User_name", txtName.Text)
                     db.Command.ExecuteNonQuery()
                     db.Dispose()

@@ -21,11 +21,11 @@ Public Class frmFILeavers
             Exit Sub
         End If
         sFile = "fiarchive" & txtYear.Text & ".mdb"
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         sFile = ""
-        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
     End Sub
 End Class

@@ -37,8 +37,11 @@ Partial Public Class frmFIUtils
 
 		Dim iFFHold As Integer = FreeFile()
 		FileOpen(iFFHold, sDbasepath & "\selbetor.csv", OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-		Do While Not EOF(iFFHold)
-			temp = LineInput(iFFHold)					'Student no, name, NSN, Result, App	App A, Version, Title, Inst, L, Cr
+		Dim bEnd As Boolean
+		Do Until bEnd
+			' A closing "S," line after the file's end saves the last student.
+			bEnd = EOF(iFFHold)
+			temp = If(bEnd, "S,", LineInput(iFFHold))					'Student no, name, NSN, Result, App	App A, Version, Title, Inst, L, Cr
 			If temp <> "" Then
 				temp = sTidy(temp)
 				A = sLeft(temp + "  ", 2)
@@ -265,7 +268,6 @@ Partial Public Class frmFIUtils
 							If NewResult = "X" Then
 								grdHold.RemoveItem(pos)
 							Else
-								grdHold.Cell(pos, 5).Text = Credits
 								temp = "" & grdHold.Cell(pos, 6).Text		' existing result
 								ResultChanged = False
 								If temp = "" And NewResult <> "" Then
@@ -281,7 +283,7 @@ Partial Public Class frmFIUtils
 								End If
 								If ResultChanged Then
 									grdHold.Cell(pos, 6).Text = NewResult
-									grdHold.Cell(pos, 7).Text = AchieveCriteria
+									grdHold.Cell(pos, 7).Text = If(InStr("AME", NewResult) > 0, grdHold.Cell(pos, 5).Text, "")
 									IsModified = True
 									lst1.Items.Add("    Changed result from " & temp & " to " & NewResult)
 								End If
