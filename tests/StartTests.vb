@@ -48,4 +48,25 @@ Public Class StartTests
         Assert.Equal("1001", wda.retrieve_student_data(lRec, 4))
         wda.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub Each_button_of_the_main_window_opens_its_screen()
+        new_database()
+        fi.modFI.save_default("Events", "Work day|")
+        fi.modFI.sUsername = "Selbetor Software"
+        fi.modFI.sRights = StrDup(100, "1")
+        Dim main As fi.frmFIMain = fi.My.MyProject.Forms.frmFIMain
+        main.Show()
+        Try
+            For Each sButton As String In {"cmdStudents_Click|frmFIStudents", "Button4_Click|frmFIPrints", "cmdConfiguration_Click|frmFIConfig", "cmdSchedule_Click|frmFISchedule", "cmdUtilities_Click|frmFIUtils", "cmdSearch_Click|frmFIFinder", "cmdWebsites_Click|frmFIWebs", "cmdCalendar_Click|frmFICalendar"}
+                Dim s() As String = sButton.Split("|"c)
+                raise(main, s(0))
+                Application.DoEvents()
+                Assert.Contains(main.MdiChildren, Function(f) f.Name = s(1) And f.Visible)
+            Next
+        Finally
+            main.Close()
+            fi.My.MyProject.Forms.frmFIMain = Nothing
+        End Try
+    End Sub
 End Class
