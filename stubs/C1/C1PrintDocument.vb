@@ -241,9 +241,56 @@ Namespace C1.C1PrintDocument
             End Try
         End Sub
 
+        ' Writes the laid-out pages through PDFsharp, in hundredths of an inch as DrawPage does.
         Public Sub ExportToPDF(ByVal fileName As String, ByVal b1 As Boolean, ByVal b2 As Boolean)
-            PdfWriter.Write(Me, fileName)
+            If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New DejaVuFonts
+            Using pdf As New PdfSharp.Pdf.PdfDocument
+                For Each p In Pages
+                    Dim pg = pdf.AddPage
+                    pg.Width = PdfSharp.Drawing.XUnit.FromPoint(p.Width * 0.72)
+                    pg.Height = PdfSharp.Drawing.XUnit.FromPoint(p.Height * 0.72)
+                    Using g = PdfSharp.Drawing.XGraphics.FromPdfPage(pg)
+                        g.ScaleTransform(0.72)
+                        For Each it In p.Items
+                            Dim b = it.Bounds
+                            If Not it.BackColor.IsEmpty Then g.DrawRectangle(New PdfSharp.Drawing.XSolidBrush(PdfSharp.Drawing.XColor.FromArgb(it.BackColor.ToArgb)), b.X, b.Y, b.Width, b.Height)
+                            If it.Image IsNot Nothing Then
+                                Using ms As New IO.MemoryStream
+                                    it.Image.Save(ms, Imaging.ImageFormat.Png)
+                                    ms.Position = 0
+                                    g.DrawImage(PdfSharp.Drawing.XImage.FromStream(ms), b.X, b.Y, b.Width, b.Height)
+                                End Using
+                            End If
+                            If it.Lines.Length > 0 Then
+                                Dim y = TextTop(it), br = New PdfSharp.Drawing.XSolidBrush(PdfSharp.Drawing.XColor.FromArgb(it.ForeColor.ToArgb))
+                                Dim f As New PdfSharp.Drawing.XFont(it.Font.FontFamily.Name, it.Font.Size, CType(it.Font.Style, PdfSharp.Drawing.XFontStyleEx))
+                                Dim fmt = If(it.Align = AlignHorzEnum.Center, PdfSharp.Drawing.XStringFormats.TopCenter, If(it.Align = AlignHorzEnum.Right, PdfSharp.Drawing.XStringFormats.TopRight, PdfSharp.Drawing.XStringFormats.TopLeft))
+                                For Each line In it.Lines
+                                    g.DrawString(line, f, br, New PdfSharp.Drawing.XRect(b.X + it.Pad, y, b.Width - 2 * it.Pad, it.LineHeight), fmt)
+                                    y += it.LineHeight
+                                Next
+                            End If
+                            If it.BorderPt > 0 Then g.DrawRectangle(New PdfSharp.Drawing.XPen(PdfSharp.Drawing.XColors.Black, it.BorderPt / 0.72), b.X, b.Y, b.Width, b.Height)
+                        Next
+                    End Using
+                Next
+                pdf.Save(fileName)
+            End Using
         End Sub
+
+        ' PDFsharp finds no fonts on Linux by itself: every family is drawn in DejaVu (fonts-dejavu-core).
+        Private Class DejaVuFonts
+            Implements PdfSharp.Fonts.IFontResolver
+
+            Public Function ResolveTypeface(ByVal familyName As String, ByVal bold As Boolean, ByVal italic As Boolean) As PdfSharp.Fonts.FontResolverInfo Implements PdfSharp.Fonts.IFontResolver.ResolveTypeface
+                Dim face = If(familyName.Contains("Times") OrElse familyName.Contains("Roman"), "DejaVuSerif", "DejaVuSans")
+                Return New PdfSharp.Fonts.FontResolverInfo(face & If(bold, "-Bold", ""), False, italic)
+            End Function
+
+            Public Function GetFont(ByVal faceName As String) As Byte() Implements PdfSharp.Fonts.IFontResolver.GetFont
+                Return IO.File.ReadAllBytes("/usr/share/fonts/truetype/dejavu/" & faceName & ".ttf")
+            End Function
+        End Class
 
         ' Draws a page on g, whose world units must be hundredths of an inch with the page's top left at 0, 0.
         Friend Sub DrawPage(ByVal g As Graphics, ByVal p As DocPage)
