@@ -241,7 +241,6 @@ Partial Public Class frmFIUtils
                                     If sResult = "X" Then
                                         grdHold.RemoveItem(iFound)
                                     Else
-                                        grdHold.Cell(iFound, 5).Text = s_nzqa
                                         ' From here s_nzqa holds the result already stored in the
                                         ' row, not credits.
                                         s_nzqa = "" & grdHold.Cell(iFound, 6).Text
@@ -261,7 +260,7 @@ Partial Public Class frmFIUtils
                                         End If
                                         If lIncludeyear = True Then
                                             grdHold.Cell(iFound, 6).Text = sResult
-                                            grdHold.Cell(iFound, 7).Text = sStandard
+                                            grdHold.Cell(iFound, 7).Text = If(InStr("AME", sResult) > 0, grdHold.Cell(iFound, 5).Text, "")
                                             lChanged = True
                                             lst1.Items.Add("    Changed result from " & s_nzqa & " to " & sResult)
                                         End If
