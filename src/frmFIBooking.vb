@@ -48,7 +48,6 @@ Public Class frmFIBooking
         oDB.Command.Parameters.AddWithValue("Message", txtMessage.Text)
         oDB.Command.ExecuteNonQuery()
         oDB.Dispose()
-        MsgBox("Your request has been sent to " & sTeacher)
         Me.Close()
     End Sub
 

@@ -229,4 +229,37 @@ Public Class FormsTests
             l.Dispose()
         End Try
     End Sub
+
+    ' The calendar's click on a staff name (frmFICalendar.grdcalendar_Click) fills the booking dialog;
+    ' Send leaves the request in that staff member's messages.
+    <Fact>
+    Public Sub A_booking_request_appears_in_the_named_staff_members_messages()
+        new_database()
+        log_on()
+        Dim w As New fi.WDABase
+        w.SQL = "Insert Into [Users] ([Logon],[Password],[Rights],[User_name]) Values ('tom','x','1','Tom Hill')"
+        w.ExecuteStoredProcedure()
+        w.Dispose()
+        Dim b As fi.frmFIBooking = fi.My.MyProject.Forms.frmFIBooking
+        Dim m As fi.frmFIMessages = fi.My.MyProject.Forms.frmFIMessages
+        Try
+            b.sStudentpassed = fi.modFI.sUsername
+            b.smessagepassed = "Please make a booking for " & fi.modFI.sUsername & " to attend the event Careers expo"
+            b.sYearpassed = ""
+            b.sTeacher = "Tom Hill"
+            b.sEvent = "Careers expo"
+            b.sEventdate = "20/03/2027"
+            b.setup()
+            b.txtMessage.Text &= " (two places)"
+            raise(b, "cmdSend_Click")
+            fi.modFI.lteacherID = CLng(query("Select [ID] from [Users] where [Logon] = 'tom'").Rows(0)(0))
+            m.display()
+            Assert.Equal(2, m.grdMessages.Rows)
+            Assert.Equal("Ann Reid", m.grdMessages.Cell(1, 3).Text)
+            Assert.Equal("Please make a booking for Ann Reid to attend the event Careers expo on 20/03/2027 (two places)", m.grdMessages.Cell(1, 5).Text)
+        Finally
+            b.Dispose()
+            m.Dispose()
+        End Try
+    End Sub
 End Class
