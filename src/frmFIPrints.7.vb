@@ -243,7 +243,7 @@ Partial Public Class frmFIPrints
         cpd1.pageheader.Height = 0.5
         cpd1.pagefooter.Height = 0.5
         cpd1.pageheader.rendertext.Style.TextAlignHorz = AlignHorzEnum.Near
-        cpd1.pageheader.rendertext.Text = sSitename & "        Entry codes and passwords"
+        cpd1.pageheader.rendertext.Text = sSitename & "        Student destinations"
         cpd1.pagefooter.rendertext.Style.TextAlignHorz = AlignHorzEnum.Near
         cpd1.pagefooter.rendertext.Style.TextAlignVert = AlignVertEnum.Center
 

@@ -23,7 +23,7 @@ Partial Public Class frmFIPrints
         cpd1.PageHeader.Height = 0.5
         cpd1.PageFooter.Height = 0.5
         cpd1.PageHeader.RenderText.Style.TextAlignHorz = C1.C1PrintDocument.AlignHorzEnum.Left
-        cpd1.PageHeader.RenderText.Text = sSitename & "        Literacy / Numeracy details"
+        cpd1.PageHeader.RenderText.Text = sSitename & "        Student interests"
         cpd1.PageFooter.RenderText.Style.TextAlignHorz = C1.C1PrintDocument.AlignHorzEnum.Left
         cpd1.PageFooter.RenderText.Style.TextAlignVert = C1.C1PrintDocument.AlignVertEnum.Bottom
         bStarted = False

@@ -186,9 +186,12 @@ Namespace FlexCell
             EndEdit(True, True)
             Dim nf = Math.Min(fixR, RowList.Count)
             Dim key = Function(x As Row) x.Cells(c).txt
-            Dim sorted = RowList.Skip(nf).OrderBy(Function(x) If(IsNumeric(key(x)), 0, 1)).ThenBy(Function(x) If(IsNumeric(key(x)), Val(key(x)), 0)).
+            ' Rows with no text at all (sized but never filled) stay at the end.
+            Dim blank = RowList.Skip(nf).Where(Function(x) x.Cells.All(Function(k) k.txt = "")).ToList()
+            Dim sorted = RowList.Skip(nf).Except(blank).OrderBy(Function(x) If(IsNumeric(key(x)), 0, 1)).ThenBy(Function(x) If(IsNumeric(key(x)), Val(key(x)), 0)).
                 ThenBy(key, StringComparer.CurrentCultureIgnoreCase).ToList()
             If desc Then sorted.Reverse()
+            sorted.AddRange(blank)
             RowList.RemoveRange(nf, RowList.Count - nf)
             RowList.AddRange(sorted)
             Invalidate()
