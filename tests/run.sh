@@ -9,6 +9,7 @@ xml=$(mktemp)
 MONO_IOMAP=all LANG=en_NZ.UTF-8 timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" \
     mono "$runner" tests/bin/Debug/net48/fi.Tests.dll -noappdomain -parallel none -xml "$xml"
 rc=$?
+[ -s "$xml" ] || echo "the runner wrote no results (exit $rc)"
 passed=$(grep -o 'passed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)
 failed=$(grep -o 'failed="[0-9]*"' "$xml" | head -1 | tr -dc 0-9)
 echo "${passed:-0} passed, ${failed:-0} failed"
