@@ -1,0 +1,103 @@
+' The Printing screen: a pre-designed list, a pre-designed analysis and the student data export.
+Public Class PrintingTests
+    Private Shared Sub student(ByVal sFamily As String, ByVal sFirst As String, ByVal sYear As String, ByVal sClass As String, ByVal sColumn As String, ByVal sValue As String, Optional ByVal sGender As String = "", Optional ByVal sEthnicity As String = "")
+        query("Insert Into [Students] ([Family name],[First names],[Preferred name],[Yearlevel],[Class],[Gender],[Ethnicity],[" & sColumn & "]) Values (?,?,?,?,?,?,?,?)", sFamily, sFirst, sFirst, sYear, sClass, sGender, sEthnicity, sValue)
+    End Sub
+
+    Private Shared Function open_prints() As fi.frmFIPrints
+        new_database()
+        fi.modFI.sSitename = "Kowhai High School"
+        Return fi.My.MyProject.Forms.frmFIPrints
+    End Function
+
+    Private Shared Function pages(ByVal f As fi.frmFIPrints) As List(Of String)
+        Return f.cpd1.Pages.Select(Function(p) Text.RegularExpressions.Regex.Replace(p.Text, "\s+", " ")).ToList()
+    End Function
+
+    Private Shared Sub pick(ByVal l As ListBox, ByVal ParamArray sItems() As String)
+        For Each s As String In sItems
+            l.SetSelected(l.Items.IndexOf(s), True)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Destinations_by_year_print_each_chosen_year_on_its_own_page_with_this_years_destination()
+        Dim f As fi.frmFIPrints = open_prints()
+        student("Brown", "Ann", "10", "10A", "Dest10", "University")
+        student("Ngata", "Aroha", "12", "12B", "Dest12", "Polytech")
+        student("Hill", "Tom", "12", "12C", "Dest12", "Apprenticeship")
+        student("Smith", "Zoe", "11", "11A", "Dest11", "Army")
+        Try
+            f.Show()
+            raise(f, "cmdPredesignedlists_Click")
+            f.lstLists.SelectedIndex = 2
+            f.optFormat1.Checked = True
+            f.optFormat2.Checked = True
+            f.optDest1.Checked = True
+            pick(f.lstYears, "Year 12", "Year 10")
+            raise(f, "cmdPrintLists_Click")
+            Dim p = pages(f)
+            Assert.Equal(2, p.Count)
+            Assert.Contains("Kowhai High School Student destinations Student destinations for year 10 Student Class Destination Brown, Ann 10A University Students : 1", p(0))
+            Assert.Contains("Student destinations for year 12 Student Class Destination Hill, Tom 12C Apprenticeship Ngata, Aroha 12B Polytech Students : 2", p(1))
+            Assert.DoesNotContain("Smith", String.Join(" ", p))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Interests_analysis_counts_each_years_entries_by_ethnicity_and_gender_on_landscape_pages()
+        Dim f As fi.frmFIPrints = open_prints()
+        student("Brown", "Ann", "9", "9A", "Interests9", "Music|Art|", "Female", "NZ European")
+        student("Ngata", "Rewi", "9", "9A", "Interests9", "Music|", "Male", "Maori")
+        student("Tui", "Sione", "10", "10A", "Interests10", "Music|", "Male", "Samoan")
+        student("Smith", "Zoe", "11", "11A", "Interests11", "Sport|", "Female", "NZ European")
+        Try
+            f.Show()
+            raise(f, "cmdPredesignedanalyses_Click")
+            f.lstAnalyses.SelectedIndex = 0
+            f.optInterests.Checked = True
+            pick(f.lstYears2, "Year 9", "Year 10")
+            raise(f, "cmdPrintAnalyses_Click")
+            ' Columns: European, Maori, Pasifika, Asian, Other (male, female, total each), then all.
+            Dim p = f.cpd1.Pages.Select(Function(x) x.Text.Replace(vbCrLf, "|")).ToList()
+            Assert.Equal(3, p.Count)
+            Assert.True(f.cpd1.Pages.All(Function(x) x.Landscape))
+            Assert.Contains("Analysis of student entries under interests for Year 9", p(0))
+            Assert.Contains("|Art||1|1||||||||||||||1|1|Music||1|1|1||1||||||||||1|1|2|Totals||2|2|1||1||||||||||1|2|3|", p(0))
+            Assert.Contains("for Year 10", p(1))
+            Assert.Contains("|Music|||||||1||1|||||||1||1|Totals|", p(1))
+            Assert.Contains("for Year All", p(2))
+            Assert.Contains("|Totals||2|2|1||1|1||1|||||||2|2|4|", p(2))
+            Assert.DoesNotContain("Sport", String.Join("", p))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Student_export_writes_a_text_file_for_each_student_of_the_chosen_year()
+        Dim f As fi.frmFIPrints = open_prints()
+        student("Hill", "Tom", "12", "Kowhai", "Interests12", "Music|Art|")
+        student("Smith", "Zoe", "11", "Rata", "Interests11", "Sport|")
+        Dim sFolder As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "Individual student exports")
+        Try
+            f.Show()
+            raise(f, "cmdExport_Click")
+            f.optYearAll.Checked = True
+            pick(f.lstPrintGroup, "Year 12")
+            raise(f, "Button7_Click")
+            Dim sText As String = File.ReadAllText(Path.Combine(sFolder, "hilltom.txt"))
+            Assert.StartsWith("Student : Tom Hill", sText)
+            Assert.Contains("Year 12 Interests : Music", sText)
+            Assert.DoesNotContain("Year 11", sText)
+            Assert.False(File.Exists(Path.Combine(sFolder, "smithzoe.txt")))
+            Assert.Equal("All", fi.modFI.get_default("Which Year to Export"))
+        Finally
+            f.Dispose()
+            File.Delete(Path.Combine(sFolder, "hilltom.txt"))
+            File.Delete(Path.Combine(sFolder, "smithzoe.txt"))
+        End Try
+    End Sub
+End Class
