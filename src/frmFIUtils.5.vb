@@ -199,7 +199,7 @@ Partial Public Class frmFIUtils
         ' This comparison runs whether or not the file was found, and its result decides the final
         ' Button5 state.
         Dim sLastimportedversion As String = get_default("Units date")
-        Dim sFiledateversion As String = sLeft(dFiledate, 10)
+        Dim sFiledateversion As String = Format(dFiledate, "dd/MM/yyyy")
         ' Turns a dd/MM/yyyy string into yyyyMMdd, e.g. "07/11/2020" becomes "20201107", so it can
         ' be compared with the saved "Units date".
         sFiledateversion = sRight(sFiledateversion, 4) & Mid(sFiledateversion, 4, 2) & sLeft(sFiledateversion, 2)
@@ -312,7 +312,7 @@ Partial Public Class frmFIUtils
         Dim iFilenumber As Integer
         Dim sIn As String
         ' Look for date in the file
-        Dim sDateVal As String = CStr(FileDateTime(sDbasepath & "\standards.txt"))
+        Dim sDateVal As String = Format(FileDateTime(sDbasepath & "\standards.txt"), "dd/MM/yyyy")
         sDateVal = sLeft(sDateVal, 10)
         sDateVal = sRight(sDateVal, 4) & Mid(sDateVal, 4, 2) & sLeft(sDateVal, 2)
         ' ----------Get on with it---------------

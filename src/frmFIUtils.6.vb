@@ -267,6 +267,7 @@ Partial Public Class frmFIUtils
 						Else
 							If NewResult = "X" Then
 								grdHold.RemoveItem(pos)
+								IsModified = True
 							Else
 								temp = "" & grdHold.Cell(pos, 6).Text		' existing result
 								ResultChanged = False

@@ -240,6 +240,7 @@ Partial Public Class frmFIUtils
                                 Else
                                     If sResult = "X" Then
                                         grdHold.RemoveItem(iFound)
+                                        lChanged = True
                                     Else
                                         ' From here s_nzqa holds the result already stored in the
                                         ' row, not credits.
