@@ -2674,7 +2674,6 @@ Partial Public Class frmFIConfig
         'optYes
         '
         Me.optYes.AutoSize = True
-        Me.optYes.Checked = True
         Me.optYes.Location = New System.Drawing.Point(297, 95)
         Me.optYes.Name = "optYes"
         Me.optYes.Size = New System.Drawing.Size(43, 17)
