@@ -236,10 +236,7 @@ Public Class FormsTests
     Public Sub A_booking_request_appears_in_the_named_staff_members_messages()
         new_database()
         log_on()
-        Dim w As New fi.WDABase
-        w.SQL = "Insert Into [Users] ([Logon],[Password],[Rights],[User_name]) Values ('tom','x','1','Tom Hill')"
-        w.ExecuteStoredProcedure()
-        w.Dispose()
+        run("Insert Into [Users] ([Logon],[Password],[Rights],[User_name]) Values (?,?,?,?)", "tom", "x", "1", "Tom Hill")
         Dim b As fi.frmFIBooking = fi.My.MyProject.Forms.frmFIBooking
         Dim m As fi.frmFIMessages = fi.My.MyProject.Forms.frmFIMessages
         Try

@@ -2,20 +2,6 @@
 Public Class ScheduleTests
     Private Shared ReadOnly sDays() As String = {"Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday", "Sunday"}
 
-    Private Shared Sub run(ByVal sSQL As String, ByVal ParamArray oValues() As Object)
-        Dim wda As New fi.WDABase
-        Try
-            wda.SQL = sSQL
-            wda.InitialiseCommand()
-            For Each o As Object In oValues
-                wda.Command.Parameters.AddWithValue("?", o)
-            Next
-            wda.ExecuteStoredProcedure()
-        Finally
-            wda.Dispose()
-        End Try
-    End Sub
-
     ' The globals that the splash's logon sets, for a user with every right but Configuration's.
     Private Shared Sub log_on(ByVal sName As String)
         fi.modFI.sUsername = sName

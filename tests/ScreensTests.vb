@@ -1,18 +1,5 @@
 ' The small screens: the entry score calculator, a mail-merged print, messages and the calendar.
 Public Class ScreensTests
-    Private Shared Sub run(ByVal sSQL As String, ByVal ParamArray oValues() As Object)
-        Dim wda As New fi.WDABase
-        Try
-            wda.SQL = sSQL
-            wda.InitialiseCommand()
-            For Each o As Object In oValues
-                wda.Command.Parameters.AddWithValue("?", o)
-            Next
-            wda.ExecuteStoredProcedure()
-        Finally
-            wda.Dispose()
-        End Try
-    End Sub
 
     ' Types E, M, A credits into subject rows 1 to 5 and leaves the cell, as the user does.
     Private Shared Function score(ByVal f As fi.frmFICalculator, ByVal ParamArray iCredits() As Integer) As String

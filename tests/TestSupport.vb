@@ -35,6 +35,20 @@ Friend Module TestSupport
         Return dt
     End Function
 
+    Friend Sub run(ByVal sSQL As String, ByVal ParamArray oValues() As Object)
+        Dim wda As New fi.WDABase
+        Try
+            wda.SQL = sSQL
+            wda.InitialiseCommand()
+            For Each o As Object In oValues
+                wda.Command.Parameters.AddWithValue("?", o)
+            Next
+            wda.ExecuteStoredProcedure()
+        Finally
+            wda.Dispose()
+        End Try
+    End Sub
+
     ' Calls a form's event handler the way its control's event does.
     Friend Sub raise(ByVal oForm As Object, ByVal sHandler As String, Optional ByVal e As EventArgs = Nothing)
         oForm.GetType().GetMethod(sHandler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(oForm, New Object() {oForm, If(e, EventArgs.Empty)})

@@ -1,19 +1,6 @@
 ' Search (frmFIFinder) and Utilities (frmFIUtils): archive transfer, the KAMAR NZQA results update
 ' and the compact job.
 Public Class UtilitiesTests
-    Private Shared Sub run(ByVal sSQL As String, ByVal ParamArray oValues() As Object)
-        Dim wda As New fi.WDABase
-        Try
-            wda.SQL = sSQL
-            wda.InitialiseCommand()
-            For Each o As Object In oValues
-                wda.Command.Parameters.AddWithValue("?", o)
-            Next
-            wda.ExecuteStoredProcedure()
-        Finally
-            wda.Dispose()
-        End Try
-    End Sub
 
     Private Shared Function student(ByVal sFamily As String, ByVal sFirst As String, ByVal sYear As String, ByVal sGender As String, ByVal sEthnicity As String, ByVal sField As String, ByVal sText As String) As Long
         run("Insert Into [Students] ([Family name],[First names],[Yearlevel],[Gender],[Ethnicity],[SMS Number],[Email],[Cell phone],[" & sField & "]) Values (?,?,?,?,?,?,?,?,?)",
