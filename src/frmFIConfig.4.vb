@@ -145,7 +145,7 @@ Partial Public Class frmFIConfig
         TabPage1.BackColor = lchosenbackcolour
         TabPage2.BackColor = lchosenbackcolour
         TabPage2.ForeColor = lchosenforecolour
-        TabPage3.ForeColor = lchosenforecolour
+        TabPage3.BackColor = lchosenbackcolour
         TabPage3.ForeColor = lchosenforecolour
         Label7.ForeColor = lchosenforecolour
         Label7.BackColor = lchosenbackcolour

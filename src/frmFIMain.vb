@@ -1,6 +1,9 @@
 Option Explicit On
 
 Public Class frmFIMain
+    ' The user's "Message check" minutes; 0 keeps Timer3 off.
+    Private iIntervalmax As Integer
+
     Private Sub cmdStudents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStudents.Click
         Cursor.Current = Cursors.WaitCursor
         unload_others()
@@ -39,7 +42,7 @@ Public Class frmFIMain
 
     Private Sub frmFIMain_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Timer1.Enabled = True
-        Timer3.Enabled = True
+        Timer3.Enabled = iIntervalmax > 0
 
     End Sub
 
@@ -119,7 +122,6 @@ Public Class frmFIMain
         Dim sCMPathtext As String
         Dim aItem As ToolStripMenuItem
         Dim YearItem As ToolStripMenuItem
-        Dim iIntervalmax As Integer
 
         Panel1.BackColor = lchosenbackcolour
         'Following is an internal check - not normally shown
@@ -486,7 +488,7 @@ Public Class frmFIMain
         ' Start the timer if repeating is programmed
         odb.CloseConnection()
         odb.Dispose()
-        If Timer3.Interval > 0 Then Timer3.Enabled = True
+        If iIntervalmax > 0 Then Timer3.Enabled = True
         entered = False
 
     End Sub

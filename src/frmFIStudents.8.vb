@@ -12,6 +12,9 @@ Partial Public Class frmFIStudents
         Dim i As Integer
         Dim bEncode As Boolean
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+        ' The import runs with no student open, so each row's options are saved to that row's
+        ' student (by its SMS Number), not to the student on the screen.
+        clear_student()
 
         ' The grid is emptied down to its header row before it is refilled.
         vsfStudents.Range(0, 0, vsfStudents.Rows - 1, vsfStudents.Cols - 1).ClearAll()

@@ -118,6 +118,30 @@ Public Class ScreensTests
         End Try
     End Sub
 
+    ' "Message check" 0 keeps the main window's message timer off; n minutes ask every n minutes.
+    <Fact>
+    Public Sub Main_window_asks_about_messages_again_only_when_the_users_minutes_are_set()
+        new_database()
+        fi.modFI.sUsername = "Ann Reid"
+        fi.modFI.lteacherID = 7
+        fi.modFI.sRights = StrDup(100, "1")
+        For Each sMinutes As String In {"0", "1"}
+            fi.modFI.save_default("Message checkAnn Reid", sMinutes)
+            Dim main As fi.frmFIMain = fi.My.MyProject.Forms.frmFIMain
+            Try
+                main.Show()
+                raise(main, "frmFIMain_Activated")
+                Assert.Equal(sMinutes = "1", main.Timer3.Enabled)
+                raise(main, "Timer3_Tick")
+                Assert.Equal(sMinutes = "1", main.Timer3.Enabled)
+                If sMinutes = "1" Then Assert.Equal(60000, main.Timer3.Interval)
+            Finally
+                main.Close()
+                fi.My.MyProject.Forms.frmFIMain = Nothing
+            End Try
+        Next
+    End Sub
+
     <Fact>
     Public Sub Calendar_lists_todays_and_later_events_and_skips_past_ones()
         new_database()

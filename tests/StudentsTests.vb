@@ -134,4 +134,31 @@ Public Class StudentsTests
             f.Close()
         End Try
     End Sub
+
+    ' "Update students from Kamar" with a student open on the screen. Each student of
+    ' selbetor.csv gets its own options from studentoptions.csv; the student on the screen, not in
+    ' the file (so listed as a leaver and kept), keeps its SMS number and options.
+    <Fact>
+    Public Sub A_Kamar_update_with_a_student_open_gives_each_imported_student_its_own_options()
+        Dim sFolder As String = new_data()
+        run("Insert Into [Students] ([Family name],[First names],[SMS Number],[NSID],[Yearlevel],[Yr11opts],[Yr12opts]) Values (?,?,?,?,?,?,?)", "Hill", "Tom", "9000002", "222", "12", "|Science~", "|Mathematics~")
+        run("Insert Into [Students] ([Family name],[First names],[SMS Number],[NSID],[Yearlevel]) Values (?,?,?,?,?)", "Ngata", "Aroha", "9000001", "111", "11")
+        File.WriteAllLines(Path.Combine(sFolder, "selbetor.csv"), {"S,9000001,111,x,Ngata,,Aroha,,Aroha,11A,,x,11", "S,9000003,333,x,Tipene,,Wiremu,,Wiremu,10B,,x,10"})
+        File.WriteAllLines(Path.Combine(sFolder, "studentoptions.csv"), {"9000001,Ngata,Aroha,MAT-1;SCI-2", "9000003,Tipene,Wiremu,CHE-1"})
+        fi.modFI.bKamar = True
+        Dim l As fi.frmFILeavers = fi.My.MyProject.Forms.frmFILeavers
+        AddHandler l.Shown, Sub() raise(l, "cmdCancel_Click")
+        Dim f As fi.frmFIStudents = open_students()
+        Try
+            pick(f, "Hill")
+            raise(f, "cmdImport_Click")
+        Finally
+            fi.modFI.bKamar = False
+            f.Close()
+        End Try
+        Dim opts As Func(Of String, String) = Function(s) String.Join(" ", query("Select [SMS Number],[Yr10opts],[Yr11opts],[Yr12opts] from [Students] where [Family name] = ?", s).Rows(0).ItemArray)
+        Assert.Equal("9000002  |Science~ |Mathematics~", opts("Hill"))
+        Assert.Equal("9000001  |Mathematics~|Science~ ", opts("Ngata"))
+        Assert.Equal("9000003 |Science~  ", opts("Tipene"))
+    End Sub
 End Class
