@@ -776,6 +776,9 @@ Partial Public Class frmFIUtils
         ' only.
         Call setup_grdEmails()
         Call display_email_students()
+        ' A new list has nothing chosen, so the count and the select buttons start again.
+        Call count_selected_emails()
+        cmdSelect3.Text = "Select all" : cmdSelect4.Text = "Select all" : cmdSelect5.Text = "Select all"
 
         ' Switches to the tab at index 2 only after the grid is filled.
         tabUtils.SelectedIndex = 2

@@ -195,7 +195,7 @@ Partial Public Class frmFIUtils
     Private Sub display_global_students()
         Dim DTable As DataTable
 
-        sMainfile = (sDbasepath & "\fi.mdb")
+        sMainfile = dbname
         ALRITRAConnection = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sMainfile & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER")
         sMUSACSQL = "SELECT [Id], [Family name], [First names], [Yearlevel],[Class], [Email] from [Students]" & " ORDER BY [Family name], [First names]"
         Try

@@ -196,8 +196,8 @@ Partial Public Class frmFIUtils
             Label36.Text = "The file 'standards.txt' is NOT" & vbCrLf & "currently in your \fi directory."
             Button5.Enabled = False
         End If
-        ' This comparison runs whether or not the file was found, and its result decides the final
-        ' Button5 state.
+        ' This comparison runs whether or not the file was found. It can only disable Button5, so
+        ' a missing file keeps it disabled.
         Dim sLastimportedversion As String = get_default("Units date")
         Dim sFiledateversion As String = Format(dFiledate, "dd/MM/yyyy")
         ' Turns a dd/MM/yyyy string into yyyyMMdd, e.g. "07/11/2020" becomes "20201107", so it can
@@ -209,7 +209,6 @@ Partial Public Class frmFIUtils
             Button5.Enabled = False
             grpDone.Visible = True
         Else
-            Button5.Enabled = True
             grpDone.Visible = False
         End If
     End Sub

@@ -120,8 +120,27 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ' Global data entry with an archive open lists the archive's students, where cmdProceed writes.
+    <Fact>
+    Public Sub Global_entry_lists_the_students_of_the_open_archive()
+        Dim sFolder As String = new_database()
+        student("Smith", "Ann", "12", "", "Class", "12AB")
+        File.Copy(Path.Combine(sFolder, "fi.mdb"), Path.Combine(sFolder, "fiarchive2023.mdb"))
+        fi.modFI.dbname = sFolder & "\fiarchive2023.mdb"
+        run("Update [Students] Set [Family name] = ?, [First names] = ?", "Brown", "Jane")
+        Dim f As fi.frmFIUtils = open_utils()
+        Try
+            raise(f, "cmdGlobals_Click")
+            Assert.Equal(2, f.grdSelect.Rows)
+            Assert.Equal("Brown, Jane", f.grdSelect.Cell(1, 2).Text)
+        Finally
+            close_utils(f)
+        End Try
+    End Sub
+
     ' Global emails: students with any address are listed with their addresses; a column's "Select
-    ' all" ticks the shown rows that have an address, and the count follows the year filter.
+    ' all" ticks the shown rows that have an address, and the count follows the year filter; a second
+    ' opening starts again with nothing chosen.
     <Fact>
     Public Sub Global_emails_lists_students_with_an_address_and_counts_the_chosen_shown_ones()
         new_database()
@@ -148,13 +167,17 @@ Public Class ToolsTests
             raise(f, "cmdSelect3_Click")
             Assert.Equal("Number of emails selected : 2", f.lblEmailcount.Text)
             Assert.Equal("Emailsoff", f.grdEmails.Cell(2, 7).ImageKey)
+            raise(f, "cmdEmails_Click")
+            Assert.Equal("Number of emails selected : 0", f.lblEmailcount.Text)
+            Assert.Equal("Select all|Select all|Select all", f.cmdSelect3.Text & "|" & f.cmdSelect4.Text & "|" & f.cmdSelect5.Text)
         Finally
             close_utils(f)
         End Try
     End Sub
 
     ' NZQA standards: the import (which ends in a message box) is offered only when standards.txt
-    ' is dated other than the "Units date" of the last import (here 20240101, from the file's header).
+    ' is dated other than the "Units date" of the last import (here 20240101, from the file's header),
+    ' and never when there is no standards.txt.
     <Fact>
     Public Sub Standards_check_offers_the_import_only_for_a_file_not_yet_imported()
         Dim sFolder As String = new_database()
@@ -169,6 +192,10 @@ Public Class ToolsTests
             Assert.False(f.Button5.Enabled)
             Assert.True(f.grpDone.Visible)
             Assert.Equal(5, f.tabUtils.SelectedIndex)
+            File.Delete(Path.Combine(sFolder, "standards.txt"))
+            raise(f, "cmdStandards_Click")
+            Assert.StartsWith("The file 'standards.txt' is NOT", f.Label36.Text)
+            Assert.False(f.Button5.Enabled)
         Finally
             close_utils(f)
         End Try
