@@ -211,12 +211,6 @@ Partial Public Class frmFIPrints
                                                         ' This removes the year prefix, so "11Level 1
                                                         ' Numeracy" prints as "Level 1 Numeracy".
                                                         sLine = sRight(sLine, Len(sLine) - Len(sYear))
-                                                    Else
-                                                        If sLeft(sLine, 1) = "7" Or sLeft(sLine, 1) = "8" Or sLeft(sLine, 1) = "9" Then
-                                                            sLine = sRight(sLine, Len(sLine) - 1)
-                                                        Else
-                                                            sLine = sRight(sLine, Len(sLine) - 2)
-                                                        End If
                                                     End If
                                                     rtHSAnalysis.Body.Cell(rtHSAnalysis.Body.Rows.Count - 1, j).RenderText.Text = sLine
                                                 Else

@@ -39,6 +39,11 @@ Partial Public Class frmFIPrints
             FileOpen(iFexport, sExportfilename, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
         End If
 
+        If Me.optPortrait.Checked = True Then
+            cpd1.PageSettings.Landscape = False
+        Else
+            cpd1.PageSettings.Landscape = True
+        End If
         'Get the width of the page in 0.1cm units
         lWidth = CLng(cpd1.PageSettings.PrintableArea.Width - cpd1.PageSettings.Margins.Left - cpd1.PageSettings.Margins.Right)
         lDataWidth = 0
@@ -62,11 +67,6 @@ Partial Public Class frmFIPrints
         iPurpose = 1
         ' Initialise stuff
         cpd1.KillDoc()
-        If Me.optPortrait.Checked = True Then
-            cpd1.PageSettings.Landscape = False
-        Else
-            cpd1.PageSettings.Landscape = True
-        End If
 
         cpd1.PageSettings.Margins.Left = 40
         cpd1.PageSettings.Margins.Right = 40

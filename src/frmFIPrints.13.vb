@@ -287,7 +287,7 @@ Partial Public Class frmFIPrints
                         If iRelationship = 3 Then
                             sRequeststandardnumber = sLeft(sPass, iFinish - 1)
                             If InStr(sRequeststandardnumber, " ") > 0 Then
-                                sRequeststandardnumber = sLeft(sRequeststandardnumber, InStr(sRequeststandardnumber, " "))
+                                sRequeststandardnumber = sLeft(sRequeststandardnumber, InStr(sRequeststandardnumber, " ") - 1)
                             End If
                             sRequeststandardnumber = "|" & sRequeststandardnumber & "|"
                         ElseIf iRelationship = 5 Then

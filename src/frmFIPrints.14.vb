@@ -106,13 +106,11 @@ Partial Public Class frmFIPrints
         End If
         Dim iRow As Integer = grdData.MouseRow
         If iRow > 0 Then
-            ' SendKeys types into whatever control has focus, so the editor must take focus before
-            ' the keys are sent.
+            ' The editor takes focus so that typing goes on after the placeholder.
             rtbDoc.Focus()
-            ' SendKeys treats braces and parentheses as special, so each is wrapped in braces to
-            ' be typed literally. For a row with ID 101 this types "{Spec.col(101)} " followed by
-            ' a space.
-            SendKeys.Send("{{}Spec.col{(}" & grdData.Cell(iRow, 0).Text.ToString & "{)}{}} ")
+            ' The placeholder replaces the editor's selection, at the caret. For a row with ID 101
+            ' this puts "{Spec.col(101)} " followed by a space.
+            rtbDoc.SelectedText = "{Spec.col(" & grdData.Cell(iRow, 0).Text.ToString & ")} "
             ' Each save follows the same order. The grid row is updated first, then copied by
             ' load_docdetails, then save_document is called.
             grdDocs.Cell(iDocrow, 3).Text = rtbDoc.Rtf
@@ -131,10 +129,10 @@ Partial Public Class frmFIPrints
         Dim iRow As Integer = grdTables.MouseRow
         If iRow > 0 Then
             rtbDoc.Focus()
-            ' Typed the same way as field placeholders but tagged "table". For ID 95 this types
+            ' Put in the same way as field placeholders but tagged "table". For ID 95 this puts
             ' "{Spec.table(95)} ". IDs 101 to 113 appear in both lists, so an ID only identifies
             ' an item together with its col or table tag.
-            SendKeys.Send("{{}Spec.table{(}" & grdTables.Cell(iRow, 0).Text.ToString & "{)}{}} ")
+            rtbDoc.SelectedText = "{Spec.table(" & grdTables.Cell(iRow, 0).Text.ToString & ")} "
             grdDocs.Cell(iDocrow, 3).Text = rtbDoc.Rtf
             load_docdetails()
             Dim wda As New WDABase

@@ -161,8 +161,8 @@ Partial Public Class frmFIPrints
                                     grdAnalysis.Cell(grdAnalysis.Rows - 1, iCol).Text = (Val(grdAnalysis.Cell(grdAnalysis.Rows - 1, iCol).Text) + 1).ToString
                                 Else
                                     ' Example: a Year 9 male gives iCol 7 and iSex 0. Columns 7
-                                    ' and 9 go up in both the purpose row and the Totals row, and
-                                    ' columns 25 and 27 go up in the purpose row.
+                                    ' and 9, and columns 25 and 27, go up in both the purpose row
+                                    ' and the Totals row.
                                     grdAnalysis.Cell(iColumn, iCol + iSex).Text = (Val(grdAnalysis.Cell(iColumn, iCol + iSex).Text) + 1).ToString
                                     grdAnalysis.Cell(iColumn, iCol + 2).Text = (Val(grdAnalysis.Cell(iColumn, iCol + 2).Text) + 1).ToString
                                     grdAnalysis.Cell(grdAnalysis.Rows - 1, iCol + iSex).Text = (Val(grdAnalysis.Cell(grdAnalysis.Rows - 1, iCol + iSex).Text) + 1).ToString
@@ -170,6 +170,8 @@ Partial Public Class frmFIPrints
                                     'Overall gender/Total & Overall yearlevel/Total
                                     grdAnalysis.Cell(iColumn, 25 + iSex).Text = (Val(grdAnalysis.Cell(iColumn, 25 + iSex).Text) + 1).ToString
                                     grdAnalysis.Cell(iColumn, 27).Text = (Val(grdAnalysis.Cell(iColumn, 27).Text) + 1).ToString
+                                    grdAnalysis.Cell(grdAnalysis.Rows - 1, 25 + iSex).Text = (Val(grdAnalysis.Cell(grdAnalysis.Rows - 1, 25 + iSex).Text) + 1).ToString
+                                    grdAnalysis.Cell(grdAnalysis.Rows - 1, 27).Text = (Val(grdAnalysis.Cell(grdAnalysis.Rows - 1, 27).Text) + 1).ToString
                                 End If
                             End If
                         End If

@@ -150,6 +150,7 @@ Partial Public Class frmFIPrints
                         ElseIf optFormat2.Checked Then
                             grdAnalysis.Cell(iR, 5).Text = "" + dr.Item(2).ToString + grdAnalysis.Cell(iR, 0).Text
                             grdAnalysis.Cell(iR, 2).Text = "" + dr.Item(3).ToString
+                            grdAnalysis.Cell(iR, 4).Text = "" + dr.Item(2).ToString
                         Else
                             grdAnalysis.Cell(iR, 5).Text = ""
                             grdAnalysis.Cell(iR, 2).Text = "" + dr.Item(3).ToString
@@ -274,7 +275,7 @@ Partial Public Class frmFIPrints
                                     bS = True
                                 End If
                             ElseIf optFormat2.Checked Then
-                                If grdAnalysis.Cell(iI, 2).Text = sGroup Then
+                                If grdAnalysis.Cell(iI, 4).Text = sGroup Then
                                     bS = True
                                 End If
                             Else

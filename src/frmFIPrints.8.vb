@@ -95,8 +95,8 @@ Partial Public Class frmFIPrints
                     iWDA.SQL = "Select " & _
                                     "[Yearlevel], [Gender], " & _
                                     "[Ethnicity], " & _
-                                    "[Favsubs7], [Favsubs8], [Favsubs9], [Favsubs10], " & _
-                                    "[Favsubs11], [Favsubs12], [Favsubs13], [Favsubs14] " & _
+                                    "[Favsubjects7], [Favsubjects8], [Favsubjects9], [Favsubjects10], " & _
+                                    "[Favsubjects11], [Favsubjects12], [Favsubjects13], [Favsubjects14] " & _
                                 "from [Students]"
                     subjects = subjects & "favourite subjects"
                 ElseIf optBestsubs.Checked Then
@@ -104,8 +104,8 @@ Partial Public Class frmFIPrints
                     iWDA.SQL = "Select " & _
                                     "[Yearlevel], [Gender], " & _
                                     "[Ethnicity], " & _
-                                        "[Bestsubs7], [Bestsubs8], [Bestsubs9], [Bestsubs10], " & _
-                                        "[Bestsubs11], [Bestsubs12], [Bestsubs13], [Bestsubs14] " & _
+                                        "[Bestsubjects7], [Bestsubjects8], [Bestsubjects9], [Bestsubjects10], " & _
+                                        "[Bestsubjects11], [Bestsubjects12], [Bestsubjects13], [Bestsubjects14] " & _
                                 "from [Students]"
                     subjects = subjects & "best subjects"
                 ElseIf optValues.Checked Then

@@ -1,4 +1,4 @@
-' The Printing screen: a pre-designed list, a pre-designed analysis and the student data export.
+' The Printing screen: pre-designed lists and analyses, document design and the student data export.
 Public Class PrintingTests
     Private Shared Sub student(ByVal sFamily As String, ByVal sFirst As String, ByVal sYear As String, ByVal sClass As String, ByVal sColumn As String, ByVal sValue As String, Optional ByVal sGender As String = "", Optional ByVal sEthnicity As String = "")
         query("Insert Into [Students] ([Family name],[First names],[Preferred name],[Yearlevel],[Class],[Gender],[Ethnicity],[" & sColumn & "]) Values (?,?,?,?,?,?,?,?)", sFamily, sFirst, sFirst, sYear, sClass, sGender, sEthnicity, sValue)
@@ -17,6 +17,17 @@ Public Class PrintingTests
     Private Shared Sub pick(ByVal l As ListBox, ByVal ParamArray sItems() As String)
         For Each s As String In sItems
             l.SetSelected(l.Items.IndexOf(s), True)
+        Next
+    End Sub
+
+    ' A left click on a grid cell through the grid's own mouse handling (the grid is not scrolled).
+    Private Shared Sub click(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer)
+        Dim x As Integer = g.Column(c).Width \ 2, y As Integer = g.Row(r).Height \ 2
+        For i As Integer = 0 To c - 1 : x += g.Column(i).Width : Next
+        For i As Integer = 0 To r - 1 : y += g.Row(i).Height : Next
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        For Each s As String In {"OnMouseDown", "OnMouseUp", "OnClick"}
+            GetType(FlexCell.Grid).GetMethod(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, New Object() {e})
         Next
     End Sub
 
@@ -98,6 +109,81 @@ Public Class PrintingTests
             f.Dispose()
             File.Delete(Path.Combine(sFolder, "hilltom.txt"))
             File.Delete(Path.Combine(sFolder, "smithzoe.txt"))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Literacy_numeracy_list_by_year_counts_results_stored_with_their_titles()
+        Dim f As fi.frmFIPrints = open_prints()
+        File.AppendAllText(Path.Combine(fi.modFI.sDbasepath, "standards.txt"), "90001*1*English*Read texts*1*6*Y*I*x*x*x*English*" & vbCrLf & "90002*1*English*Write texts*1*5*Y*I*x*x*x*English*" & vbCrLf)
+        student("Hill", "Tom", "11", "11C", "NZQA", "English|90001 Read texts|1|6|M|6~English|90002|1|5|A|5~")
+        student("Ngata", "Aroha", "12", "12B", "NZQA", "English|90002 Write texts|1|5|E|5~")
+        ' Each year's page lists its own students; results stored with a title count (6 + 5).
+        Try
+            f.Show()
+            raise(f, "cmdPredesignedlists_Click")
+            f.lstLists.SelectedIndex = 1
+            f.optFormat1.Checked = True
+            f.optFormat2.Checked = True
+            pick(f.lstYears, "Year 11", "Year 12")
+            raise(f, "cmdPrintLists_Click")
+            Dim p = pages(f)
+            Assert.Equal(2, p.Count)
+            Assert.Contains("details for year 11", p(0))
+            Assert.Contains("Hill, Tom 11C 11 Passed Students : 1", p(0))
+            Assert.Contains("details for year 12", p(1))
+            Assert.Contains("Ngata, Aroha 12B 5 Students : 1", p(1))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Interests_analysis_counts_favourite_and_best_subjects()
+        Dim f As fi.frmFIPrints = open_prints()
+        student("Brown", "Ann", "9", "9A", "Favsubjects9", "Maths|", "Female", "NZ European")
+        student("Ngata", "Rewi", "9", "9A", "Bestsubjects9", "Art|", "Male", "Maori")
+        Try
+            f.Show()
+            raise(f, "cmdPredesignedanalyses_Click")
+            f.lstAnalyses.SelectedIndex = 0
+            pick(f.lstYears2, "Year 9")
+            f.optFavsubs.Checked = True
+            raise(f, "cmdPrintAnalyses_Click")
+            Dim p As String = String.Join("", f.cpd1.Pages.Select(Function(x) x.Text.Replace(vbCrLf, "|")))
+            Assert.Contains("Analysis of student entries under favourite subjects for Year 9", p)
+            Assert.Contains("|Maths||1|1||||||||||||||1|1|", p)
+            Assert.DoesNotContain("Art", p)
+            f.optBestsubs.Checked = True
+            raise(f, "cmdPrintAnalyses_Click")
+            p = String.Join("", f.cpd1.Pages.Select(Function(x) x.Text.Replace(vbCrLf, "|")))
+            Assert.Contains("under best subjects for Year 9", p)
+            Assert.Contains("|Art||||1||1||||||||||1||1|", p)
+            Assert.DoesNotContain("Maths", p)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Document_design_saves_a_clicked_field_and_table_placeholder_in_the_document()
+        Dim f As fi.frmFIPrints = open_prints()
+        Try
+            f.Show()
+            raise(f, "cmdDocdesign_Click")
+            raise(f, "cmdNewdoc_Click")
+            Dim r As New RichTextBox
+            click(f.grdData, 2, 1)
+            r.Rtf = query("Select [Contents] from [Documents] Where [Title] = ?", "Title").Rows(0)(0).ToString
+            Assert.Equal("{Spec.col(102)} ", r.Lines(0))
+            ' The table placeholder replaces the selected text. Each is checked alone on its line:
+            ' Mono's RTF writer leaves a line's last "}" unescaped when the line holds several braces.
+            f.rtbDoc.SelectAll()
+            click(f.grdTables, 2, 1)
+            r.Rtf = query("Select [Contents] from [Documents] Where [Title] = ?", "Title").Rows(0)(0).ToString
+            Assert.Equal("{Spec.table(95)} ", r.Lines(0))
+        Finally
+            f.Dispose()
         End Try
     End Sub
 End Class
