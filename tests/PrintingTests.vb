@@ -20,17 +20,6 @@ Public Class PrintingTests
         Next
     End Sub
 
-    ' A left click on a grid cell through the grid's own mouse handling (the grid is not scrolled).
-    Private Shared Sub click(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer)
-        Dim x As Integer = g.Column(c).Width \ 2, y As Integer = g.Row(r).Height \ 2
-        For i As Integer = 0 To c - 1 : x += g.Column(i).Width : Next
-        For i As Integer = 0 To r - 1 : y += g.Row(i).Height : Next
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
-        For Each s As String In {"OnMouseDown", "OnMouseUp", "OnClick"}
-            GetType(FlexCell.Grid).GetMethod(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, New Object() {e})
-        Next
-    End Sub
-
     <Fact>
     Public Sub Destinations_by_year_print_each_chosen_year_on_its_own_page_with_this_years_destination()
         Dim f As fi.frmFIPrints = open_prints()

@@ -26,17 +26,6 @@ Public Class ScheduleTests
         Return f
     End Function
 
-    ' A left click on a grid cell through the grid's own mouse handling (the grid is not scrolled).
-    Private Shared Sub click(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer, Optional ByVal bDouble As Boolean = False)
-        Dim x As Integer = g.Column(c).Width \ 2, y As Integer = g.Row(r).Height \ 2
-        For i As Integer = 0 To c - 1 : x += g.Column(i).Width : Next
-        For i As Integer = 0 To r - 1 : y += g.Row(i).Height : Next
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
-        For Each s As String In {"OnMouseDown", "OnMouseUp", "OnClick", If(bDouble, "OnDoubleClick", "")}
-            If s <> "" Then GetType(FlexCell.Grid).GetMethod(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, New Object() {e})
-        Next
-    End Sub
-
     ' The month grid's cell for a day: Monday first, five week rows under date strips, a sixth week
     ' back in the first row.
     Private Shared Function month_cell(ByVal d As Date) As Integer()

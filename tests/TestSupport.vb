@@ -53,4 +53,15 @@ Friend Module TestSupport
     Friend Sub raise(ByVal oForm As Object, ByVal sHandler As String, Optional ByVal e As EventArgs = Nothing)
         oForm.GetType().GetMethod(sHandler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(oForm, New Object() {oForm, If(e, EventArgs.Empty)})
     End Sub
+
+    ' A left click on a grid cell through the grid's own mouse handling (the grid is not scrolled).
+    Friend Sub click(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer, Optional ByVal bDouble As Boolean = False)
+        Dim x As Integer = g.Column(c).Width \ 2, y As Integer = g.Row(r).Height \ 2
+        For i As Integer = 0 To c - 1 : x += g.Column(i).Width : Next
+        For i As Integer = 0 To r - 1 : y += g.Row(i).Height : Next
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        For Each s As String In {"OnMouseDown", "OnMouseUp", "OnClick", If(bDouble, "OnDoubleClick", "")}
+            If s <> "" Then GetType(FlexCell.Grid).GetMethod(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, New Object() {e})
+        Next
+    End Sub
 End Module
