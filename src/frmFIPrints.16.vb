@@ -286,6 +286,7 @@ Partial Public Class frmFIPrints
         cmdExport.BackColor = System.Drawing.Color.FromArgb(255, 0, 105, 255)
         ' DoEvents lets the tab switch paint before the defaults and the list queries below run.
         TabControl1.SelectedIndex = 8
+        lstPrintGroup.Visible = True ' User-designed lists hides it
         System.Windows.Forms.Application.DoEvents()
         ' If no default is saved yet, Current, Details and Year level are used. Any other
         ' unrecognised value falls through to All, Both and Group.

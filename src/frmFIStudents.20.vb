@@ -502,8 +502,9 @@ Partial Public Class frmFIStudents
                             If sLeft(linespec1, Len(sDetails(1)) + 1) = sDetails(1) & "," Then okhoswns = True
                         Else
                             ' S lines are matched by family name and first names, each as a whole
-                            ' comma-bounded field anywhere in the line.
-                            If InStr(linespec1, "," & txtFamilyname.Text & ",") > 0 And InStr(linespec1, "," & txtFirstnames.Text & ",") > 0 Then okhoswns = True
+                            ' comma-bounded field anywhere in the line: the imported row's own names
+                            ' during an import, which runs with no student open, else those on screen.
+                            If InStr(linespec1, "," & IIf(lStudentrec = 0, sDetails(2), txtFamilyname.Text) & ",") > 0 And InStr(linespec1, "," & IIf(lStudentrec = 0, sDetails(5), txtFirstnames.Text) & ",") > 0 Then okhoswns = True
                         End If
                         If okhoswns Then
                             ' Searching back from three characters before the end skips the added

@@ -77,14 +77,16 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
-    Public Sub Student_export_writes_a_text_file_for_each_student_of_the_chosen_year()
+    Public Sub Student_export_after_user_designed_lists_shows_the_groups_and_writes_a_text_file_for_each_student_of_the_chosen_year()
         Dim f As fi.frmFIPrints = open_prints()
         student("Hill", "Tom", "12", "Kowhai", "Interests12", "Music|Art|")
         student("Smith", "Zoe", "11", "Rata", "Interests11", "Sport|")
         Dim sFolder As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "Individual student exports")
         Try
             f.Show()
+            raise(f, "Button2_Click")
             raise(f, "cmdExport_Click")
+            Assert.True(f.lstPrintGroup.Visible)
             f.optYearAll.Checked = True
             pick(f.lstPrintGroup, "Year 12")
             raise(f, "Button7_Click")

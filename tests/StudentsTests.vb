@@ -139,12 +139,12 @@ Public Class StudentsTests
     ' selbetor.csv gets its own options from studentoptions.csv; the student on the screen, not in
     ' the file (so listed as a leaver and kept), keeps its SMS number and options.
     <Fact>
-    Public Sub A_Kamar_update_with_a_student_open_gives_each_imported_student_its_own_options()
+    Public Sub A_Kamar_update_with_a_student_open_gives_each_imported_student_its_own_options_and_the_Subjects_Import_the_open_students()
         Dim sFolder As String = new_data()
         run("Insert Into [Students] ([Family name],[First names],[SMS Number],[NSID],[Yearlevel],[Yr11opts],[Yr12opts]) Values (?,?,?,?,?,?,?)", "Hill", "Tom", "9000002", "222", "12", "|Science~", "|Mathematics~")
         run("Insert Into [Students] ([Family name],[First names],[SMS Number],[NSID],[Yearlevel]) Values (?,?,?,?,?)", "Ngata", "Aroha", "9000001", "111", "11")
         File.WriteAllLines(Path.Combine(sFolder, "selbetor.csv"), {"S,9000001,111,x,Ngata,,Aroha,,Aroha,11A,,x,11", "S,9000003,333,x,Tipene,,Wiremu,,Wiremu,10B,,x,10"})
-        File.WriteAllLines(Path.Combine(sFolder, "studentoptions.csv"), {"9000001,Ngata,Aroha,MAT-1;SCI-2", "9000003,Tipene,Wiremu,CHE-1"})
+        File.WriteAllLines(Path.Combine(sFolder, "studentoptions.csv"), {"S,B1003,Chan,,MAT-12", "9000001,Ngata,Aroha,MAT-1;SCI-2", "S,9000003,Tipene,Wiremu,CHE-1", "S,9000002,Hill,Tom,PHY-1"})
         fi.modFI.bKamar = True
         Dim l As fi.frmFILeavers = fi.My.MyProject.Forms.frmFILeavers
         AddHandler l.Shown, Sub() raise(l, "cmdCancel_Click")
@@ -152,12 +152,15 @@ Public Class StudentsTests
         Try
             pick(f, "Hill")
             raise(f, "cmdImport_Click")
+            ' The Subjects page's Import button brings in the open student's S-line.
+            pick(f, "Hill")
+            raise(f, "cmdImp12opts_Click")
         Finally
             fi.modFI.bKamar = False
             f.Close()
         End Try
         Dim opts As Func(Of String, String) = Function(s) String.Join(" ", query("Select [SMS Number],[Yr10opts],[Yr11opts],[Yr12opts] from [Students] where [Family name] = ?", s).Rows(0).ItemArray)
-        Assert.Equal("9000002  |Science~ |Mathematics~", opts("Hill"))
+        Assert.Equal("9000002  |Science~ |Science~", opts("Hill"))
         Assert.Equal("9000001  |Mathematics~|Science~ ", opts("Ngata"))
         Assert.Equal("9000003 |Science~  ", opts("Tipene"))
     End Sub
