@@ -91,6 +91,7 @@ Public Class Spec
                                 ' DateDiff by year counts calendar-year boundaries, not birthdays,
                                 ' so a birth date of 31 Dec gives 1 on the next 1 Jan.
                                 n = DateDiff(DateInterval.Year, CDate(s), Today)
+                                If CDate(s).AddYears(n) > Today Then n = n - 1
                             Else
                                 n = 0
                             End If
@@ -136,19 +137,19 @@ Public Class Spec
                             ' The heading comes from the position in the block, and the seventh
                             ' and eighth columns get none.
                             Select Case lCol
-                                Case 31, 40, 49, 58, 67, 76, 85, 94
+                                Case 31, 40, 49, 58, 67, 76, 85, 131
                                     sOput = sOput & " Interests :"
-                                Case 32, 41, 50, 59, 68, 77, 86, 95
+                                Case 32, 41, 50, 59, 68, 77, 86, 132
                                     sOput = sOput & " Skills :"
-                                Case 33, 42, 51, 60, 69, 78, 87, 96
+                                Case 33, 42, 51, 60, 69, 78, 87, 133
                                     sOput = sOput & " Favourite subjects :"
-                                Case 34, 43, 52, 61, 70, 79, 88, 97
+                                Case 34, 43, 52, 61, 70, 79, 88, 134
                                     sOput = sOput & " Best subjects :"
-                                Case 35, 44, 53, 62, 71, 80, 89, 98
+                                Case 35, 44, 53, 62, 71, 80, 89, 135
                                     sOput = sOput & " Qualities :"
-                                Case 36, 45, 54, 63, 72, 81, 90, 99
+                                Case 36, 45, 54, 63, 72, 81, 90, 136
                                     sOput = sOput & " Values :"
-                                Case 39, 48, 57, 66, 75, 84, 93, 102
+                                Case 39, 48, 57, 66, 75, 84, 93, 139
                                     sOput = sOput & " Destination :"
                             End Select
 
