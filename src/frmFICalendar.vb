@@ -114,10 +114,10 @@ Public Class frmFICalendar
                         End If
                     End If
                 End If
-                ' The next "~" is searched in the remaining data, not the current event, to move
-                ' to the next event.
-                iFound = InStr(sCalendardata, "~")            'moves onto next event
             End If
+            ' The next "~" is searched in the remaining data, not the current event, to move
+            ' to the next event.
+            iFound = InStr(sCalendardata, "~")            'moves onto next event
         Loop
 
     End Sub
