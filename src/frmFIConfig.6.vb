@@ -701,7 +701,7 @@ Partial Public Class frmFIConfig
             For r = 1 To .Rows - 1
                 If .Cell(r, 1).Text <> "" Then
 
-                    If .Cell(r, 5).Text <> "" Then
+                    If .Cell(r, 5).Text <> "" And .Cell(r, 5).Text <> "No requests via student module" Then
                         .Cell(r, 4).Text = "Yes"
                     Else
                         .Cell(r, 4).Text = "No"
@@ -766,7 +766,7 @@ Partial Public Class frmFIConfig
         End If
         ofd1.Filter = "jpg files|*.jpg"
 
-        ofd1.ShowDialog()
+        If ofd1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         ' An empty file name clears both the picture and the stored logo.
         If ofd1.FileName <> "" Then
             save_default("Doc logo", ofd1.FileName)
