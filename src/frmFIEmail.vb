@@ -38,24 +38,29 @@ Public Class frmFIEmail
     Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
         Dim mySmtpClient As New System.Net.Mail.SmtpClient(sProvider, 25)
         mySmtpClient.Host = sProvider
+        Dim myMessage As System.Net.Mail.MailMessage = Nothing
 
-        ' add from,to mailaddresses
-        Dim myFrom As New System.Net.Mail.MailAddress(sSchoolemail, sSitename)
-        Dim myTo As New System.Net.Mail.MailAddress(sStudentemail, sStudentprefname)
-
-        ' construct the message
-        Dim myMessage As New System.Net.Mail.MailMessage(sSchoolemail, sStudentemail)
-        myMessage.Body = rtb1.Text
-        myMessage.Subject = "Appointment message from " & sUsername
-        ' Replaces the plain sender with one carrying the sSitename display name.
-        myMessage.From = myFrom
-
-        ' send the message
         Try
+            ' add from,to mailaddresses
+            Dim myFrom As New System.Net.Mail.MailAddress(sSchoolemail, sSitename)
+            Dim myTo As New System.Net.Mail.MailAddress(sStudentemail, sStudentprefname)
+
+            ' construct the message
+            myMessage = New System.Net.Mail.MailMessage(sSchoolemail, sStudentemail)
+            myMessage.Body = rtb1.Text
+            myMessage.Subject = "Appointment message from " & sUsername
+            ' Replaces the plain sender with one carrying the sSitename display name.
+            myMessage.From = myFrom
+
+            ' send the message
             mySmtpClient.Send(myMessage)
         Catch
-            ' A failure only shows a message, and the form closes either way.
+            ' A failure, a malformed address included, only shows a message, and the form closes
+            ' either way.
             MsgBox("For some reason the email failed to be sent") 'notify user
+        Finally
+            If myMessage IsNot Nothing Then myMessage.Dispose()
+            mySmtpClient.Dispose()
         End Try
 
         Me.Close()
