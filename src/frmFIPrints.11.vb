@@ -194,6 +194,7 @@ Partial Public Class frmFIPrints
                                 For k = 1 To 4
                                     grdList.Cell(k, i - 1).Text = grdList.Cell(k, i).Text
                                 Next
+                                grdList.Column(i - 1).Width = grdList.Column(i).Width
                             Next
                         End If
                         grdList.Cols = grdList.Cols - 1
@@ -271,9 +272,10 @@ Partial Public Class frmFIPrints
                     If c < grdList.Cols - 1 Then
                         'move everything after c along one
                         For i = c To grdList.Cols - 2
-                            For k = 0 To 5
+                            For k = 1 To 4
                                 grdList.Cell(k, i).Text = grdList.Cell(k, i + 1).Text
                             Next
+                            grdList.Column(i).Width = grdList.Column(i + 1).Width
                         Next
                     End If
                     grdList.Cols = grdList.Cols - 1
@@ -430,11 +432,13 @@ Partial Public Class frmFIPrints
 
         ' A newly inserted list gets its ID by matching its title after the reload. When titles
         ' repeat, the last matching row's ID is kept.
-        For i = 0 To grdUDLists.Rows - 1
-            If grdUDLists.Cell(i, 1).Text = txtListtitle.Text Then
-                lUDListrec = Val(grdUDLists.Cell(i, 0).Text)
-            End If
-        Next
+        If lUDListrec <= 0 Then
+            For i = 0 To grdUDLists.Rows - 1
+                If grdUDLists.Cell(i, 1).Text = txtListtitle.Text Then
+                    lUDListrec = Val(grdUDLists.Cell(i, 0).Text)
+                End If
+            Next
+        End If
 
     End Sub
 
