@@ -45,6 +45,8 @@ Partial Public Class frmFIPrints
             cpd1.PageSettings.Landscape = True
         End If
         'Get the width of the page in 0.1cm units
+        cpd1.PageSettings.Margins.Left = 40
+        cpd1.PageSettings.Margins.Right = 40
         lWidth = CLng(cpd1.PageSettings.PrintableArea.Width - cpd1.PageSettings.Margins.Left - cpd1.PageSettings.Margins.Right)
         lDataWidth = 0
         bTotals = False
@@ -120,15 +122,15 @@ Partial Public Class frmFIPrints
                         ' An empty year level is matched as "Blank", so a "Blank" entry in the
                         ' list picks up students with no value.
                         If s = "" Then s = "Blank"
-                        If InStr(sGroup, s) > 0 Then bGo = True
+                        If InStr(sGroup, "|" & s & "|") > 0 Then bGo = True
                     ElseIf Me.optBy_class.Checked Then
                         s = "" & rsKids.Rows(iKid).Item(4)
                         If s = "" Then s = "Blank"
-                        If InStr(sGroup, s) > 0 Then bGo = True
+                        If InStr(sGroup, "|" & s & "|") > 0 Then bGo = True
                     ElseIf Me.optBy_group.Checked Then
                         s = "" & rsKids.Rows(iKid).Item(5)
                         If s = "" Then s = "Blank"
-                        If InStr(sGroup, s) > 0 Then bGo = True
+                        If InStr(sGroup, "|" & s & "|") > 0 Then bGo = True
                     End If
 
                     If bGo = True Then
@@ -213,22 +215,22 @@ Partial Public Class frmFIPrints
         oWDAB.OpenConnection()
 
         If optBy_year.Checked Then
-            ' "Blank" stands for students whose field is an empty string. Other values have single
+            ' "Blank" stands for students whose field is empty or null. Other values have single
             ' quotes doubled before they go into the SQL literal.
             If sGroup = "Blank" Then
-                oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where [Yearlevel] = '' order by [Family name], [First names]"
+                oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where ([Yearlevel] = '' or [Yearlevel] is null) order by [Family name], [First names]"
             Else
                 oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where [Yearlevel] = '" & Replace(sGroup, "'", "''") & "' order by [Family name], [First names]"
             End If
         ElseIf optBy_class.Checked Then
             If sGroup = "Blank" Then
-                oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where [Class] = '' order by [Family name], [First names]"
+                oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where ([Class] = '' or [Class] is null) order by [Family name], [First names]"
             Else
                 oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where [Class] = '" & Replace(sGroup, "'", "''") & "' order by [Family name], [First names]"
             End If
         ElseIf optBy_group.Checked Then
             If sGroup = "Blank" Then
-                oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where [Group] = '' order by [Family name], [First names]"
+                oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where ([Group] = '' or [Group] is null) order by [Family name], [First names]"
             Else
                 oWDAB.SQL = "Select [ID],[Family name],[First names],[Yearlevel],[Class],[Group] from [Students] where [Group] = '" & Replace(sGroup, "'", "''") & "' order by [Family name], [First names]"
             End If
@@ -241,7 +243,7 @@ Partial Public Class frmFIPrints
         If rsKids.Rows.Count > 0 Then
             For iKid = 0 To rsKids.Rows.Count - 1
                 bGo = False
-                sKidlevel = rsKids.Rows(iKid).Item(3)
+                sKidlevel = "" & rsKids.Rows(iKid).Item(3)
                 lKidrec = Val("" & rsKids.Rows(iKid).Item(0))
 
                 print_kid(lKidrec, iFlag)
@@ -302,6 +304,7 @@ Partial Public Class frmFIPrints
                     ' holds the original value.
                     Mid(sParas, InStr(sParas, ","), 1) = " "
                 End While
+                sParas = Replace(Replace(sParas, vbCr, " "), vbLf, " ")
                 s = s & sParas & ","
             Next [iF]
             ' This drops the trailing comma. Print writes no line terminator of its own, so vbCrLf
