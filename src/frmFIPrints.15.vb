@@ -388,7 +388,7 @@ Partial Public Class frmFIPrints
                 Else
                     bSelect = True
                 End If
-                For jRow = 0 To grdStudents.Rows - 1
+                For jRow = 1 To grdStudents.Rows - 1
                     If grdStudents.Cell(jRow, 3).Text = sTemp Then
                         If bSelect = True Then
                             grdStudents.Cell(jRow, 1).BackColor = Color.LightBlue
@@ -765,7 +765,7 @@ Partial Public Class frmFIPrints
                                         If lDocument > 0 Then
                                             UDA3 = New WDABase
                                             UDA3.OpenConnection()
-                                            UDA3.SQL = "Select * from [Experiences2] where [ID] = " & lDocument
+                                            UDA3.SQL = "Select * from [Experiences2] where [ID] = " & lDocument & " and [Employer ID] = " & Val(grdStudents.Cell(iStudent, 0).Text)
                                             UDA3.InitialiseCommand()
                                             UDA3.InitialiseDataAdapter()
 
