@@ -442,6 +442,7 @@ Partial Public Class frmFIPrints
 
         '******** get list of students
 
+        oExported.Clear()
         For i = 0 To lstPrintGroup.SelectedItems.Count - 1
             ' Single quotes are doubled so the value stays inside the SQL literal, e.g. O'Neill
             ' becomes O''Neill.

@@ -1,6 +1,9 @@
 Partial Public Class frmFIPrints
     Inherits System.Windows.Forms.Form
 
+    ' The file names that this export has written so far, each with its student's lid.
+    Private oExported As New Dictionary(Of String, Long)
+
     ''' <summary>
     ''' Writes one student's export, looked up by lid, into sDesktop\Individual student exports\.
     ''' The option buttons set which sections appear: FI details, qualification results or both, and
@@ -13,6 +16,7 @@ Partial Public Class frmFIPrints
 
         Dim WDA As New WDABase
         WDA.OpenConnection()
+        Try
         ' Columns are read by ordinal from here on, from 1 up to 140. Inserting, removing or
         ' reordering a column in the Students table shifts every field in the export.
         WDA.SQL = "Select * from [Students] where [Id] = " & lid
@@ -39,13 +43,16 @@ Partial Public Class frmFIPrints
 
             ' The file name is every a to z letter of column 1 followed by column 3, lowercased.
             ' Digits, spaces, punctuation and accented letters are dropped. For example,
-            ' "Smith-Jones" and "Ann 2" give "smithjonesann.txt". Students whose letters come out
-            ' the same share one file, and the later export replaces the earlier one. A record
-            ' with no such letters gives ".txt".
+            ' "Smith-Jones" and "Ann 2" give "smithjonesann.txt". A student whose letters come out
+            ' the same as another's in this export gets lid added, as in "smithjonesann42.txt", so
+            ' neither file replaces the other. A record with no such letters gives ".txt".
             sTemp = LCase(Sdtb.Rows(0).Item(1) & Sdtb.Rows(0).Item(3))
             For iY = 1 To Len(sTemp)
                 If InStr("abcdefghijklmnopqrstuvwxyz", Mid(sTemp, iY, 1)) > 0 Then sFolder = sFolder & Mid(sTemp, iY, 1)
             Next
+
+            If oExported.ContainsKey(sFolder) AndAlso oExported(sFolder) <> lid Then sFolder = sFolder & lid
+            oExported(sFolder) = lid
 
             ' The extension is added after filtering, so its dot is kept.
             sFolder = sFolder & ".txt"
@@ -58,6 +65,7 @@ Partial Public Class frmFIPrints
             ' the whole file. The "Individual student exports" folder under sDesktop must already
             ' exist, because FileOpen does not create folders and raises an error instead.
             FileOpen(FH, sDesktop & "\Individual student exports\" & sFolder, OpenMode.Output, OpenAccess.Write, OpenShare.Shared)
+            Try
 
             ' Refresh repaints the label at once. This method keeps the UI thread busy until the
             ' file is written, and normal painting would wait until then.
@@ -1444,14 +1452,18 @@ Partial Public Class frmFIPrints
             End If
 
 
-            ' This releases FH. It is only reached when a row was found, which is also the only
-            ' case in which the file was opened.
-            FileClose(FH)
+            ' This releases FH, even when an error is raised. It only runs when a row was found,
+            ' which is also the only case in which the file was opened.
+            Finally
+                FileClose(FH)
+            End Try
         End If
+        Finally
+            WDA.Dispose()
+        End Try
 
         ' This runs whether or not a row was found.
         Sdtb.Dispose()
-        WDA.Dispose()
         lblWhichkid.Text = "All complete"
         lblWhichkid.Refresh()
 

@@ -81,6 +81,7 @@ Public Class PrintingTests
         Dim f As fi.frmFIPrints = open_prints()
         student("Hill", "Tom", "12", "Kowhai", "Interests12", "Music|Art|")
         student("Smith", "Zoe", "11", "Rata", "Interests11", "Sport|")
+        student("Hill", "Tom 2", "12", "Kowhai", "Interests12", "Sport|")
         Dim sFolder As String = Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, "Individual student exports")
         Try
             f.Show()
@@ -94,11 +95,15 @@ Public Class PrintingTests
             Assert.StartsWith("Student : Tom Hill", sText)
             Assert.Contains("Year 12 Interests : Music", sText)
             Assert.DoesNotContain("Year 11", sText)
+            Dim sSame As String = Directory.GetFiles(sFolder, "hilltom*.txt").Single(Function(x) Path.GetFileName(x) <> "hilltom.txt")
+            Assert.Contains("Year 12 Interests : Sport", File.ReadAllText(sSame))
             Assert.False(File.Exists(Path.Combine(sFolder, "smithzoe.txt")))
             Assert.Equal("All", fi.modFI.get_default("Which Year to Export"))
         Finally
             f.Dispose()
-            File.Delete(Path.Combine(sFolder, "hilltom.txt"))
+            For Each sFile As String In Directory.GetFiles(sFolder, "hilltom*.txt")
+                File.Delete(sFile)
+            Next
             File.Delete(Path.Combine(sFolder, "smithzoe.txt"))
         End Try
     End Sub
