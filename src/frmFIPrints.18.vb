@@ -327,7 +327,7 @@ Partial Public Class frmFIPrints
                 For r = 1 To .Rows - 1
                     sSub = Trim(.Cell(r, 2).Text & .Cell(r, 3).Text)
                     For k = r + 1 To .Rows - 1
-                        If .Cell(k, 2).Text & .Cell(k, 3).Text = sSub Or .Cell(k, 6).Text = "X" Then
+                        If Trim(.Cell(k, 2).Text & .Cell(k, 3).Text) = sSub Or .Cell(k, 6).Text = "X" Then
                             sDum1 = "" & .Cell(r, 6).Text
                             sDum2 = "" & .Cell(k, 6).Text
                             If sDum1 = "Del" Or sDum2 = "Del" Then
