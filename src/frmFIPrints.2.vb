@@ -90,6 +90,7 @@ Partial Public Class frmFIPrints
         cmbUsers.Items.Add("All advisors")
         Dim wda As New WDABase
         wda.OpenConnection()
+        Try
         wda.SQL = "Select * from [Users]"
         wda.InitialiseCommand()
         wda.InitialiseDataAdapter()
@@ -103,8 +104,10 @@ Partial Public Class frmFIPrints
                 cmbUsers.Items.Add(dt.Rows(i).Item(4))
             Next
         End If
+        Finally
         wda.CloseConnection()
         wda.Dispose()
+        End Try
         ' Selects the catch-all entry by its text, so it must match the text added above.
         cmbUsers.Text = "All advisors"
     End Sub
