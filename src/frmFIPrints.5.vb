@@ -136,6 +136,8 @@ Partial Public Class frmFIPrints
                         grdAnalysis.Cell(iCount, 4).Text = sYear
                     End If
                 Next
+                ' Only the filled rows are kept, so the sort and the print loop see no blank rows.
+                grdAnalysis.Rows = iCount + 1
             End If
             oWDA.Dispose()
 
@@ -250,9 +252,14 @@ Partial Public Class frmFIPrints
             ' The rethrown exception keeps the database error message but takes the inner
             ' exception of the OleDb error, not the OleDb error itself.
             Throw New Exception(oODBCException.Message, oODBCException.InnerException)
+        Finally
+            Try
+                oWDA.CloseConnection()
+            Catch
+            End Try
+            xrt1.Body.Rows.Clear()
+            xrt1.Dispose()
         End Try
-        xrt1.Body.Rows.Clear()
-        xrt1.Dispose()
     End Sub
 #End Region
 End Class
