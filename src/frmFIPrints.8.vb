@@ -370,6 +370,12 @@ Partial Public Class frmFIPrints
                 Catch oleExcept As System.Data.OleDb.OleDbException
                     ' Throw custom exception if error occurs while attempting to create the database connection object
                     Throw New System.Exception(oleExcept.Message, oleExcept.InnerException)
+                Finally
+                    Try
+                        iWDA.CloseConnection()
+                    Catch
+
+                    End Try
                 End Try
 
         End With
