@@ -286,6 +286,11 @@ Partial Public Class frmFIPrints
                 Catch
                 End Try
             Catch oExcept As System.Data.OleDb.OleDbException
+                Try
+                    oConn.CloseConnection()
+                    oConn.Dispose()
+                Catch
+                End Try
                 Throw New System.Exception(oExcept.Message, oExcept.InnerException)
             End Try
         End With
