@@ -422,8 +422,8 @@ Partial Public Class frmFISchedule
                         cmbPurpose.Focus()
                         vsfDay.Cell(J, 14).Text = lRecid.ToString
                         sAppDetails(0) = lRecid.ToString
-                        vsfDay.Cell(iAppRow, 4).SetImage("Button Off")
-                        vsfDay.Cell(iAppRow, 5).SetImage("Button Off")
+                        vsfDay.Cell(J, 4).SetImage("Button Off")
+                        vsfDay.Cell(J, 5).SetImage("Button Off")
                     Next J
                     ' After the loop, the current appointment is the first row of the selection.
                     iAppRow = iRowFirst
