@@ -71,8 +71,8 @@ Partial Public Class frmFISchedule
                                             sAppDetails(iCtr1) = "" & oDt.Rows(iCtr)(iCtr1)
                                         End If
                                     Next iCtr1
-                                    ' If the lookup raises an error, bFound stays False and the
-                                    ' entry is still written.
+                                    ' If the lookup raises an error, bFound is set to True and the
+                                    ' entry is not written.
                                     bFound = False
                                     Try
                                         oWDB2 = New WDABase
@@ -90,6 +90,8 @@ Partial Public Class frmFISchedule
                                         oDt2.Dispose()
                                         oWDB2.Dispose()
                                     Catch
+                                        bFound = True
+                                        oWDB2.Dispose()
                                     End Try
                                     If bFound = False Then
                                         With New WDABase
@@ -104,6 +106,8 @@ Partial Public Class frmFISchedule
                     oWDB.Dispose()
                 Catch myException As OleDb.OleDbException
                     Throw New Exception(myException.Message, myException.InnerException)
+                Finally
+                    oWDB.Dispose()
                 End Try
             Next I
             Me.Cursor = Cursors.Arrow
