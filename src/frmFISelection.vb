@@ -259,6 +259,6 @@ Public Class frmFISelection
     End Sub
 
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
-
+        ListBox2_Click(sender, e)
     End Sub
 End Class
