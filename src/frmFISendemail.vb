@@ -30,7 +30,7 @@ Public Class frmFISendemail
         Next
         ' Each entry is wrapped in "|" so that only whole entries match. For example, "b@x" is
         ' found in "|a@x|b@x|" but "b" is not.
-        If InStr("|" & sEmail, "|" & cmbMailto.Text & "|") = 0 Then
+        If cmbMailto.Text <> "" AndAlso InStr("|" & sEmail, "|" & cmbMailto.Text & "|") = 0 Then
             sEmail = sEmail & cmbMailto.Text & "|"
         End If
         ' The history is saved before the checks below, so a typed address is kept even when
@@ -62,26 +62,26 @@ Public Class frmFISendemail
         mailAddressFrom = New MailAddress(sSchoolemail, sSitename)
 
         ''--- Define the message
-        mailMessage = New System.Net.Mail.MailMessage(sSchoolemail, cmbMailto.Text)
-        mailMessage.Body = txtMessage.Text
-        mailMessage.Subject = txtSubject.Text
-        ''--- Add the attachment if one is defined
-        If txtAttachment.Text <> "" Then
-            mailAttachment = New Attachment(txtAttachment.Text)
-            mailMessage.Attachments.Add(mailAttachment)
-        End If
-        mailMessage.From = mailAddressFrom
-
-        ''--- Send the email
         bError = False
         Try
+            mailMessage = New System.Net.Mail.MailMessage(sSchoolemail, cmbMailto.Text)
+            mailMessage.Body = txtMessage.Text
+            mailMessage.Subject = txtSubject.Text
+            ''--- Add the attachment if one is defined
+            If txtAttachment.Text <> "" Then
+                mailAttachment = New Attachment(txtAttachment.Text)
+                mailMessage.Attachments.Add(mailAttachment)
+            End If
+            mailMessage.From = mailAddressFrom
+
+            ''--- Send the email
             mailClient.Send(mailMessage)
         Catch
             MsgBox("For some reason the email failed to be sent")
             bError = True
         End Try
 
-        mailMessage.Dispose()
+        If mailMessage IsNot Nothing Then mailMessage.Dispose()
 
         ''--- Check if there were any email addresses in the BCC list
         If txtBcc.Text <> "" Then
@@ -107,35 +107,36 @@ Public Class frmFISendemail
                 sEmailAddresses = sRight(sEmailAddresses, Len(sEmailAddresses) - iPosn)
                 ' Doubled separators leave empty entries, and these are skipped.
                 If sTo <> "" Then
-                    mailMessage = New System.Net.Mail.MailMessage(sSchoolemail, sTo)
-
-                    mailMessage.Body = txtMessage.Text
-                    mailMessage.Subject = txtSubject.Text
-                    If txtAttachment.Text <> "" Then
-                        ' A new attachment is built for each message because disposing a message
-                        ' also disposes its attachments.
-                        mailAttachment = New Attachment(txtAttachment.Text)
-                        mailMessage.Attachments.Add(mailAttachment)
-                    End If
-                    mailMessage.From = mailAddressFrom
-
-
-                    ' This flag is reset for each recipient, so the final "Email sent" only
-                    ' depends on the most recent send.
-                    bError = False
                     Try
+                        mailMessage = New System.Net.Mail.MailMessage(sSchoolemail, sTo)
+
+                        mailMessage.Body = txtMessage.Text
+                        mailMessage.Subject = txtSubject.Text
+                        If txtAttachment.Text <> "" Then
+                            ' A new attachment is built for each message because disposing a message
+                            ' also disposes its attachments.
+                            mailAttachment = New Attachment(txtAttachment.Text)
+                            mailMessage.Attachments.Add(mailAttachment)
+                        End If
+                        mailMessage.From = mailAddressFrom
+
+
+                        ' This flag is kept across recipients, so the final "Email sent" only
+                        ' appears when every send succeeded.
                         mailClient.Send(mailMessage)
                     Catch
                         MsgBox("For some reason the email failed to be sent")
                         bError = True
                     End Try
 
-                    mailMessage.Dispose()
+                    If mailMessage IsNot Nothing Then mailMessage.Dispose()
                 End If
                 iPosn = InStr(sEmailAddresses, sAddressSeparator)
 
             End While
         End If
+
+        mailClient.Dispose()
 
         If bError = False Then
             MsgBox("Email sent")
@@ -195,7 +196,7 @@ Public Class frmFISendemail
         sText = cmbMailto.Text
         sEmail = get_default("Mail_to_addresses")
         ' The address already typed is added if it is missing, so it stays in the rebuilt list.
-        If InStr("|" & sEmail, "|" & sText & "|") = 0 Then
+        If sText <> "" AndAlso InStr("|" & sEmail, "|" & sText & "|") = 0 Then
             sEmail = sEmail & sText & "|"
         End If
         With cmbMailto
