@@ -327,7 +327,7 @@ Public Class frmFISplash
             ' Otherwise try database account
             sLogon = txtLogon.Text
             iAttempts = iAttempts + 1
-            If iAttempts = 3 Then
+            If iAttempts > 3 Then
                 MsgBox("Please contact your supervisor to obtain a valid password")
                 End
             End If
@@ -391,19 +391,21 @@ Public Class frmFISplash
                         txtLogon.Focus()
                     End If
                 End If
-                fwd.Dispose()
             Catch
                 MsgBox("Failed to retrieve user details (Rows = " & iRows.ToString & ")")
+            Finally
+                fwd.Dispose()
             End Try
         End If
-        panelPause.Visible = True
-        panelPause.Refresh()
-        Application.DoEvents()
-
-        ' see if the database structure us up to date and update if necessary
-        test_structure(dbname)
 
         If iValid = 2 Then
+            panelPause.Visible = True
+            panelPause.Refresh()
+            Application.DoEvents()
+
+            ' see if the database structure us up to date and update if necessary
+            test_structure(dbname)
+
             ' retrieve the default background and foreground colours
             Try
                 retrieve_colours()
@@ -418,22 +420,8 @@ Public Class frmFISplash
     End Sub
 
     Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
-        sLogon = "Selbetor"
-        extract_sitename()
-        retrieve_colours()
-        sRights = StrDup(100, "1")
-        Mid$(sRights, 25, 1) = "2"
-        sUsername = "Selbetor Software"
-        sAppuser = "Selbetor Software"
-        panelPause.Visible = True
-        panelPause.Refresh()
-        Application.DoEvents()
-
-        ' see if the database structure us up to date and update if necessary
-        test_structure(dbname)
-
-        ' Proceed to main menu
-        frmFIMain.Show()
+        ' Proceed through the normal logon check
+        cmdEnter_Click(sender, e)
 
     End Sub
 
