@@ -15,11 +15,13 @@ Partial Public Class frmFIStudents
         Dim daStudent As New WDABase
         Dim sTemp, sTemp1 As String
         Dim oDB As WDABase
+        Dim oOldImage As Image
 
-        ' Stays set while controls are filled by code, and is cleared near the end of the
-        ' found-row branch.
+        ' Stays set while controls are filled by code, and is cleared when filling ends,
+        ' whether or not a row matched.
         Me.bLoading = True
 
+        Try
         daStudent.OpenConnection()
 
         ' Every field below is read by column position, not by name, so the column order of
@@ -218,7 +220,9 @@ Partial Public Class frmFIStudents
             If sTemp1 <> "" Then
                 If Dir(sTemp1) <> "" Then
                     Me.lblPhotograph.Text = sTemp1
+                    oOldImage = PictureBox3.Image
                     PictureBox3.Image = Image.FromFile(sTemp1)
+                    If oOldImage IsNot Nothing Then oOldImage.Dispose()
                 End If
             Else
                 ' Both PhotoDir and PhotoFormat must be set. The format is matched exactly against
@@ -305,7 +309,9 @@ Partial Public Class frmFIStudents
                             ' is expected without a trailing one.
                             Me.sPhotograph = sTemp1 & "\" & Me.sPhotograph
                             If Dir(Me.sPhotograph) <> "" Then
+                                oOldImage = Me.PictureBox3.Image
                                 Me.PictureBox3.Image = Image.FromFile(sPhotograph)
+                                If oOldImage IsNot Nothing Then oOldImage.Dispose()
                                 ' A photo found by format is recorded and written back to the
                                 ' [Photograph] column through save_student.
                                 sDetails(185) = sPhotograph
@@ -502,10 +508,6 @@ Partial Public Class frmFIStudents
             sDetails(202) = "" & rsStudent.Rows(0).Item(151)
 
 
-            ' The table was already filled, so its rows stay readable after the adapter is
-            ' disposed.
-            daStudent.Dispose()
-
             ' These run while bLoading is still True.
             display_options()
             display_events()
@@ -556,6 +558,12 @@ Partial Public Class frmFIStudents
 
         End If
 
+        Finally
+            ' The table was already filled, so its rows stay readable after the adapter is
+            ' disposed.
+            daStudent.Dispose()
+            Me.bLoading = False
+        End Try
 
     End Sub
 
