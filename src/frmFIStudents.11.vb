@@ -258,7 +258,9 @@ Partial Public Class frmFIStudents
         txtIdeas14.Text = ""
         txtQualities14.Text = ""
         lstValues14.Items.Clear()
+        Dim oOldImage As Image = PictureBox3.Image
         PictureBox3.Image = Nothing
+        If oOldImage IsNot Nothing Then oOldImage.Dispose()
         sPhotograph = ""
         chkRights.Checked = False
         txtDateleft.Text = ""
@@ -341,7 +343,7 @@ Partial Public Class frmFIStudents
         rec = lStudentrec
         ' The form is shown modally, so lRecid is read only after the search form closes.
         frmFISearch.ShowDialog()
-        lStudentrec = frmFISearch.lRecid
+        If frmFISearch.lRecid > 0 Then lStudentrec = frmFISearch.lRecid
         ' Only a positive id that differs from the one already shown reloads the screen. Picking
         ' the same student again does nothing.
         If lStudentrec > 0 And lStudentrec <> rec Then
@@ -509,7 +511,7 @@ Partial Public Class frmFIStudents
             txtAddress2.Focus()
             e.SuppressKeyPress = True
         ElseIf e.KeyCode = Keys.Up Then
-            txtDOB.Focus()
+            cmbEthnicity.Focus()
             e.SuppressKeyPress = True
         End If
     End Sub
