@@ -332,7 +332,7 @@ Partial Public Class frmFIStudents
                 ' Fields fill columns 1 upward in order, so "2020|11|Maths|4|4|0|0|0|0~" fills
                 ' columns 1 to 9. Column 0 is never filled here.
                 i = InStr(s, "|")
-                Do While i > 0
+                Do While i > 0 And j < .Cols - 1
                     j = j + 1
                     .Cell(.Rows - 1, j).Text = sLeft(s, i - 1)
                     s = sRight(s, Len(s) - i)
@@ -437,7 +437,7 @@ Partial Public Class frmFIStudents
                 ' also keeps the 50 spare blank rows out of the stored string.
                 If .Cell(i, 1).Text <> "" Then   '1 is the first mandatory field
                     For j = 1 To .Cols - 1
-                        sconcat = sconcat & .Cell(i, j).Text & "|"
+                        sconcat = sconcat & Replace(.Cell(i, j).Text, "|", "/") & "|"
                     Next j
                     ' Each row leaves a "|" after every column, and that final "|" is overwritten
                     ' with "~". So a row is saved as "2020|11|Maths|4|4|0|0|0|0~". Empty cells
