@@ -4,8 +4,8 @@ Partial Public Class frmFIStudents
     'Gateway Processing
 
     Private Sub star_import()
-        ' Course rows are held from index 1 upward; row 0 is never used. More than 20 courses over
-        ' all yearly files overruns the array and throws.
+        ' Course rows are held from index 1 upward; row 0 is never used. The array is enlarged
+        ' when a yearly file brings more courses than it holds.
         Dim hldr(20, 10) As String
         Dim rows, i, j, k As Integer
         Dim sstarfile As String
@@ -47,6 +47,7 @@ Partial Public Class frmFIStudents
                     ds = New DataTable
                     da.Fill(ds)
                     If ds.Rows.Count > 0 Then
+                        If rows + ds.Rows.Count > UBound(hldr, 1) Then hldr = grow_hldr(hldr, rows + ds.Rows.Count)
                         For j = 0 To ds.Rows.Count - 1
                             rows = rows + 1
                             hldr(rows, 1) = i.ToString
@@ -94,7 +95,7 @@ Partial Public Class frmFIStudents
                                 ' loeattd counts every unit listed for the course and qualcred
                                 ' sums all their credits, whether or not a result exists.
                                 loeattd = loeattd + 1
-                                qualcred = qualcred + Val(ds.Rows(ascol).Item(1))
+                                qualcred = qualcred + Val("" & ds.Rows(ascol).Item(1))
                                 Dim command As New OleDb.OleDbCommand("Select [Result] from [Results] where [Code] = ? and [Student ID] = ?", cn)
                                 command.CommandType = CommandType.Text
                                 command.Parameters.AddWithValue("?", ds.Rows(ascol).Item(0).ToString)
@@ -107,7 +108,7 @@ Partial Public Class frmFIStudents
                                 If data.Rows.Count > 0 AndAlso ("" & data.Rows(0).Item(0) = "A" _
                                     Or "" & data.Rows(0).Item(0) = "M") Then
                                     qualattd = qualattd + 1
-                                    loecred = loecred + Val(ds.Rows(ascol).Item(1))
+                                    loecred = loecred + Val("" & ds.Rows(ascol).Item(1))
                                 End If
                                 If iunitsource = 2 Then
                                     With grdUnits
@@ -168,7 +169,7 @@ Partial Public Class frmFIStudents
                                     adapter.Fill(data)
                                     ' Only a first result of "Y" counts as an attended assessment;
                                     ' a missing Results row or any other value does not.
-                                    If data.Rows.Count > 0 AndAlso data.Rows(0).Item(0) = "Y" Then
+                                    If data.Rows.Count > 0 AndAlso "" & data.Rows(0).Item(0) = "Y" Then
                                         assattd = assattd + 1
                                     End If
                                     data.Dispose()
@@ -176,7 +177,7 @@ Partial Public Class frmFIStudents
                                     command.Dispose()
                                 Next
                             End If
-                            ds.Dispose()
+                            dr.Dispose()
                             comm.Dispose()
                             hldr(j, 4) = loeattd.ToString
                             hldr(j, 5) = qualattd.ToString
@@ -217,6 +218,17 @@ Partial Public Class frmFIStudents
         Cursor.Current = Cursors.Arrow
     End Sub
 
+    Private Function grow_hldr(ByVal src(,) As String, ByVal newRows As Integer) As String(,)
+        Dim dst(newRows, UBound(src, 2)) As String
+        Dim r, c As Integer
+        For r = 0 To UBound(src, 1)
+            For c = 0 To UBound(src, 2)
+                dst(r, c) = src(r, c)
+            Next
+        Next
+        Return dst
+    End Function
+
     ''' <summary>
     ''' sDetails(54) holds placement records, then Chr(241), then course records. Each record ends
     ''' with "~" and its fields are split by "|", e.g. "a|b~c|d~" &amp; Chr(241) &amp; "x|y~".
@@ -245,7 +257,7 @@ Partial Public Class frmFIStudents
                 hldr1 = sLeft(hldr, j - 1) & "|"
                 hldr = sRight(hldr, Len(hldr) - j)
                 j = InStr(hldr1, "|")
-                While j > 0
+                While j > 0 And i < .Cols - 1
                     i = i + 1
                     ' Fields fill columns from 1 in order, so field order must match the columns
                     ' set in setup_grdGateway.
@@ -271,7 +283,7 @@ Partial Public Class frmFIStudents
                 hldr1 = sLeft(hldr, j - 1) & "|"
                 hldr = sRight(hldr, Len(hldr) - j)
                 j = InStr(hldr1, "|")
-                While j > 0
+                While j > 0 And i < .Cols - 1
                     i = i + 1
                     .Cell(.Rows - 1, i).Text = sLeft(hldr1, j - 1)
                     hldr1 = sRight(hldr1, Len(hldr1) - j)
@@ -439,7 +451,7 @@ Partial Public Class frmFIStudents
                 ' A row with an empty calendar year is skipped, with all its other cells.
                 If .Cell(i, 1).Text <> "" Then
                     For j = 1 To .Cols - 1
-                        hldr = hldr & .Cell(i, j).Text & "|"
+                        hldr = hldr & Replace(.Cell(i, j).Text, "|", "/") & "|"
                     Next
                     ' The trailing "|" of the row is overwritten with "~" to end the record.
                     Mid(hldr, Len(hldr), 1) = "~"
@@ -453,7 +465,7 @@ Partial Public Class frmFIStudents
             For i = 1 To .Rows - 1
                 If .Cell(i, 1).Text <> "" Then
                     For j = 1 To .Cols - 1
-                        hldr = hldr & .Cell(i, j).Text & "|"
+                        hldr = hldr & Replace(.Cell(i, j).Text, "|", "/") & "|"
                     Next
                     Mid(hldr, Len(hldr), 1) = "~"
                 End If
