@@ -139,6 +139,7 @@ Partial Public Class frmFIStudents
 							If myRow.Rows.Count > 0 Then
 								For i = 0 To myRow.Rows.Count - 1
 									iFW = iFW + 1
+									If iFW > UBound(sGWCourses, 1) Then sGWCourses = grow_rows(sGWCourses, iFW + 20)
 									sGWCourses(iFW, 0) = myRow.Rows(i).Item(0).ToString		' record number of this placement
 									sGWCourses(iFW, 1) = PUC.ToString               ' year of this placement
 									' Level is counted back from the current level, one per year.
@@ -176,7 +177,7 @@ Partial Public Class frmFIStudents
 									For iU = 0 To myRowU.Rows.Count - 1
 										iSU = iSU + 1
 
-										[iS] = [iS] + Val(myRowU.Rows(iU).Item(0))
+										[iS] = [iS] + Val("" & myRowU.Rows(iU).Item(0))
 
 										' Only results A, M and E count as passed. iS sums credits
 										' for every unit, and iPUC sums credits for passed units
@@ -185,7 +186,7 @@ Partial Public Class frmFIStudents
 											' passed
 											iC = iC + 1
 
-											iPUC = iPUC + Val(myRowU.Rows(iU).Item(0))
+											iPUC = iPUC + Val("" & myRowU.Rows(iU).Item(0))
 
 										End If
 
@@ -344,6 +345,7 @@ Partial Public Class frmFIStudents
 							If myRowGW.Rows.Count > 0 Then
 								For i = 0 To myRowGW.Rows.Count - 1
 									iFW = iFW + 1
+									If iFW > UBound(sGWCourses, 1) Then sGWCourses = grow_rows(sGWCourses, iFW + 20)
 									sGWCourses(iFW, 0) = myRowGW.Rows(i).Item(0).ToString			' Code
 									sGWCourses(iFW, 1) = PUC.ToString										' Year
 									sGWCourses(iFW, 2) = (Val(txtYear.Text) - Val(VB.Year(Today)) + PUC).ToString
@@ -392,7 +394,7 @@ Partial Public Class frmFIStudents
 										iSU = iSU + 1
 										' Every unit listed for the course counts toward the
 										' totals, even when the student has no row for it.
-										[iS] = [iS] + Val(myRowGW.Rows(iU).Item(1))
+										[iS] = [iS] + Val("" & myRowGW.Rows(iU).Item(1))
 										' now get student's unit
 										SQLGW = "Select [Credits], [Result], [Unit], [Level], [Title] from [Student course units] where [Unit] = ? and [Student ID] = " & sgatewayID
 										myCommandGW = New OleDbCommand(SQLGW, myConnection)
@@ -411,7 +413,7 @@ Partial Public Class frmFIStudents
 												' Passed credits come from the course's own Credits
 												' value, not the student's unit row. [iS] above uses
 												' the same source, so both totals stay comparable.
-												iPUC = iPUC + Val(myRowGW.Rows(iU).Item(1))
+												iPUC = iPUC + Val("" & myRowGW.Rows(iU).Item(1))
 
 											End If
 
@@ -559,6 +561,17 @@ Partial Public Class frmFIStudents
 			Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Arrow
 		End If
 	End Sub
+	Private Function grow_rows(ByVal src(,) As String, ByVal iRows As Integer) As String(,)
+		Dim dst(iRows, UBound(src, 2)) As String
+		Dim r As Integer
+		Dim c As Integer
+		For r = 0 To UBound(src, 1)
+			For c = 0 To UBound(src, 2)
+				dst(r, c) = src(r, c)
+			Next
+		Next
+		Return dst
+	End Function
 	Private Sub display_work_experiences()
 		Dim myRow As DataTable
 		Dim rs As WDABase
@@ -591,17 +604,17 @@ Partial Public Class frmFIStudents
 					x = 0
 					' Grid columns do not match field positions. Field 1 is not shown, and column
 					' 5 is left for the employer name filled below.
-					.Cell(.Rows - 1, 0).Text = myRow.Rows(i).Item(0)						' ID
-					.Cell(.Rows - 1, 1).Text = myRow.Rows(i).Item(2)						' Student ID
-					.Cell(.Rows - 1, 2).Text = myRow.Rows(i).Item(3)						' Record Date
-					.Cell(.Rows - 1, 3).Text = myRow.Rows(i).Item(4)						' code
-					.Cell(.Rows - 1, 4).Text = myRow.Rows(i).Item(5)						' employer id
-					.Cell(.Rows - 1, 6).Text = myRow.Rows(i).Item(6)						' start date
-					.Cell(.Rows - 1, 7).Text = myRow.Rows(i).Item(7)						' end date
-					.Cell(.Rows - 1, 8).Text = myRow.Rows(i).Item(8)						' type
-					.Cell(.Rows - 1, 9).Text = myRow.Rows(i).Item(9)						' placement nbr
-					.Cell(.Rows - 1, 10).Text = myRow.Rows(i).Item(10)					' survey completed
-					.Cell(.Rows - 1, 11).Text = myRow.Rows(i).Item(11)					' document
+					.Cell(.Rows - 1, 0).Text = "" & myRow.Rows(i).Item(0)						' ID
+					.Cell(.Rows - 1, 1).Text = "" & myRow.Rows(i).Item(2)						' Student ID
+					.Cell(.Rows - 1, 2).Text = "" & myRow.Rows(i).Item(3)						' Record Date
+					.Cell(.Rows - 1, 3).Text = "" & myRow.Rows(i).Item(4)						' code
+					.Cell(.Rows - 1, 4).Text = "" & myRow.Rows(i).Item(5)						' employer id
+					.Cell(.Rows - 1, 6).Text = "" & myRow.Rows(i).Item(6)						' start date
+					.Cell(.Rows - 1, 7).Text = "" & myRow.Rows(i).Item(7)						' end date
+					.Cell(.Rows - 1, 8).Text = "" & myRow.Rows(i).Item(8)						' type
+					.Cell(.Rows - 1, 9).Text = "" & myRow.Rows(i).Item(9)						' placement nbr
+					.Cell(.Rows - 1, 10).Text = "" & myRow.Rows(i).Item(10)					' survey completed
+					.Cell(.Rows - 1, 11).Text = "" & myRow.Rows(i).Item(11)					' document
 
                 Next
 
@@ -613,6 +626,7 @@ Partial Public Class frmFIStudents
 			' Employer names are looked up one row at a time, using the employer id placed in
 			' column 4.
 			For i = 1 To .Rows - 1
+				If .Cell(i, 4).Text = "" Then Continue For
 				rs = New WDABase
 				rs.OpenConnection()
 				rs.SQL = "Select [Employer] from [Employers] where [ID] = " & .Cell(i, 4).Text
@@ -624,7 +638,7 @@ Partial Public Class frmFIStudents
 				rs.FillDataTable(myRow)
 
 				If myRow.Rows.Count > 0 Then
-					.Cell(i, 5).Text = myRow.Rows(0).Item(0)						' employer
+					.Cell(i, 5).Text = "" & myRow.Rows(0).Item(0)						' employer
 				End If
 				myRow.Dispose()
 				rs.Dispose()
@@ -662,7 +676,7 @@ Partial Public Class frmFIStudents
 		sDetails(56) = Sensitive
 
 
-		If Sensitive <> sdatain Then
+		If rtbSensitive.Text <> sdatain Then
 			' Saving needs a family name. Without one, the box is cleared, but sSensitive and
 			' sDetails(56) keep the edited text.
 			If Trim(Me.txtFamilyname.Text) <> "" Then
