@@ -630,6 +630,7 @@ Partial Public Class frmFIStudents
         ' never empty, so the If below always passes.
         sLinkstring = get_default("Subject codes") & "~"
         iLinks = 0
+        lCodelen = 0
         If sLinkstring <> "" Then
             iTilda = InStr(sLinkstring, "~")
             Do While iTilda > 0
