@@ -624,6 +624,7 @@ Partial Public Class frmFIStudents
             ' column names.
             sDetails(177) = sNewdetails
             da = New WDABase
+            If lStudentrec = 0 Then lStudentrec = -999
             da.save_student(lStudentrec, "[Family name],[CGComments]")
             da.Dispose()
         End If
