@@ -64,9 +64,9 @@ Partial Public Class frmFIStudents
                         .Cell(.Rows - 1, 8).Text = "E" Then
                         bDoneInt = True
                     End If
-                    ' When the Domain column is empty, the value in column 8 is taken as the
-                    ' domain and moved across, leaving Int/Ext blank.
-                    If Not .Cell(.Rows - 1, 8).Text = "" And _
+                    ' When the Domain column is empty and column 8 holds no Int/Ext marker, the
+                    ' value in column 8 is taken as the domain and moved across, leaving Int/Ext blank.
+                    If Not bDoneInt And Not .Cell(.Rows - 1, 8).Text = "" And _
                         .Cell(.Rows - 1, 9).Text = "" Then
                         .Cell(.Rows - 1, 9).Text = .Cell(.Rows - 1, 8).Text
                         .Cell(.Rows - 1, 8).Text = ""
@@ -107,7 +107,7 @@ Partial Public Class frmFIStudents
                 ' different years is kept.
                 iCode = Trim(grdUnits.Cell(i, 2).Text & grdUnits.Cell(i, 3).Text)
                 For j = i + 1 To grdUnits.Rows - 1
-                    If grdUnits.Cell(j, 2).Text & grdUnits.Cell(j, 3).Text = iCode Or _
+                    If Trim(grdUnits.Cell(j, 2).Text & grdUnits.Cell(j, 3).Text) = iCode Or _
                                 grdUnits.Cell(j, 6).Text = "X" Then
 
                         sX = "" & grdUnits.Cell(i, 6).Text
