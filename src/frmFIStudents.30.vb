@@ -388,6 +388,8 @@ Partial Public Class frmFIStudents
         If Not txtExpComment.Text = sdatain Then
             If Not Trim(txtExperience.Text) = "" Then
                 txtStartdate.Text = check_date(txtStartdate.Text)
+                grdWork.Cell(iExprow, 6).Text = txtStartdate.Text
+                update_experience("[Startdate]", 6)
                 grdWork.Cell(iExprow, 11).Text = txtExpComment.Text
                 update_experience("[Comment]", 11)
             Else
