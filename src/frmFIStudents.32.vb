@@ -25,9 +25,9 @@ Partial Public Class frmFIStudents
                     End If
                 Next i
             End If
-            If iachrow > 0 Then
-                ' SelectedItem, not Text, is written. With nothing selected CStr gives "", so
-                ' typed text that matches no item leaves the cell empty.
+            If iachrow > 0 AndAlso cmbAch9.SelectedIndex >= 0 Then
+                ' SelectedItem, not Text, is written. With nothing selected no row is written, so
+                ' typed text that matches no item changes nothing.
                 grdAchievements9.Cell(iachrow, 2).Text = CStr(cmbAch9.SelectedItem)
                 ' Column 0 is tested here, but the date goes in column 1, which is the column the
                 ' save loop reads.
@@ -77,7 +77,7 @@ Partial Public Class frmFIStudents
                     End If
                 Next i
             End If
-            If iachrow > 0 Then
+            If iachrow > 0 AndAlso cmbAch10.SelectedIndex >= 0 Then
                 grdAchievements10.Cell(iachrow, 2).Text = CStr(cmbAch10.SelectedItem)
                 If grdAchievements10.Cell(iachrow, 0).Text = "" Then grdAchievements10.Cell(iachrow, 1).Text = Format(Today, "dd/MM/yyyy")
 
@@ -116,7 +116,7 @@ Partial Public Class frmFIStudents
                     End If
                 Next i
             End If
-            If iachrow > 0 Then
+            If iachrow > 0 AndAlso cmbAch11.SelectedIndex >= 0 Then
                 grdAchievements11.Cell(iachrow, 2).Text = CStr(cmbAch11.SelectedItem)
                 If grdAchievements11.Cell(iachrow, 0).Text = "" Then grdAchievements11.Cell(iachrow, 1).Text = Format(Today, "dd/MM/yyyy")
 
@@ -156,7 +156,7 @@ Partial Public Class frmFIStudents
                     End If
                 Next i
             End If
-            If iachrow > 0 Then
+            If iachrow > 0 AndAlso cmbAch12.SelectedIndex >= 0 Then
                 grdAchievements12.Cell(iachrow, 2).Text = CStr(cmbAch12.SelectedItem)
                 If grdAchievements12.Cell(iachrow, 0).Text = "" Then grdAchievements12.Cell(iachrow, 1).Text = Format(Today, "dd/MM/yyyy")
 
@@ -201,7 +201,7 @@ Partial Public Class frmFIStudents
                     End If
                 Next i
             End If
-            If iachrow > 0 Then
+            If iachrow > 0 AndAlso cmbAch13.SelectedIndex >= 0 Then
                 grdAchievements13.Cell(iachrow, 2).Text = CStr(cmbAch13.SelectedItem)
                 If grdAchievements13.Cell(iachrow, 0).Text = "" Then grdAchievements13.Cell(iachrow, 1).Text = Format(Today, "dd/MM/yyyy")
 
@@ -241,7 +241,7 @@ Partial Public Class frmFIStudents
                     End If
                 Next i
             End If
-            If iachrow > 0 Then
+            If iachrow > 0 AndAlso cmbAch14.SelectedIndex >= 0 Then
                 grdAchievements14.Cell(iachrow, 2).Text = CStr(cmbAch14.SelectedItem)
                 If grdAchievements14.Cell(iachrow, 0).Text = "" Then grdAchievements14.Cell(iachrow, 1).Text = Format(Today, "dd/MM/yyyy")
 
@@ -344,7 +344,9 @@ Partial Public Class frmFIStudents
             ' Dir$ returns "" for a missing file, so a path that no longer exists changes nothing.
             If Dir$(ofd1.FileName) <> "" Then
                 ' Image.FromFile keeps the file locked while the image is in use.
+                Dim oldImage As System.Drawing.Image = PictureBox3.Image
                 PictureBox3.Image = System.Drawing.Image.FromFile(ofd1.FileName)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 sPhotograph = ofd1.FileName
                 ' sDetails(185) holds the path and is set before save_student is called with the
                 ' [Photograph] field.
