@@ -27,7 +27,7 @@ Partial Public Class frmFIStudents
     ' the array is used to hold values to locate a student.  If a value is present then there is a select done and the value is determined from the result set.  The select value could vary.
 
     Private Sub frmFIStudents_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode.ToString = "18" Then
+        If e.KeyCode = System.Windows.Forms.Keys.Menu Then
             ' e.Handled is left unset, so the key still reaches any other handler after the beep.
             Beep()
         End If
