@@ -230,8 +230,13 @@ Partial Public Class frmFIStudents
                             ' Rows in the bNSW layout are matched on the numeric value of NSID,
                             ' taken from field 3 into Hold4, not on SMS Number. Val is applied on
                             ' both sides, so leading zeros do not matter: "00123" and "123" match.
-                            wda.SQL = "Select [SMS Number],[Logon],[Password] from [Students] where val([NSID]) = '" & Hold4 & "'"
+                            If bNSW Then
+                                wda.SQL = "Select [SMS Number],[Logon],[Password] from [Students] where val([NSID]) = '" & Hold4 & "'"
+                            Else
+                                wda.SQL = "Select [SMS Number],[Logon],[Password] from [Students] where [SMS Number] = ?"
+                            End If
                             wda.InitialiseCommand()
+                            If Not bNSW Then wda.Command.Parameters.AddWithValue("SMS Number", sSMS)
                             wda.InitialiseDataAdapter()
                             Dim dtExist As New DataTable
                             wda.FillDataTable(dtExist)
@@ -443,7 +448,7 @@ Partial Public Class frmFIStudents
                     wda = New WDABase
                     wda.OpenConnection()
                     ' This branch matches existing students on SMS Number, unlike the NSID match
-                    ' used for CSV rows.
+                    ' used for bNSW CSV rows.
                     wda.SQL = "Select [SMS Number],[Logon],[Password] from [Students] where [SMS Number] = '" & Replace(sSMS, "'", "''") & "'"
                     wda.InitialiseCommand()
                     wda.InitialiseDataAdapter()
