@@ -749,11 +749,10 @@ Partial Public Class frmFIUtils
             ' Re-sorts the grid by the displayed "Family name, First names" text.
             grdEmails.Column(2).Sort(FlexCell.SortEnum.Ascending)
 
-            ALRITRADataAdapter.Dispose()
-            ALRITRACommand.Dispose()
-
         End If
 
+        ALRITRADataAdapter.Dispose()
+        ALRITRACommand.Dispose()
         ALRITRAConnection.Close()
         ALRITRAConnection.Dispose()
 
