@@ -82,9 +82,9 @@ Partial Public Class frmFIPrints
 					' parent/other contacts.
 					If l_CompareDate >= l_StartDate And l_CompareDate <= l_EndDate And ApptRow(4) <> -999 Then
 						'filter out any duplicate (same student/same date)
-						If ApptRow(3) & ApptRow(4) <> s_CompareStudent Then
+						If s_DateCriteria & "|" & ApptRow(3) & ApptRow(4) <> s_CompareStudent Then
 							'Find out whether parent/other has been picked up.
-							s_CompareStudent = ApptRow(3) & ApptRow(4)
+							s_CompareStudent = s_DateCriteria & "|" & ApptRow(3) & ApptRow(4)
 							' Parent and other contacts go into one cell, Totals row 10, column
 							' 19. This column is printed under the second "Other" heading.
 							If Val("" & ApptRow(4)) < 0 Then '-ve number i.e. ID of parent, other, notifiable event
@@ -136,6 +136,7 @@ Partial Public Class frmFIPrints
 									' Only students found in [Students] are counted here. A range
 									' holding only parent or other contacts still reports that no
 									' appointments were found.
+									If si_grdCol >= 2 And si_grdCol <= 9 Then
 									db_Count += 1
 									grdAnalysis.Cell(si_grdCol, si_grdRow + l_Pos).Text = (Val(grdAnalysis.Cell(si_grdCol, si_grdRow + l_Pos).Text) + 1).ToString
 									grdAnalysis.Cell(si_grdCol, si_grdRow + 2).Text = (Val(grdAnalysis.Cell(si_grdCol, si_grdRow + 2).Text) + 1).ToString
@@ -150,6 +151,7 @@ Partial Public Class frmFIPrints
 									grdAnalysis.Cell(10, si_grdRow + 2).Text = (Val(grdAnalysis.Cell(10, si_grdRow + 2).Text) + 1).ToString
 									grdAnalysis.Cell(10, 16 + l_Pos).Text = (Val(grdAnalysis.Cell(10, 16 + l_Pos).Text) + 1).ToString
 									grdAnalysis.Cell(10, 18).Text = (Val(grdAnalysis.Cell(10, 18).Text) + 1).ToString
+									End If
 								End If
 								Student.Dispose()
 							End If
