@@ -15,6 +15,7 @@ Partial Module modFI
     Private Sub create_documents()
         Dim dba As WDABase
         Dim bCreate As Boolean = False
+        Dim bExists As Boolean = False
         Dim sSQL As String
         Dim dt As System.Data.DataTable
 
@@ -26,6 +27,7 @@ Partial Module modFI
             dba.InitialiseDataAdapter()
             dt = New DataTable
             dba.FillDataTable(dt)
+            bExists = True
             ' An empty table is also treated as needing the default templates.
             If dt.Rows.Count = 0 Then
                 bCreate = True
@@ -37,13 +39,15 @@ Partial Module modFI
             bCreate = True
         End Try
         If bCreate Then
-            Dim Acmd As OleDbCommand
+            Dim Acmd As OleDbCommand = Nothing
             Dim Acn As OleDbConnection
             'don't create if it already exists
 
             sSQL = "CREATE TABLE Documents"
             Acn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbname & ";Jet OLEDB:database Password=YOUR_DB_PASSWORD;")
+            Try
             Acn.Open()
+            If Not bExists Then
             Acmd = New OleDbCommand(sSQL, Acn)
             Acmd.ExecuteNonQuery()
             Acmd.Dispose()
@@ -79,6 +83,7 @@ Partial Module modFI
             Acmd = New OleDbCommand(sSQL, Acn)
             Acmd.ExecuteNonQuery()
             Acmd.Dispose()
+            End If
             Dim sContents As String
             ' Rows are inserted without Contents, and the template is then set by a separate
             ' update.
@@ -212,8 +217,11 @@ Partial Module modFI
             Acmd = New OleDbCommand(sSQL, Acn)
             Acmd.ExecuteNonQuery()
             Acmd.Dispose()
+            Finally
+            If Acmd IsNot Nothing Then Acmd.Dispose()
             Acn.Close()
             Acn.Dispose()
+            End Try
         End If
     End Sub
     Public Sub add_group()
@@ -339,6 +347,7 @@ e1:
                     sp2 = InStr(sp2, escape, "\")
                     If sp2 > 0 Then
                         uLoop = InStr(sp2, escape, " ")
+                        If uLoop = 0 Then uLoop = Len(escape)
                         escape = Left(escape, sp2 - 1) & Right(escape, Len(escape) - uLoop)
                     End If
                 Loop
@@ -406,7 +415,7 @@ e1:
                 End If
             End If
             ' The "\}" is two characters long, so the next copy starts after both of them.
-            start = sp1 + 2
+            If sp1 > 0 Then start = sp1 + 2
             esize = Len(raw)
             sp = InStr(sp + 1, raw, "\{")
         Loop
