@@ -26,10 +26,10 @@ Partial Module modFI
         Dim bFound As Boolean
         bFound = False
 
+        Dim aConn As System.Data.OleDb.OleDbConnection = Nothing
         Try
 
 
-            Dim aConn As System.Data.OleDb.OleDbConnection
             ' sDbasepath must be set before this call. A backslash is always inserted between it
             ' and sDbase.
             aConn = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sDbasepath & "\" & sDbase & ";Jet OLEDB:database Password=YOUR_DB_PASSWORD;")
@@ -221,6 +221,10 @@ Partial Module modFI
             ' ordinal beyond the table width. sDetails keeps whatever entries were assigned before
             ' the failure, and the rest stay empty.
             bSuccess = False
+        Finally
+            If aConn IsNot Nothing Then
+                aConn.Dispose()
+            End If
         End Try
 
     End Sub
