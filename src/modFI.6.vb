@@ -367,7 +367,10 @@ Partial Module modFI
             If i > 0 Then
                 j = InStr(i + 1, sTest, """")
                 k = InStr(i + 1, sTest, ",")
-                If k > 0 And k < j Then Mid(sTest, k, 1) = " "
+                While k > 0 And k < j
+                    Mid(sTest, k, 1) = " "
+                    k = InStr(k + 1, sTest, ",")
+                End While
                 sTest = (sLeft(sTest, i - 1)) & sRight(sTest, Len(sTest) - i)
                 i = InStr(sTest, """")
                 sTest = (sLeft(sTest, i - 1)) & sRight(sTest, Len(sTest) - i)
@@ -379,6 +382,7 @@ Partial Module modFI
 
     Private Sub create_employers()
         Dim bGo As Boolean
+        Dim bExists As Boolean
         Dim oDB As New WDABase
         bGo = False
         Try
@@ -388,6 +392,7 @@ Partial Module modFI
             oDB.InitialiseDataAdapter()
             Dim Dt As New DataTable
             oDB.FillDataTable(Dt)
+            bExists = True
             If Dt.Rows.Count = 0 Then
                 bGo = True
             End If
@@ -401,8 +406,10 @@ Partial Module modFI
             Dim cnn As OleDbConnection
             Dim SQL As String
             SQL = "CREATE TABLE Employers"
+            If Not bExists Then
             cnn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbname & ";Jet OLEDB:database Password=DB_PASSWORD_PLACEHOLDER;")
             cnn.Open()
+            Try
 
             cmd = New OleDbCommand(SQL, cnn)
             cmd.ExecuteNonQuery()
@@ -488,8 +495,11 @@ Partial Module modFI
             cmd.ExecuteNonQuery()
             cmd.Dispose()
 
+            Finally
             cnn.Close()
             cnn.Dispose()
+            End Try
+            End If
 
             sGatewayPath = get_default("GatewayPath")
             If sGatewayPath = "" Or sGatewayPath = "Not using Gateway" Then Exit Sub
