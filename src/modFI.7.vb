@@ -305,6 +305,8 @@ Partial Module modFI
                     Next
                     dtstud.Dispose()
                     wda.Dispose()
+                Else
+                    wda.Dispose()
                 End If
             Catch
             End Try
@@ -314,8 +316,8 @@ Partial Module modFI
 
     End Sub
     ''' <summary>
-    ''' Builds [Standards] only when it has no rows or cannot be read. These statements have no
-    ''' Catch, so an error such as an existing empty table reaches the caller.
+    ''' Builds [Standards] only when it cannot be read. These statements have no Catch, so an
+    ''' error reaches the caller.
     ''' </summary>
     Private Sub create_standards()
         Dim cmd As OleDbCommand
@@ -333,7 +335,6 @@ Partial Module modFI
             wda.InitialiseDataAdapter()
             dterror = New DataTable
             wda.FillDataTable(dterror)
-            If dterror.Rows.Count = 0 Then dfound = True
             wda.Dispose()
         Catch
             wda.Dispose()
@@ -342,6 +343,7 @@ Partial Module modFI
         If dfound = True Then
             sql = "CREATE TABLE Standards"
             dbcon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbname & ";Jet OLEDB:database Password=YOUR_DB_PASSWORD;")
+            Try
             dbcon.Open()
             cmd = New OleDbCommand(sql, dbcon)
             cmd.ExecuteNonQuery()
@@ -379,8 +381,10 @@ Partial Module modFI
             cmd = New OleDbCommand(sql, dbcon)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
+            Finally
             dbcon.Close()
             dbcon.Dispose()
+            End Try
         End If
     End Sub
 
@@ -582,9 +586,11 @@ Partial Module modFI
         dbcon = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbname & _
         ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;")
         dbcon.Open()
+        Try
 
         cid = FreeFile()
         FileOpen(cid, sDbasepath & "\standards.txt", OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+        Try
 
         sTemp = LineInput(cid)
         sDate = sRight(sTemp, 8)
@@ -613,6 +619,7 @@ Partial Module modFI
                 ' are not inserted.
                 sDomain = sChop(sTemp)
             Next i
+            sDomain = choppit(sDomain, 60)
 
             If sDomain <> "" Then
                 countr += 1
@@ -633,11 +640,15 @@ Partial Module modFI
 jump_this:
         Loop
 
+        Finally
         FileClose(cid)
+        End Try
         Call save_default("Units date", sDate)
 
+        Finally
         dbcon.Close()
         dbcon.Dispose()
+        End Try
         frmFISplash.LblPause.Text = "Importing process complete"
         frmFISplash.LblPause.Refresh()
     End Sub
