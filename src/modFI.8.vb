@@ -113,9 +113,9 @@ L0:
             oUDL.InitialiseDataAdapter()
             Dim oDT As New DataTable
             oUDL.FillDataTable(oDT)
-            ' A query that returns no rows and a query that fails, as on a missing table, both
-            ' mark Messages for creation.
-            If oDT.Rows.Count = 0 Then
+            ' A query that fails, as on a missing table, or that returns no columns marks
+            ' Messages for creation.
+            If oDT.Columns.Count = 0 Then
                 DBA = True
             End If
 
@@ -285,9 +285,9 @@ L0:
             oUDL.InitialiseDataAdapter()
             Dim oDT As New DataTable
             oUDL.FillDataTable(oDT)
-            ' A query that returns no rows and a query that fails, as on a missing table, both
-            ' mark UDLists for creation.
-            If oDT.Rows.Count = 0 Then
+            ' A query that fails, as on a missing table, or that returns no columns marks
+            ' UDLists for creation.
+            If oDT.Columns.Count = 0 Then
                 DBA = True
             End If
 
@@ -507,6 +507,8 @@ L0:
             conn.Close()
 
         Catch
+        Finally
+            If conn IsNot Nothing Then conn.Dispose()
         End Try
     End Sub
 
