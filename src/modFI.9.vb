@@ -148,7 +148,7 @@ Partial Module modFI
                                         strValues = strValues & "'Category?',"
                                     End If
                                 ElseIf j = 5 Then
-                                    If "" & dt.Rows(i)(1) <> "" Then
+                                    If "" & dt.Rows(i)(j - 1) <> "" Then
                                         strValues = strValues & dt.Rows(i)(j - 1) & ","
                                     Else
                                         strValues = strValues & "0,"
@@ -208,7 +208,7 @@ Partial Module modFI
                                         strValues = strValues & "0,"
                                     End If
                                 ElseIf j = 2 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                         ' Rows in this layout that have no Year value get '10',
@@ -216,55 +216,55 @@ Partial Module modFI
                                         strValues = strValues & "'10',"
                                     End If
                                 ElseIf j = 3 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                     strValues = strValues & "'Title?',"
                                     End If
                                 ElseIf j = 4 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                         strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                         strValues = strValues & "'Category?',"
                                     End If
                                 ElseIf j = 5 Then
-                                    If "" & dt.Rows(i)(1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                         strValues = strValues & dt.Rows(i)(j) & ","
                                     Else
                                         strValues = strValues & "0,"
                                     End If
                                 ElseIf j = 6 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                     strValues = strValues & "'01/01/2011',"
                                     End If
                                 ElseIf j = 7 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                     strValues = strValues & "'01/01/2011',"
                                     End If
                                 ElseIf j = 8 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                     strValues = strValues & "'1',"
                                     End If
                                 ElseIf j = 9 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                     strValues = strValues & "'1',"
                                     End If
                                 ElseIf j = 10 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                     strValues = strValues & "'Times note',"
                                     End If
                                 ElseIf j = 11 Then
-                                    If "" & dt.Rows(i)(j - 1) <> "" Then
+                                    If "" & dt.Rows(i)(j) <> "" Then
                                     strValues = strValues & "'" & Replace("" & dt.Rows(i)(j), "'", "''") & "',"
                                     Else
                                     strValues = strValues & "'Comment',"
@@ -279,6 +279,7 @@ Partial Module modFI
                         ' A new WDABase is opened and disposed for each row, so each INSERT runs
                         ' on its own.
                         Dim datX As New WDABase
+                        Try
                         datX.OpenConnection()
                         ' Values are pasted into the SQL text rather than passed as parameters.
                         ' Quoting and defaults therefore depend entirely on the loop above.
@@ -287,12 +288,14 @@ Partial Module modFI
                         ' icnt is reused to hold the number of rows affected, and that number is
                         ' not checked.
                         icnt = datX.Command.ExecuteNonQuery
-                        datX.Command.Dispose()
-                        datX.Dispose()
+                        Finally
+                            If datX.Command IsNot Nothing Then datX.Command.Dispose()
+                            datX.Dispose()
+                        End Try
                     Next
-                    dt.Dispose()
-                    datW.Dispose()
                 End If
+                dt.Dispose()
+                datW.Dispose()
             Catch
             End Try
         End If
