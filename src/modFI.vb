@@ -39,6 +39,7 @@ Partial Module modFI
     Public Sub test_structure(ByVal dname As String)
         Dim sdbname As String = dbname
         dbname = dname
+        Try
         test_for_structests_table()
         If check_done("add_chars_to_emails") = False Then
             add_chars_to_emails()
@@ -149,7 +150,9 @@ Partial Module modFI
             add_check("add_sRight")
         End If
         remove_blank_students()
-        dbname = sdbname
+        Finally
+            dbname = sdbname
+        End Try
     End Sub
     Public Sub test_for_structests_table()
         Dim maxwda As New WDABase
@@ -190,6 +193,7 @@ Partial Module modFI
         ' email needs to be a longer field
         Dim oconn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbname & ";Jet OLEDB:database Password=YOUR_DB_PASSWORD;")
         oconn.Open()
+        Try
         Dim ocmd As OleDbCommand
         Dim TSQL As String = "ALTER TABLE Students ALTER COLUMN CG1Email nvarchar(50)"
         ocmd = New OleDbCommand(TSQL, oconn)
@@ -247,8 +251,10 @@ Partial Module modFI
         ocmd = New OleDbCommand(TSQL, oconn)
         ocmd.ExecuteNonQuery()
         ocmd.Dispose()
-        oconn.Close()
-        oconn.Dispose()
+        Finally
+            oconn.Close()
+            oconn.Dispose()
+        End Try
     End Sub
     Public Sub add_year14_fields()
         ' To add year 14 fields
@@ -265,6 +271,7 @@ Partial Module modFI
             Exit Sub
         Catch
         End Try
+        Try
         Dim sTSQL As String = "ALTER TABLE Students ALTER COLUMN CG1Email nvarchar(50)"
         Dim m_oCmd As OleDbCommand = New OleDbCommand(sTSQL, oconn)
         m_oCmd.ExecuteNonQuery()
@@ -313,8 +320,10 @@ Partial Module modFI
         m_oCmd = New OleDbCommand(sTSQL, oconn)
         m_oCmd.ExecuteNonQuery()
         m_oCmd.Dispose()
-        oconn.Close()
-        oconn.Dispose()
+        Finally
+            oconn.Close()
+            oconn.Dispose()
+        End Try
     End Sub
     Public Sub update_AUT()
         ' Fix AUT link entries
@@ -415,24 +424,30 @@ Partial Module modFI
     Public Sub resize_dest()
         Dim oconn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbname & ";Jet OLEDB:database Password=YOUR_DB_PASSWORD;")
         oconn.Open()
+        Try
         Dim ocmd As OleDbCommand
         Dim TSQL As String = "ALTER TABLE Students ALTER COLUMN Destination nvarchar(100)"
         ocmd = New OleDbCommand(TSQL, oconn)
         ocmd.ExecuteNonQuery()
         ocmd.Dispose()
-        oconn.Close()
-        oconn.Dispose()
+        Finally
+            oconn.Close()
+            oconn.Dispose()
+        End Try
     End Sub
     Public Sub resize_logon()
         Dim oconn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbname & ";Jet OLEDB:database Password=YOUR_DB_PASSWORD;")
         oconn.Open()
+        Try
         Dim ocmd As OleDbCommand
         Dim TSQL As String = "ALTER TABLE Students ALTER COLUMN Logon nvarchar(30)"
         ocmd = New OleDbCommand(TSQL, oconn)
         ocmd.ExecuteNonQuery()
         ocmd.Dispose()
-        oconn.Close()
-        oconn.Dispose()
+        Finally
+            oconn.Close()
+            oconn.Dispose()
+        End Try
     End Sub
     Public Function check_done(ByVal sTest As String) As Boolean
         ' Need to see if a test is done since not all checks execute due to whole system being checked as a group
@@ -459,7 +474,10 @@ Partial Module modFI
         maxwda.OpenConnection()
         maxwda.SQL = "Select * from [Structests] where [Title] = '" & twinapostrophes(sTest) & "'"
         maxwda.InitialiseCommand()
-        iTest = maxwda.Command.ExecuteNonQuery()
+        maxwda.InitialiseDataAdapter()
+        Dim dt As New DataTable
+        maxwda.FillDataTable(dt)
+        iTest = dt.Rows.Count
         maxwda.Dispose()
         If iTest = 0 Then
             Try
@@ -550,10 +568,10 @@ Partial Module modFI
         maxwda.Dispose()
         If iTest = 0 Then
             Try
-                ' Delete if not there already
+                ' Add if not there already
                 Dim maxwda2 As New WDABase
                 maxwda2.OpenConnection()
-                maxwda2.SQL = "Delete * from [" & sTablename & "] where [" & sFieldname & "] = '" & twinapostrophes(sFieldentry) & "'"
+                maxwda2.SQL = "Insert Into [" & sTablename & "] ([" & sTestfield & "], [" & sFieldname & "]) Values ('" & twinapostrophes(sTestvalue) & "' , '" & twinapostrophes(sFieldentry) & "')"
                 maxwda2.InitialiseCommand()
                 iTest = maxwda2.Command.ExecuteNonQuery()
                 maxwda2.Dispose()
