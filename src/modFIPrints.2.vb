@@ -44,6 +44,7 @@ Partial Module modFIPrints
                     da.Fill(dt1)
                     g = 0
                     If dt1.Rows.Count > 0 Then
+                        If n + dt1.Rows.Count > sStarCourses.GetUpperBound(0) Then sStarCourses = GrowStarCourses(sStarCourses, n + dt1.Rows.Count)
                         For c = 0 To dt1.Rows.Count - 1
                             n = n + 1
                             g = g + 1
@@ -112,10 +113,10 @@ Partial Module modFIPrints
                                     If dt3.Rows.Count > 0 Then
                                         If "" & dt3.Rows(0).Item(0) <> "X" Then
                                             Z = Z + 1
-                                            x = x + Val(dt2.Rows(e).Item(1))
+                                            x = x + Val("" & dt2.Rows(e).Item(1))
                                             If "" & dt3.Rows(0).Item(0) = "A" Or "" & dt3.Rows(0).Item(0) = "M" Then
                                                 k = k + 1
-                                                tCourseLevel = tCourseLevel + Val(dt2.Rows(e).Item(1))
+                                                tCourseLevel = tCourseLevel + Val("" & dt2.Rows(e).Item(1))
                                             End If
                                         End If
                                     End If
@@ -282,5 +283,15 @@ Partial Module modFIPrints
         End If
     End Sub
 
+    Private Function GrowStarCourses(ByVal a(,) As String, ByVal rows As Integer) As String(,)
+        Dim b(rows, a.GetUpperBound(1)) As String
+        Dim i, m As Integer
+        For i = 0 To a.GetUpperBound(0)
+            For m = 0 To a.GetUpperBound(1)
+                b(i, m) = a(i, m)
+            Next m
+        Next i
+        Return b
+    End Function
 
 End Module
