@@ -54,6 +54,7 @@ Partial Module modFIPrints
                 If dTable.Rows.Count > 0 Then
                     For i = 0 To dTable.Rows.Count - 1
                         ind1 = ind1 + 1
+                        If ind1 > UBound(vStars, 1) Then vStars = GrowRows(vStars, ind1 * 2)
                         n_cou = n_cou + 1
                         vStars(ind1, 0) = yy.ToString
                         vStars(ind1, 1) = dTable.Rows(i).Item(0).ToString
@@ -79,6 +80,7 @@ Partial Module modFIPrints
                         If dtbl.Rows.Count > 0 Then
                             For ii = 0 To dtbl.Rows.Count - 1
                                 k = k + 1
+                                If k > UBound(vKim, 1) Then vKim = GrowRows(vKim, k * 2)
                                 vKim(k, 0) = "" & yy.ToString
                                 ' The query returns Code, Credits, Level, Domain, Title, but the
                                 ' rows are stored in print order: year, code, level, credits,
@@ -211,13 +213,26 @@ Partial Module modFIPrints
             ' Rounds gained credits as a percentage of attempted credits to the nearest whole
             ' percent, with halves going up. For example, 14 of 19 gives 73.68, which prints as
             ' 74; 18 of 24 gives exactly 75.
-            sucpct = Int(Val("" & totals(7).ToString) * 100 / Val("" & totals(3).ToString) + 0.50001)
-            t.Body.Cell(1, 4).RenderText.Text = "Student success rate : " & Format(sucpct, "###") & "%"
+            If totals(3) > 0 Then
+                sucpct = Int(Val("" & totals(7).ToString) * 100 / Val("" & totals(3).ToString) + 0.50001)
+                t.Body.Cell(1, 4).RenderText.Text = "Student success rate : " & Format(sucpct, "###") & "%"
+            End If
             cpd.RenderBlock(t)
             t.Dispose()
             cpd.RenderBlockText(vbCr)
         End If
     End Sub
+
+    Private Function GrowRows(ByVal src(,) As String, ByVal rows As Integer) As String(,)
+        Dim dst(rows, UBound(src, 2)) As String
+        Dim r, c As Integer
+        For r = 0 To UBound(src, 1)
+            For c = 0 To UBound(src, 2)
+                dst(r, c) = src(r, c)
+            Next
+        Next
+        Return dst
+    End Function
 
 #End Region
 
