@@ -72,6 +72,7 @@ Partial Module modFIPrints
 					If curstuplacement.Rows.Count > 0 Then
 						For rowctr = 0 To curstuplacement.Rows.Count - 1
 							reportrows = reportrows + 1
+							GrowGatewayRows(r, reportrows)
 							s = s + 1
 							r(reportrows, 0) = yearctr.ToString
 							r(reportrows, 12) = curstuplacement.Rows(rowctr).Item(0).ToString
@@ -86,6 +87,7 @@ Partial Module modFIPrints
 					cmd4.Dispose()
 					If s > 0 Then
 						For rowctr = gatewayplusrec + 1 To reportrows
+							If r(rowctr, 3) = "" Then Continue For
 							sSQL = "Select [Employer] from [Employers] where [ID] = " & r(rowctr, 3)
 							cmd4 = New OleDbCommand(sSQL, cn4)
 							cmd4.CommandType = CommandType.Text
@@ -119,10 +121,10 @@ Partial Module modFIPrints
 									' achieved, 20 credits taken and 15 credits achieved.
 									If "" & courseprogress.Rows(subrowctr).Item(1) <> "X" Then
 										seditgeneral = seditgeneral + 1
-										unitsch = unitsch + Val(courseprogress.Rows(subrowctr).Item(2))
+										unitsch = unitsch + Val("" & courseprogress.Rows(subrowctr).Item(2))
 										If ("" & courseprogress.Rows(subrowctr).Item(1) = "A") Or ("" & courseprogress.Rows(subrowctr).Item(1) = "M") Then
 											m = m + 1
-											unitsac = unitsac + Val(courseprogress.Rows(subrowctr).Item(2))
+											unitsac = unitsac + Val("" & courseprogress.Rows(subrowctr).Item(2))
 										End If
 									End If
 								Next subrowctr
@@ -268,6 +270,7 @@ Partial Module modFIPrints
 					If curstucert.Rows.Count > 0 Then
 						For rowctr = 0 To curstucert.Rows.Count - 1
 							reportrows = reportrows + 1
+							GrowGatewayRows(r, reportrows)
 							s = s + 1
 							r(reportrows, 0) = yearctr.ToString
 							r(reportrows, 12) = curstucert.Rows(rowctr).Item(0).ToString
@@ -332,10 +335,10 @@ Partial Module modFIPrints
 									' course unit, not from the student's own record.
 									If curemployer <> "X" And found = True Then
 										seditgeneral = seditgeneral + 1
-										unitsch = unitsch + Val(coursedetails.Rows(subrowctr).Item(1))
+										unitsch = unitsch + Val("" & coursedetails.Rows(subrowctr).Item(1))
 										If ("" & curemployer = "A") Or ("" & curemployer = "M") Then
 											m = m + 1
-											unitsac = unitsac + Val(coursedetails.Rows(subrowctr).Item(1))
+											unitsac = unitsac + Val("" & coursedetails.Rows(subrowctr).Item(1))
 										End If
 									End If
 								Next subrowctr
@@ -366,7 +369,7 @@ Partial Module modFIPrints
 									sSQL = "Select [Result] from [Student course others] where [Course ID] = " & r(rowctr, 12) & " and [Student ID] = " & curresult & " and [Certificate] = ?"
 									cmd4 = New OleDbCommand(sSQL, cn4)
 									cmd4.CommandType = CommandType.Text
-									cmd4.Parameters.AddWithValue("?", CStr(coursecerts.Rows(subrowctr).Item(0)))
+									cmd4.Parameters.AddWithValue("?", "" & coursecerts.Rows(subrowctr).Item(0))
 									da4 = New OleDbDataAdapter(cmd4)
 									curstucert = New DataTable
 									da4.Fill(curstucert)
@@ -478,5 +481,16 @@ Partial Module modFIPrints
 			cpd.RenderBlockText(vbCr)
 		End If
 
+	End Sub
+
+	Private Sub GrowGatewayRows(ByRef r(,) As String, ByVal rows As Integer)
+		If rows <= r.GetUpperBound(0) Then Exit Sub
+		Dim n(rows * 2, r.GetUpperBound(1)) As String
+		For i As Integer = 0 To r.GetUpperBound(0)
+			For j As Integer = 0 To r.GetUpperBound(1)
+				n(i, j) = r(i, j)
+			Next j
+		Next i
+		r = n
 	End Sub
 End Module
