@@ -21,8 +21,8 @@ Partial Module modFIPrints
         Dim bStarted As Boolean, bDoPrint As Boolean = False
         Dim z As Integer, x As Integer, y As Integer
         Dim lYear As Integer, lYear2 As Integer, y2 As Integer, iYear As Integer, lCntr As Integer
-        ' Holds the year and grid ID in rows 1 to 20 across all years together. Row 0 is never
-        ' used.
+        ' Holds the year and grid ID in rows from 1 upward across all years together. Row 0 is
+        ' never used.
         Dim strGRIDS(20, 1) As String
         Dim sPath As String, sCrit As String
         Dim iVal As Single
@@ -96,6 +96,7 @@ Partial Module modFIPrints
                         If myTable.Rows.Count > 0 Then
                             For iCnt3 = 0 To myTable.Rows.Count - 1
                                 iCnt = iCnt + 1
+                                GrowGridRows(strGRIDS, iCnt)
                                 iYear = iYear + 1
                                 strGRIDS(iCnt, 0) = lYear.ToString
                                 strGRIDS(iCnt, 1) = myTable.Rows(iCnt3).Item(0).ToString
@@ -119,6 +120,7 @@ Partial Module modFIPrints
                                 If myTable.Rows.Count > 0 Then
                                     For iCnt3 = 0 To myTable.Rows.Count - 1
                                         iCnt2 = iCnt2 + 1
+                                        If iCnt2 > UBound(array, 1) Then array = GrowRows(array, iCnt2 * 2)
                                         array(iCnt2, 0) = "" & lYear.ToString
                                         array(iCnt2, 1) = "" & myTable.Rows(iCnt3).Item(0)
                                         ' The SELECT lists Credits before Level, so items 1 and 2
@@ -159,6 +161,7 @@ Partial Module modFIPrints
                             Next
                         End If
 
+                        lYear2 = iCnt
                         mySQL = "Select [Course ID] from [Student courses] where [Student ID] = " & lDB_ID.ToString
                         myCMD = New OleDb.OleDbCommand(mySQL, myDB)
                         myCMD.CommandType = CommandType.Text
@@ -169,6 +172,7 @@ Partial Module modFIPrints
                         If myTable.Rows.Count > 0 Then
                             For iCnt3 = 0 To myTable.Rows.Count - 1
                                 iCnt = iCnt + 1
+                                GrowGridRows(strGRIDS, iCnt)
                                 iYear = iYear + 1
                                 strGRIDS(iCnt, 0) = lYear.ToString
                                 strGRIDS(iCnt, 1) = myTable.Rows(iCnt3).Item(0).ToString
@@ -213,6 +217,7 @@ Partial Module modFIPrints
                                         myCMD.Dispose()
                                         If temp <> "X" And bStarted = True Then
                                             iCnt2 = iCnt2 + 1
+                                            If iCnt2 > UBound(array, 1) Then array = GrowRows(array, iCnt2 * 2)
                                             array(iCnt2, 0) = "" & lYear.ToString
                                             array(iCnt2, 1) = "" & myTable.Rows(iCnt3).Item(0)
                                             array(iCnt2, 2) = "" & myTable.Rows(iCnt3).Item(2)
@@ -243,7 +248,7 @@ Partial Module modFIPrints
         Next
         cpd.RenderBlockText("Gateway standards taken" & vbCr & vbCr)
 
-        If iCnt > 0 Then
+        If iCnt2 > 0 Then
             ' Exchange sort on the column 7 key, swapping columns 0 to 7 together. The string
             ' comparison follows numeric order because the year is always four digits and the code
             ' is padded to a fixed width.
@@ -426,14 +431,14 @@ Partial Module modFIPrints
 
                 ' Fields are read by position: columns 2 to 9 of Experiences fill table columns 0
                 ' to 7. Changing the column order of the table changes what is printed.
-                tb.Body.Cell(0, 0).RenderText.Text = wdata.Rows(x).Item(2)
-                tb.Body.Cell(0, 1).RenderText.Text = wdata.Rows(x).Item(3)
-                tb.Body.Cell(0, 2).RenderText.Text = wdata.Rows(x).Item(4)
-                tb.Body.Cell(0, 3).RenderText.Text = wdata.Rows(x).Item(5)
-                tb.Body.Cell(0, 4).RenderText.Text = wdata.Rows(x).Item(6)
-                tb.Body.Cell(0, 5).RenderText.Text = wdata.Rows(x).Item(7)
-                tb.Body.Cell(0, 6).RenderText.Text = wdata.Rows(x).Item(8)
-                tb.Body.Cell(0, 7).RenderText.Text = wdata.Rows(x).Item(9)
+                tb.Body.Cell(0, 0).RenderText.Text = "" & wdata.Rows(x).Item(2)
+                tb.Body.Cell(0, 1).RenderText.Text = "" & wdata.Rows(x).Item(3)
+                tb.Body.Cell(0, 2).RenderText.Text = "" & wdata.Rows(x).Item(4)
+                tb.Body.Cell(0, 3).RenderText.Text = "" & wdata.Rows(x).Item(5)
+                tb.Body.Cell(0, 4).RenderText.Text = "" & wdata.Rows(x).Item(6)
+                tb.Body.Cell(0, 5).RenderText.Text = "" & wdata.Rows(x).Item(7)
+                tb.Body.Cell(0, 6).RenderText.Text = "" & wdata.Rows(x).Item(8)
+                tb.Body.Cell(0, 7).RenderText.Text = "" & wdata.Rows(x).Item(9)
 
                 cpd.RenderBlock(tb)
                 tb.Dispose()
@@ -442,6 +447,14 @@ Partial Module modFIPrints
         wdata.Dispose()
         myWDABase.Dispose()
         cpd.RenderBlockText(vbCr)
+    End Sub
+
+    Private Sub GrowGridRows(ByRef grids(,) As String, ByVal iRow As Integer)
+        If iRow > grids.GetUpperBound(0) Then
+            Dim newGrids(iRow * 2, 1) As String
+            System.Array.Copy(grids, newGrids, grids.Length)
+            grids = newGrids
+        End If
     End Sub
 
 End Module
