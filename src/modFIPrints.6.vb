@@ -36,7 +36,7 @@ Partial Module modFIPrints
         Call WDA.Dispose()
 
        
-        If iWhich = 1 Then
+        If iWhich = 0 Then
             cpd.RenderBlockText("Standards Summary (All years)" & vbCr & vbCr)
         Else
             cpd.RenderBlockText("Standards Summary (This year)" & vbCr & vbCr)
