@@ -369,7 +369,7 @@ Partial Module modFIPrints
         Else
             If CREDITS(5) + CREDITS(7) > 3 Then
                 frmFIPrints.grdAnalysis.Cell(2, 1).Text = "Passed"
-                nSpare = nSpare + CREDITS(7) - 4
+                nSpare = nSpare + CREDITS(5) - 4
             End If
         End If
 
