@@ -58,6 +58,10 @@ Partial Public Class frmFIConfig
 
     End Sub
 
+    Private Sub ListBox2_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListBox2.SelectedIndexChanged
+        ListBox2_Click(eventSender, eventArgs)
+    End Sub
+
     Private Sub ListBox2_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles ListBox2.MouseDown
         Dim msg_res As Integer
 
