@@ -347,6 +347,7 @@ Partial Public Class frmFIStudents
 
                             If Not bPlacementFound Then
                                 iPlacement = iPlacement + 1
+                                If iPlacement > UBound(Impdata, 1) Then Impdata = grow_rows(Impdata, iPlacement + 20)
                                 Impdata(iPlacement, 0) = dtPlacement.Rows(k).Item(0).ToString 'The Gateway ID number
                                 Impdata(iPlacement, 1) = sYear
                                 Impdata(iPlacement, 2) = dtPlacement.Rows(k).Item(2).ToString 'Title
@@ -631,7 +632,7 @@ Partial Public Class frmFIStudents
             Next
         End If
 
-        If iachrow > 0 Then
+        If iachrow > 0 AndAlso cmbAch8.SelectedIndex >= 0 Then
             grdAchievements8.Cell(iachrow, 2).Text = cmbAch8.SelectedItem
 
             If grdAchievements8.Cell(iachrow, 0).Text = "" Then
