@@ -396,8 +396,8 @@ Private Sub cmdStar_Click(ByVal eventSender As System.Object, ByVal eventArgs As
         End If
 
         For iCount_2 = 0 To dt.Rows.Count - 1
-            ' sStar is rebuilt for each student. Row 0 is unused, so one student can hold at most
-            ' 20 courses across all years before the index runs past the array.
+            ' sStar is rebuilt for each student. Row 0 is unused, and the array is enlarged when
+            ' one student has more courses across all years than it holds.
             iStar = 0
             sStar = Nothing
             ReDim sStar(20, 10)
@@ -446,6 +446,7 @@ Private Sub cmdStar_Click(ByVal eventSender As System.Object, ByVal eventArgs As
                         If dts.Rows.Count > 0 Then
                             For M = 0 To dts.Rows.Count - 1
                                 iStar = iStar + 1
+                                Call grow_star(iStar)
                                 sStar(iStar, 1) = I.ToString
                                 ' This is the student's year level in that file's year, counting
                                 ' one level per year. A Year 13 student, two files back, is stored
@@ -493,7 +494,7 @@ Private Sub cmdStar_Click(ByVal eventSender As System.Object, ByVal eventArgs As
                             If dtu.Rows.Count > 0 Then
                                 For N = 0 To dtu.Rows.Count - 1
                                     K = K + 1
-                                    iCredits = iCredits + Val(dtu.Rows(N).Item(1))
+                                    iCredits = iCredits + Val("" & dtu.Rows(N).Item(1))
 
                                     ssSQL = "Select [Result] from [Results] where [Code] = ? and [Student ID] = ?"
                                     ssCommand = New OleDbCommand(ssSQL, STARConnection)
@@ -509,7 +510,7 @@ Private Sub cmdStar_Click(ByVal eventSender As System.Object, ByVal eventArgs As
                                         ' Only A and M count as unit passes here; E does not.
                                         If "" & dta.Rows(0).Item(0) = "A" Or "" & dta.Rows(0).Item(0) = "M" Then
                                             J = J + 1
-                                            iCreditsGained = iCreditsGained + Val(dtu.Rows(N).Item(1))
+                                            iCreditsGained = iCreditsGained + Val("" & dtu.Rows(N).Item(1))
                                         End If
                                     End If
                                     dta.Dispose()
@@ -543,7 +544,7 @@ Private Sub cmdStar_Click(ByVal eventSender As System.Object, ByVal eventArgs As
                                     sssDataAdapter.Fill(dta)
                                     If dta.Rows.Count > 0 Then
                                         ' An assessment counts as passed only on result "Y".
-                                        If dta.Rows(0).Item(0) = "Y" Then
+                                        If "" & dta.Rows(0).Item(0) = "Y" Then
                                             iAssessmentsPassed = iAssessmentsPassed + 1
                                         End If
                                     End If
@@ -595,7 +596,7 @@ nxt:
             ' string is saved.
             If sStar(M, 1) <> "" Then
                 For N = 1 To 9
-                    v = v & sStar(M, N) & "|"
+                    v = v & Replace(sStar(M, N), "|", "/") & "|"
                 Next N
                 ' Turns the trailing "|" of the record just added into "~", so every record,
                 ' including the last, ends in "~".
