@@ -93,8 +93,8 @@ Partial Public Class frmFIPrints
                         ' Only the previous row's key is compared, so repeats of the same column 3
                         ' and 4 pair collapse only when adjacent. The query's order by is what
                         ' keeps them together.
-                        If (dr(3) & dr(4)) <> sKey Then    'only 1 counted if parent+student both present
-                            sKey = dr(3) & dr(4)
+                        If (sPupil & "|" & dr(3) & dr(4)) <> sKey Then    'only 1 counted if parent+student both present
+                            sKey = sPupil & "|" & dr(3) & dr(4)
                             iColumn = -1
                             sPurpose = "" & dt.Rows(iRow)(6)
                             ' iColumn holds a grid row index here. Rows 0 and 1 are headers, so
@@ -184,6 +184,9 @@ Partial Public Class frmFIPrints
             ' Only OleDb errors are caught; they are rethrown with the same message and inner
             ' exception.
             Throw New System.Exception(e.Message, e.InnerException)
+        Finally
+            rs.Dispose()
+            If rsStudent IsNot Nothing Then rsStudent.Dispose()
         End Try
         ' An empty document is started and ended so the preview no longer shows an earlier report.
         If iSearch = 0 Then
