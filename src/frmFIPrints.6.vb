@@ -462,6 +462,8 @@ Partial Public Class frmFIPrints
         Catch myerror As OleDb.OleDbException
             ' Only OleDb errors are caught here, and they are rethrown with the same message.
             Throw New System.Exception(myerror.Message, myerror.InnerException)
+        Finally
+            myData.Dispose()
         End Try
 
 
