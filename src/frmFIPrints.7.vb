@@ -328,6 +328,8 @@ Partial Public Class frmFIPrints
       ' exception. The OleDbException itself is not kept.
       Throw New Exception(ex.Message, ex.InnerException)
 
+    Finally
+      ocb.Dispose()
     End Try
 
     rtSummary1.Body.Rows.Clear()
@@ -631,6 +633,8 @@ Partial Public Class frmFIPrints
     Catch ex As OleDbException
       Throw New Exception(ex.Message, ex.InnerException)
 
+    Finally
+      ocb.Dispose()
     End Try
 
     rtSummary1.Body.Rows.Clear()
