@@ -254,6 +254,8 @@ Partial Public Class frmFIPrints
         Catch exc As OleDbException
             ' Throwing error back to caller...
             Throw New Exception(exc.Message, exc.InnerException)
+        Finally
+            wdaWDA.Dispose()
         End Try
         grdHSanalysis = Nothing
         Cursor.Current = Cursors.Arrow
