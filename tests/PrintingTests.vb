@@ -108,6 +108,28 @@ Public Class PrintingTests
         End Try
     End Sub
 
+    ' User-designed lists: a new list's field is saved as it is clicked, then printed by class.
+    <Fact>
+    Public Sub User_designed_list_printed_by_class_holds_only_the_students_of_the_chosen_class()
+        Dim f As fi.frmFIPrints = open_prints()
+        student("Brown", "Ann", "10", "10A", "Dest10", "")
+        student("Ngata", "Aroha", "10", "10AB", "Dest10", "")
+        Try
+            f.Show()
+            raise(f, "Button2_Click")
+            f.txtListtitle.Text = "Class list"
+            click(f.grdFields, 1, 1)
+            f.optBy_class.Checked = True
+            pick(f.lstClass, "10AB")
+            raise(f, "cmdGenerate_Click")
+            Dim p = pages(f)
+            Assert.DoesNotContain("Brown", String.Join(" ", p))
+            Assert.Contains("Kowhai High School Class list Family name Ngata", p(0))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Literacy_numeracy_list_by_year_counts_results_stored_with_their_titles()
         Dim f As fi.frmFIPrints = open_prints()

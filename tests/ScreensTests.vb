@@ -60,8 +60,12 @@ Public Class ScreensTests
         new_database()
         run("Insert Into [Students] ([Family name],[First names],[Yearlevel],[NCEACalc]) Values (?,?,?,?)", "Brown", "Jane", "13", "English|20|4|0|Biology|10|6|8|")
         run("Insert Into [Students] ([Family name],[First names],[Yearlevel],[NCEACalc]) Values (?,?,?,?)", "Ngata", "Aroha", "13", "History|0|0|24|")
+        ' Jane turns 16 tomorrow. Her results, both level 2: 1 reading credit in an earlier year and
+        ' 5 reading and writing credits this year.
+        run("Update [Students] Set [Date of Birth] = ?, [NZQA] = ? Where [Family name] = ?", Format(Today.AddDays(1).AddYears(-16), "dd/MM/yyyy"),
+            "2020|90724 Reading|2|1|A|~" & Today.Year & "|90721 Reading and writing|2|5|M|~", "Brown")
         run("Insert Into [Documents] ([Title],[Type],[Contents],[Logo],[Position],[Size],[Format]) Values (?,?,?,?,?,?,?)", "Entry score letter", "Student",
-            "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}\viewkind4\uc1\pard\fs20\par Entry score report for \{Spec.col(102)\} \{Spec.col(101)\} \par\{Spec.table(113)\} \par Careers Adviser\par}",
+            "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}\viewkind4\uc1\pard\fs20\par Entry score report for \{Spec.col(102)\} \{Spec.col(101)\} \par Age \{Spec.col(299)\} \par\{Spec.table(113)\} \par\{Spec.table(110)\} \par\{Spec.table(112)\} \par Careers Adviser\par}",
             "", "0", "1", 0)
         Dim f As fi.frmFIPrints = fi.My.MyProject.Forms.frmFIPrints
         Try
@@ -80,12 +84,52 @@ Public Class ScreensTests
             Assert.Contains("Biology", pages(0))
             Assert.Contains("166 pts", pages(0))
             Assert.Contains("Careers Adviser", pages(0))
+            Assert.Contains("Jane Brown Age 15 ", pages(0))
+            ' Spec.table(110) counts both years; the reading credit borrowed from the combined ones
+            ' leaves 2, too few for writing.
+            Assert.Contains("Standards Summary (All years) Level Standards Taken Standards Achieved Credits Taken Credits Achieved 1 2 2 2 6 6 3 4 5", pages(0))
+            Assert.Contains("Level 2 Reading Passed Level 2 Writing UE Numeracy", pages(0))
             Assert.Contains("Entry score report for Aroha Ngata", pages(1))
             Assert.Contains("48 pts", pages(1))
             Assert.DoesNotContain("Jane", pages(1))
         Finally
             f.Dispose()
             ' The hidden main window that lstDocs_Click used: its message timer must not outlive the test.
+            fi.My.MyProject.Forms.frmFIMain = Nothing
+        End Try
+    End Sub
+
+    ' Employer letters: the highlighted employers' placements are listed, and each selected one gets a letter.
+    <Fact>
+    Public Sub Document_printing_for_employers_prints_one_letter_for_each_selected_placement()
+        new_database()
+        For Each sName As String In {"Brown|Jane|Acme", "Ngata|Aroha|Kiwi Builders"}
+            Dim s() As String = sName.Split("|"c)
+            run("Insert Into [Students] ([Family name],[First names],[Preferred name]) Values (?,?,?)", s(0), s(1), s(1))
+            run("Insert Into [Employers] ([Employer]) Values (?)", s(2))
+            run("Insert Into [Experiences2] ([Student ID],[Title],[Employer ID]) Select s.[ID], 'Placement', e.[ID] From [Students] s, [Employers] e Where s.[Family name] = ? And e.[Employer] = ?", s(0), s(2))
+        Next
+        run("Insert Into [Documents] ([Title],[Type],[Contents],[Logo],[Position],[Size],[Format]) Values (?,?,?,?,?,?,?)", "Placement letter", "Employer",
+            "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}\viewkind4\uc1\pard\fs20\par Placement letter for \{Spec.col(102)\} \{Spec.col(101)\} \par}",
+            "", "0", "1", 0)
+        Dim f As fi.frmFIPrints = fi.My.MyProject.Forms.frmFIPrints
+        Try
+            f.Show()
+            raise(f, "cmdDocPrinting_Click")
+            f.lstDocs.SelectedIndex = f.lstDocs.Items.IndexOf("Placement letter")
+            raise(f, "lstDocs_Click")
+            click(f.grdStudents, 1, 1)
+            click(f.grdStudents, 2, 1)
+            Assert.Equal(2, f.lstStudents.Items.Count)
+            f.lstStudents.SetSelected(0, True)
+            f.lstStudents.SetSelected(1, True)
+            raise(f, "cmdProcPrint_Click")
+            Dim pages = f.cpd1.Pages.Select(Function(p) Text.RegularExpressions.Regex.Replace(p.Text, "\s+", " ")).ToList()
+            Assert.Equal(2, pages.Count)
+            Assert.Contains("Placement letter for Jane Brown", pages(0))
+            Assert.Contains("Placement letter for Aroha Ngata", pages(1))
+        Finally
+            f.Dispose()
             fi.My.MyProject.Forms.frmFIMain = Nothing
         End Try
     End Sub
@@ -146,8 +190,10 @@ Public Class ScreensTests
     Public Sub Calendar_lists_todays_and_later_events_and_skips_past_ones()
         new_database()
         Dim d As Func(Of Integer, String) = Function(n) Format(Today.AddDays(n), "dd/MM/yyyy")
+        ' The config screen saves a row without a date as a bare "~"; the events after it still show.
         fi.modFI.save_default("Calendar", d(-3) & "|Past trip|Gone|Yes|Ms Old|~" &
             d(0) & "|Careers expo|Hall|Yes|Mr Reid|~" &
+            "~" &
             d(30) & "|Open day|Library|Yes|No requests via student module|~")
         Dim f As fi.frmFICalendar = fi.My.MyProject.Forms.frmFICalendar
         Try

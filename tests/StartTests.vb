@@ -16,6 +16,14 @@ Public Class StartTests
             Assert.True(iDone > 20)
             fi.modFI.test_structure(fi.modFI.dbname)
             Assert.Equal(iDone, query("Select * from [Structests]").Rows.Count)
+            ' Work experiences of an older version are all copied to [Experiences2], those with no
+            ' employer too.
+            run("Insert Into [Experiences] ([Student ID],[Year],[Title],[Employer ID]) Values (?,?,?,?)", 5, "11", "Vet clinic", 3)
+            run("Insert Into [Experiences] ([Student ID],[Year],[Title]) Values (?,?,?)", 6, "12", "Farm")
+            run("Drop Table [Experiences2]")
+            run("Delete from [Structests] where [Title] = ?", "check_experiences")
+            fi.modFI.test_structure(fi.modFI.dbname)
+            Assert.Equal(2, query("Select * from [Experiences2]").Rows.Count)
             ' Columns that the steps add, in the positions the code reads them by.
             Dim dt As DataTable = query("Select * from [Students]")
             Assert.Equal("Medical", dt.Columns(130).ColumnName)

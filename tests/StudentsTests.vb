@@ -109,6 +109,8 @@ Public Class StudentsTests
             type_in(f, f.txtQualities7, "Patient")
             type_in(f, f.txtIdeas7, "Vet nurse")
             type_in(f, f.rtbGeneralNotes, "Met caregivers")
+            ' Text typed into the year-9 achievements box that matches no achievement saves nothing.
+            f.cmbAch9.Text = "S"
         Finally
             f.Close()
         End Try
@@ -117,6 +119,7 @@ Public Class StudentsTests
         Dim sEnc As String = "" & dt.Rows(0).Item(12)
         Assert.NotEqual("kiwi42", sEnc)
         Assert.Equal("kiwi42", fi.modFI.decode_password(sEnc))
+        Assert.Equal("", "" & dt.Rows(0).Item("Achievements9"))
         f = open_students()
         Try
             pick(f, "Ngata")
@@ -133,6 +136,26 @@ Public Class StudentsTests
         Finally
             f.Close()
         End Try
+    End Sub
+
+    ' The search closed with its Cancel button leaves the open student as the one edited.
+    <Fact>
+    Public Sub A_search_cancelled_without_a_choice_leaves_the_open_student_to_be_edited()
+        new_data()
+        run("Insert Into [Students] ([Family name],[First names],[SMS Number],[Yearlevel]) Values (?,?,?,?)", "Ngata", "Aroha", "9000001", "11")
+        Dim f As fi.frmFIStudents = open_students()
+        Try
+            pick(f, "Ngata")
+            Dim s As fi.frmFISearch = fi.My.MyProject.Forms.frmFISearch
+            AddHandler s.Shown, Sub() raise(s, "Button1_Click")
+            raise(f, "Button8_Click")
+            type_in(f, f.txtFirstnames, "Mere")
+        Finally
+            f.Close()
+        End Try
+        Dim dt As DataTable = query("Select [First names] from [Students]")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("Mere", "" & dt.Rows(0).Item(0))
     End Sub
 
     ' "Update students from Kamar" with a student open on the screen. Each student of
@@ -163,5 +186,27 @@ Public Class StudentsTests
         Assert.Equal("9000002  |Science~ |Science~", opts("Hill"))
         Assert.Equal("9000001  |Mathematics~|Science~ ", opts("Ngata"))
         Assert.Equal("9000003 |Science~  ", opts("Tipene"))
+    End Sub
+
+    ' A selbetor.csv of plain rows (SMS number first, no record-type letter) updates the student
+    ' with that SMS number, keeping its logon.
+    <Fact>
+    Public Sub A_Kamar_update_from_plain_rows_updates_the_student_with_the_same_SMS_number_and_keeps_its_logon()
+        Dim sFolder As String = new_data()
+        run("Insert Into [Students] ([Family name],[First names],[SMS Number],[Yearlevel],[Logon]) Values (?,?,?,?,?)", "Ngata", "Aroha", "9000001", "11", "angata")
+        File.WriteAllLines(Path.Combine(sFolder, "selbetor.csv"), {"9000001,Ngata,,Aroha,Aroha,11A,,,11"})
+        fi.modFI.bKamar = True
+        Dim l As fi.frmFILeavers = fi.My.MyProject.Forms.frmFILeavers
+        AddHandler l.Shown, Sub() raise(l, "cmdCancel_Click")
+        Dim f As fi.frmFIStudents = open_students()
+        Try
+            raise(f, "cmdImport_Click")
+        Finally
+            fi.modFI.bKamar = False
+            f.Close()
+        End Try
+        Dim dt As DataTable = query("Select [Class],[Logon] from [Students]")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("11A angata", String.Join(" ", dt.Rows(0).ItemArray))
     End Sub
 End Class

@@ -55,8 +55,10 @@ Friend Module TestSupport
     End Sub
 
     ' A left click on a grid cell through the grid's own mouse handling (the grid is not scrolled).
+    ' It lands near the cell's left edge, which is inside the grid even where a wide column runs
+    ' past the grid's visible width.
     Friend Sub click(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer, Optional ByVal bDouble As Boolean = False)
-        Dim x As Integer = g.Column(c).Width \ 2, y As Integer = g.Row(r).Height \ 2
+        Dim x As Integer = Math.Min(g.Column(c).Width \ 2, 10), y As Integer = g.Row(r).Height \ 2
         For i As Integer = 0 To c - 1 : x += g.Column(i).Width : Next
         For i As Integer = 0 To r - 1 : y += g.Row(i).Height : Next
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)

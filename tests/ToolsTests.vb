@@ -91,6 +91,31 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ' A category chosen without a click (by the keyboard) lists its own entries, so a new entry
+    ' is saved with them (the list is kept sorted) and not with the previous category's.
+    <Fact>
+    Public Sub A_category_chosen_by_keyboard_in_the_selection_list_gets_the_new_entry_added_to_its_own_entries()
+        new_database()
+        fi.modFI.save_default("Interests", "Music|Sport|")
+        fi.modFI.save_default("Interests Music", "Piano|")
+        fi.modFI.save_default("Interests Sport", "Rugby|")
+        Dim sel As New fi.frmFISelection
+        Try
+            fi.modFI.bFIStudent = False
+            sel.sSource = "Interests"
+            sel.Show()
+            sel.ListBox2.SelectedIndex = 0
+            raise(sel, "ListBox2_Click")
+            sel.ListBox2.SelectedIndex = 1
+            sel.txtEntry.Text = "Netball"
+            raise(sel, "txtEntry_KeyDown", New KeyEventArgs(Keys.Enter))
+        Finally
+            sel.Dispose()
+        End Try
+        Assert.Equal("Netball|Rugby|", fi.modFI.get_default("Interests Sport"))
+        Assert.Equal("Piano|", fi.modFI.get_default("Interests Music"))
+    End Sub
+
     ' Global data entry's choice of students: the year filter hides rows, a click on a Class cell
     ' ticks every student of that class (hidden ones too), and only shown ticked rows are counted.
     <Fact>
