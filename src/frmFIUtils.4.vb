@@ -234,9 +234,9 @@ Partial Public Class frmFIUtils
             ' Sorting by name column 2 moves whole rows, so the Id in column 0 stays with its
             ' student.
             grdSelect.Column(2).Sort(FlexCell.SortEnum.Ascending)
-            ALRITRADataAdapter.Dispose()
-            ALRITRACommand.Dispose()
         End If
+        ALRITRADataAdapter.Dispose()
+        ALRITRACommand.Dispose()
         ALRITRAConnection.Close()
         ALRITRAConnection.Dispose()
 
