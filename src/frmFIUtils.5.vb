@@ -160,6 +160,7 @@ Partial Public Class frmFIUtils
                 For i = 1 To 6
                     sTitle = sChop(sLineout)
                 Next i
+                sTitle = choppit(sTitle, 60)
                 If sTitle <> "" Then
                     lStandardsupdated = lStandardsupdated + 1
                     oDbb = New WDABase
@@ -266,6 +267,7 @@ Partial Public Class frmFIUtils
                 For i = 1 To 6
                     sTitle = sChop(sLineout)
                 Next i
+                sTitle = choppit(sTitle, 60)
                 If sTitle <> "" Then
                     lStandardsupdated = lStandardsupdated + 1
                     ' The SQL is built by joining strings, and each value goes through
@@ -342,6 +344,7 @@ Partial Public Class frmFIUtils
                 For i = 1 To 6
                     sTitle = sChop(sLineout)
                 Next i
+                sTitle = choppit(sTitle, 60)
                 ' Lines whose final chopped value is empty are skipped and not counted.
                 If sTitle <> "" Then
                     lStandardsupdated = lStandardsupdated + 1
