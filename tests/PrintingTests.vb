@@ -76,6 +76,31 @@ Public Class PrintingTests
         End Try
     End Sub
 
+    ' Appointments analysis: a student seen on two days counts twice, under the ethnic group that
+    ' the student's Kamar ethnicity belongs to.
+    <Fact>
+    Public Sub Appointments_analysis_counts_a_students_appointments_on_two_days_under_the_students_ethnic_group()
+        Dim f As fi.frmFIPrints = open_prints()
+        student("Brown", "Tom", "10", "10A", "Dest10", "", "M", "Khmer")
+        For Each sDate As String In {"03/03/2025", "04/03/2025"}
+            query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[User]) Select ?, '9.00am', 'Brown, Tom', [ID], 'x' From [Students]", sDate)
+        Next
+        Try
+            f.Show()
+            raise(f, "cmdPredesignedanalyses_Click")
+            f.lstAnalyses.SelectedIndex = 3
+            f.optGender.Checked = True
+            f.dtp1.Value = New Date(2025, 3, 1)
+            f.dtp2.Value = New Date(2025, 3, 31)
+            f.cmbUsers.Text = "All advisors"
+            raise(f, "cmdPrintAnalyses_Click")
+            ' Year 10 is grid column 5; Asian males are row 10.
+            Assert.Equal("2", f.grdAnalysis.Cell(5, 10).Text)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Student_export_after_user_designed_lists_shows_the_groups_and_writes_a_text_file_for_each_student_of_the_chosen_year()
         Dim f As fi.frmFIPrints = open_prints()

@@ -189,12 +189,12 @@ Public Class StudentsTests
     End Sub
 
     ' A selbetor.csv of plain rows (SMS number first, no record-type letter) updates the student
-    ' with that SMS number, keeping its logon.
+    ' with that SMS number, keeping its logon. Commas inside a quoted field don't split it.
     <Fact>
     Public Sub A_Kamar_update_from_plain_rows_updates_the_student_with_the_same_SMS_number_and_keeps_its_logon()
         Dim sFolder As String = new_data()
         run("Insert Into [Students] ([Family name],[First names],[SMS Number],[Yearlevel],[Logon]) Values (?,?,?,?,?)", "Ngata", "Aroha", "9000001", "11", "angata")
-        File.WriteAllLines(Path.Combine(sFolder, "selbetor.csv"), {"9000001,Ngata,,Aroha,Aroha,11A,,,11"})
+        File.WriteAllLines(Path.Combine(sFolder, "selbetor.csv"), {"9000001,Ngata,""x, y, z"",Aroha,Aroha,11A,,,11"})
         fi.modFI.bKamar = True
         Dim l As fi.frmFILeavers = fi.My.MyProject.Forms.frmFILeavers
         AddHandler l.Shown, Sub() raise(l, "cmdCancel_Click")
