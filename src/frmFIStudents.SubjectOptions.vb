@@ -453,10 +453,10 @@ Partial Public Class frmFIStudents
     Private Sub import_options(ByVal iYear As Integer)
         Dim d1res, d1res1, d2res As Long
         Dim C1 As Long ' date pointers - the start of the correct group, the start of any C[x] corresponding to year x - 3 (for Y7 it would be C1),
-        Dim isitas As Integer
-        Dim ydfcg As Integer
+        Dim iStudentYear As Integer
+        Dim iMusacLink As Integer
         Dim subptr As Integer
-        Dim tFile, yrgfcx As Integer
+        Dim tFile, iKamarLink As Integer
         Dim currx As String = ""
         ' conversion
         load_the_conversion_links()
@@ -472,9 +472,9 @@ Partial Public Class frmFIStudents
             Case 13 : setup_grd13opts() : grd13opts.Rows = 1
             Case 14 : setup_grd14opts() : grd14opts.Rows = 1
         End Select
-        Dim bans As Integer
-        Dim prfczknu, okhoswns As Boolean
-        Dim yvfghx As Integer
+        Dim iYearsBack As Integer
+        Dim bRecordLine, bMatch As Boolean
+        Dim iSep As Integer
         Dim Prior As Boolean
         Prior = False
         Dim found, linespec1 As String
@@ -493,26 +493,26 @@ Partial Public Class frmFIStudents
                     ' Lines starting H, S, R, M or F are record-type lines. Of these only S lines
                     ' are read. Any other line is taken as a student line keyed by the ID in
                     ' sDetails(1).
-                    If currx = "H," Or currx = "S," Or currx = "R," Or currx = "M," Or currx = "F," Then prfczknu = True Else prfczknu = False
-                    If Not prfczknu Or prfczknu And currx = "S," Then
-                        okhoswns = False
-                        If Not prfczknu Then
+                    If currx = "H," Or currx = "S," Or currx = "R," Or currx = "M," Or currx = "F," Then bRecordLine = True Else bRecordLine = False
+                    If Not bRecordLine Or bRecordLine And currx = "S," Then
+                        bMatch = False
+                        If Not bRecordLine Then
                             ' The ID must be the whole first field, so ID 123 does not match a
                             ' line for 1234.
-                            If sLeft(linespec1, Len(sDetails(1)) + 1) = sDetails(1) & "," Then okhoswns = True
+                            If sLeft(linespec1, Len(sDetails(1)) + 1) = sDetails(1) & "," Then bMatch = True
                         Else
                             ' S lines are matched by family name and first names, each as a whole
                             ' comma-bounded field anywhere in the line: the imported row's own names
                             ' during an import, which runs with no student open, else those on screen.
-                            If InStr(linespec1, "," & IIf(lStudentrec = 0, sDetails(2), txtFamilyname.Text) & ",") > 0 And InStr(linespec1, "," & IIf(lStudentrec = 0, sDetails(5), txtFirstnames.Text) & ",") > 0 Then okhoswns = True
+                            If InStr(linespec1, "," & IIf(lStudentrec = 0, sDetails(2), txtFamilyname.Text) & ",") > 0 And InStr(linespec1, "," & IIf(lStudentrec = 0, sDetails(5), txtFirstnames.Text) & ",") > 0 Then bMatch = True
                         End If
-                        If okhoswns Then
+                        If bMatch Then
                             ' Searching back from three characters before the end skips the added
                             ' trailing comma. This normally leaves the last field plus that comma,
                             ' for example "MAT-1;ENG-2,".
-                            yvfghx = InStrRev(linespec1, ",", Len(linespec1) - 3)
-                            If yvfghx > 0 Then
-                                linespec1 = sRight(linespec1, Len(linespec1) - yvfghx)
+                            iSep = InStrRev(linespec1, ",", Len(linespec1) - 3)
+                            If iSep > 0 Then
+                                linespec1 = sRight(linespec1, Len(linespec1) - iSep)
                                 Prior = True
                                 ' The first matching line ends the read, so later lines for the
                                 ' same student are never used. If the last field is empty, nothing
@@ -528,39 +528,39 @@ Partial Public Class frmFIStudents
                 Loop
                 FileClose(tFile)
                 If linespec1 <> "" And Prior Then
-                    yvfghx = InStr(linespec1, ";")
-                    Do While yvfghx > 0
-                        currx = sLeft(linespec1, yvfghx - 1)
-                        linespec1 = sRight(linespec1, Len(linespec1) - yvfghx)
+                    iSep = InStr(linespec1, ";")
+                    Do While iSep > 0
+                        currx = sLeft(linespec1, iSep - 1)
+                        linespec1 = sRight(linespec1, Len(linespec1) - iSep)
                         ' Only the code before "-" is kept. Entries with no "-" are dropped.
-                        yvfghx = InStr(currx, "-")
-                        If yvfghx > 0 Then
-                            currx = sLeft(currx, yvfghx - 1)
+                        iSep = InStr(currx, "-")
+                        If iSep > 0 Then
+                            currx = sLeft(currx, iSep - 1)
                             found = currx
-                            For yrgfcx = 1 To iLinks
-                                If InStr(sLinks(yrgfcx, 2), "," & currx & ",") > 0 Then found = sLinks(yrgfcx, 1) : Exit For
-                            Next yrgfcx
+                            For iKamarLink = 1 To iLinks
+                                If InStr(sLinks(iKamarLink, 2), "," & currx & ",") > 0 Then found = sLinks(iKamarLink, 1) : Exit For
+                            Next iKamarLink
                             If InStr(sSubsdone, "|" & found & "|") = 0 Then
                                 sSubsdone = sSubsdone & found & "|"
                                 subptr = subptr + 1
                                 add_subject(subptr, iYear, found)
                             End If
                         End If
-                        yvfghx = InStr(linespec1, ";")
+                        iSep = InStr(linespec1, ";")
                     Loop
                 End If
             End If
         Else
-            ' bans is how many years back iYear lies from the student's current year level. For
-            ' example, a year-11 student importing iYear 9 gives bans = 2. A negative value
+            ' iYearsBack is how many years back iYear lies from the student's current year level. For
+            ' example, a year-11 student importing iYear 9 gives iYearsBack = 2. A negative value
             ' imports nothing, but the grid is still emptied, padded and saved below.
-            isitas = Val(sDetails(9))
-            bans = isitas - iYear
-            If bans >= 0 Then
-                ' With N = current year - 1900 - bans, the query reads Col values 1000N+1 to
+            iStudentYear = Val(sDetails(9))
+            iYearsBack = iStudentYear - iYear
+            If iYearsBack >= 0 Then
+                ' With N = current year - 1900 - iYearsBack, the query reads Col values 1000N+1 to
                 ' 1000N+899 and 1000N+950 to 1000N+999, because all the bounds are exclusive. For
                 ' example, N = 100 reads 100001 to 100899 and 100950 to 100999.
-                d1res = 1000 * (Val(Year(Today)) - 1900 - bans)
+                d1res = 1000 * (Val(Year(Today)) - 1900 - iYearsBack)
                 C1 = d1res + 900
                 d1res1 = d1res + 949
                 d2res = d1res + 1000
@@ -585,10 +585,10 @@ Partial Public Class frmFIStudents
                 SQLdt = New DataTable
                 MUSACDataAdapter.Fill(SQLdt)
                 If SQLdt.Rows.Count > 0 Then
-                    For yrgfcx = 0 To SQLdt.Rows.Count - 1
-                        found = SQLdt.Rows(yrgfcx).Item(0)
-                        For ydfcg = 1 To iLinks
-                            If InStr(sLinks(ydfcg, 2), "," & found & ",") > 0 Then found = sLinks(ydfcg, 1) : Exit For
+                    For iKamarLink = 0 To SQLdt.Rows.Count - 1
+                        found = SQLdt.Rows(iKamarLink).Item(0)
+                        For iMusacLink = 1 To iLinks
+                            If InStr(sLinks(iMusacLink, 2), "," & found & ",") > 0 Then found = sLinks(iMusacLink, 1) : Exit For
                         Next
                         If InStr(sSubsdone, "|" & found & "|") = 0 Then
                             sSubsdone = sSubsdone & found & "|"
@@ -597,7 +597,7 @@ Partial Public Class frmFIStudents
                         End If
                     Next
                 End If
-                ' Only reached when bans >= 0, which is the only case where the connection and
+                ' Only reached when iYearsBack >= 0, which is the only case where the connection and
                 ' adapter were created.
                 SQLdt.Dispose() : MUSACDataAdapter.Dispose() : MUSACCommand.Dispose() : MUSACConnection.Close() : MUSACConnection.Dispose()
             End If
