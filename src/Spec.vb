@@ -30,7 +30,7 @@ Public Class Spec
 
         'fills text
         Dim R As DataTable
-        Dim cHATS As WDABase
+        Dim oDB As WDABase
         Dim n As Integer
         Dim i As Integer
         Dim sTest As String
@@ -46,15 +46,15 @@ Public Class Spec
 
             ' And binds tighter than Or, so the test above reads lCol < 400 Or (lCol > 500 And
             ' lCol < 699).
-            cHATS = New WDABase
-            cHATS.OpenConnection()
-            cHATS.SQL = "Select * from [Students] WHERE [ID] = " & lrecid
+            oDB = New WDABase
+            oDB.OpenConnection()
+            oDB.SQL = "Select * from [Students] WHERE [ID] = " & lrecid
 
-            cHATS.InitialiseCommand()
-            cHATS.InitialiseDataAdapter()
+            oDB.InitialiseCommand()
+            oDB.InitialiseDataAdapter()
 
             R = New DataTable
-            cHATS.FillDataTable(R)
+            oDB.FillDataTable(R)
 
             If R.Rows.Count > 0 Then
                 If (lCol >= 400) Then
@@ -180,43 +180,43 @@ Public Class Spec
             End If
 
             R.Dispose()
-            cHATS.Dispose()
+            oDB.Dispose()
         ElseIf lCol > 400 And lCol < 499 Then
 
-            cHATS = New WDABase
-            cHATS.OpenConnection()
-            cHATS.SQL = "Select * from [Employers] WHERE [ID] = " & lEmprec
+            oDB = New WDABase
+            oDB.OpenConnection()
+            oDB.SQL = "Select * from [Employers] WHERE [ID] = " & lEmprec
 
-            cHATS.InitialiseCommand()
-            cHATS.InitialiseDataAdapter()
+            oDB.InitialiseCommand()
+            oDB.InitialiseDataAdapter()
 
             R = New DataTable
-            cHATS.FillDataTable(R)
+            oDB.FillDataTable(R)
 
             If R.Rows.Count > 0 Then
                 sOput = "" & R.Rows(0).Item(lCol - 400)
             End If
 
             R.Dispose()
-            cHATS.Dispose()
+            oDB.Dispose()
         ElseIf lCol > 700 And lCol < 799 Then
 
-            cHATS = New WDABase
-            cHATS.OpenConnection()
-            cHATS.SQL = "Select * from [Experiences] WHERE [ID] = " & lExrec
+            oDB = New WDABase
+            oDB.OpenConnection()
+            oDB.SQL = "Select * from [Experiences] WHERE [ID] = " & lExrec
 
-            cHATS.InitialiseCommand()
-            cHATS.InitialiseDataAdapter()
+            oDB.InitialiseCommand()
+            oDB.InitialiseDataAdapter()
 
             R = New DataTable
-            cHATS.FillDataTable(R)
+            oDB.FillDataTable(R)
 
             If R.Rows.Count > 0 Then
                 sOput = "" & R.Rows(0).Item(lCol - 700)
             End If
 
             R.Dispose()
-            cHATS.Dispose()
+            oDB.Dispose()
         Else
             sOput = ""
         End If

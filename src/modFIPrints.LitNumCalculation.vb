@@ -37,7 +37,7 @@ Partial Module modFIPrints
         Dim level As Integer
         Dim SS9() As String
         Dim R As DataTable
-        Dim cHATS As WDABase
+        Dim oDB As WDABase
 
         With frmFIPrints.grdAnalysis
             ' The grid is cleared first so a previous student's results never remain when this
@@ -162,22 +162,22 @@ Partial Module modFIPrints
 
 
         ' The student's results come from the NZQA field of this student's Students row.
-        cHATS = New WDABase
-        cHATS.OpenConnection()
-        cHATS.SQL = "Select [NZQA] from [Students] where [ID] = " + lrec.ToString()
+        oDB = New WDABase
+        oDB.OpenConnection()
+        oDB.SQL = "Select [NZQA] from [Students] where [ID] = " + lrec.ToString()
 
-        cHATS.InitialiseCommand()
-        cHATS.InitialiseDataAdapter()
+        oDB.InitialiseCommand()
+        oDB.InitialiseDataAdapter()
 
         R = New DataTable
-        cHATS.FillDataTable(R)
+        oDB.FillDataTable(R)
 
         If R.Rows.Count > 0 Then
             sStr5 = "" & R.Rows(0).Item(0)
         End If
         R.Dispose()
 
-        cHATS.Dispose()
+        oDB.Dispose()
 
         ' A missing student row or an empty field ends here with no passes and no summary.
         If sStr5 = "" Then
