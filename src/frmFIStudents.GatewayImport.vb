@@ -561,17 +561,6 @@ Partial Public Class frmFIStudents
 			Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Arrow
 		End If
 	End Sub
-	Private Function grow_rows(ByVal src(,) As String, ByVal iRows As Integer) As String(,)
-		Dim dst(iRows, UBound(src, 2)) As String
-		Dim r As Integer
-		Dim c As Integer
-		For r = 0 To UBound(src, 1)
-			For c = 0 To UBound(src, 2)
-				dst(r, c) = src(r, c)
-			Next
-		Next
-		Return dst
-	End Function
 	Private Sub display_work_experiences()
 		Dim myRow As DataTable
 		Dim rs As WDABase

@@ -47,7 +47,7 @@ Partial Public Class frmFIStudents
                     ds = New DataTable
                     da.Fill(ds)
                     If ds.Rows.Count > 0 Then
-                        If rows + ds.Rows.Count > UBound(hldr, 1) Then hldr = grow_hldr(hldr, rows + ds.Rows.Count)
+                        If rows + ds.Rows.Count > UBound(hldr, 1) Then hldr = grow_rows(hldr, rows + ds.Rows.Count)
                         For j = 0 To ds.Rows.Count - 1
                             rows = rows + 1
                             hldr(rows, 1) = i.ToString
@@ -217,17 +217,6 @@ Partial Public Class frmFIStudents
         End If
         Cursor.Current = Cursors.Arrow
     End Sub
-
-    Private Function grow_hldr(ByVal src(,) As String, ByVal newRows As Integer) As String(,)
-        Dim dst(newRows, UBound(src, 2)) As String
-        Dim r, c As Integer
-        For r = 0 To UBound(src, 1)
-            For c = 0 To UBound(src, 2)
-                dst(r, c) = src(r, c)
-            Next
-        Next
-        Return dst
-    End Function
 
     ''' <summary>
     ''' sDetails(54) holds placement records, then Chr(241), then course records. Each record ends

@@ -141,7 +141,7 @@ Partial Public Class frmFIUtils
                                         If dtP.Rows.Count > 0 Then
                                             For k = 0 To dtP.Rows.Count - 1
                                                 iStar = iStar + 1
-                                                Call grow_star(iStar)
+                                                If iStar > UBound(sStar, 1) Then sStar = grow_rows(sStar, iStar)
                                                 ' Column 0 holds the placement ID, used only for the
                                                 ' units lookup. The savers start at column 1, so it
                                                 ' is never stored.
@@ -248,7 +248,7 @@ Partial Public Class frmFIUtils
                                         If dtC.Rows.Count > 0 Then
                                             For k = 0 To dtC.Rows.Count - 1
                                                 iStar = iStar + 1
-                                                Call grow_star(iStar)
+                                                If iStar > UBound(sStar, 1) Then sStar = grow_rows(sStar, iStar)
                                                 sStar(iStar, 0) = dtC.Rows(k).Item(0).ToString
                                                 sStar(iStar, 1) = j.ToString
                                                 sStar(iStar, 2) = (Val(sYr) - Val(Year(Today)) + j).ToString
@@ -414,12 +414,6 @@ Partial Public Class frmFIUtils
         sHoldme = sHoldme & Chr(241)
         sGwhold = sHoldme
 
-    End Sub
-    Private Sub grow_star(ByVal iRow As Integer)
-        If iRow <= UBound(sStar, 1) Then Exit Sub
-        Dim sOld As Array = sStar
-        ReDim sStar(iRow, UBound(sOld, 2))
-        Array.Copy(sOld, sStar, sOld.Length)
     End Sub
     Private Sub save_gateway_courses(ByVal lrec As Long)
         'sdetails(54)

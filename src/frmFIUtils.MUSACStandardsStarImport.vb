@@ -446,7 +446,7 @@ Private Sub cmdStar_Click(ByVal eventSender As System.Object, ByVal eventArgs As
                         If dts.Rows.Count > 0 Then
                             For M = 0 To dts.Rows.Count - 1
                                 iStar = iStar + 1
-                                Call grow_star(iStar)
+                                If iStar > UBound(sStar, 1) Then sStar = grow_rows(sStar, iStar)
                                 sStar(iStar, 1) = I.ToString
                                 ' This is the student's year level in that file's year, counting
                                 ' one level per year. A Year 13 student, two files back, is stored

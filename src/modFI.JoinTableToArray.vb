@@ -129,4 +129,18 @@ Partial Module modFI
     ' matched.
     TableToArray = m
   End Function
+
+	' A copy of src with rows 0 to iRows and the same columns, for a table that has outgrown its
+	' fixed row count.
+	Friend Function grow_rows(ByVal src(,) As String, ByVal iRows As Integer) As String(,)
+		Dim dst(iRows, UBound(src, 2)) As String
+		Dim r As Integer
+		Dim c As Integer
+		For r = 0 To UBound(src, 1)
+			For c = 0 To UBound(src, 2)
+				dst(r, c) = src(r, c)
+			Next
+		Next
+		Return dst
+	End Function
 End Module

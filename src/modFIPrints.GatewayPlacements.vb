@@ -72,7 +72,7 @@ Partial Module modFIPrints
 					If curstuplacement.Rows.Count > 0 Then
 						For rowctr = 0 To curstuplacement.Rows.Count - 1
 							reportrows = reportrows + 1
-							GrowGatewayRows(r, reportrows)
+							If reportrows > UBound(r, 1) Then r = grow_rows(r, reportrows * 2)
 							s = s + 1
 							r(reportrows, 0) = yearctr.ToString
 							r(reportrows, 12) = curstuplacement.Rows(rowctr).Item(0).ToString
@@ -270,7 +270,7 @@ Partial Module modFIPrints
 					If curstucert.Rows.Count > 0 Then
 						For rowctr = 0 To curstucert.Rows.Count - 1
 							reportrows = reportrows + 1
-							GrowGatewayRows(r, reportrows)
+							If reportrows > UBound(r, 1) Then r = grow_rows(r, reportrows * 2)
 							s = s + 1
 							r(reportrows, 0) = yearctr.ToString
 							r(reportrows, 12) = curstucert.Rows(rowctr).Item(0).ToString
@@ -483,14 +483,4 @@ Partial Module modFIPrints
 
 	End Sub
 
-	Private Sub GrowGatewayRows(ByRef r(,) As String, ByVal rows As Integer)
-		If rows <= r.GetUpperBound(0) Then Exit Sub
-		Dim n(rows * 2, r.GetUpperBound(1)) As String
-		For i As Integer = 0 To r.GetUpperBound(0)
-			For j As Integer = 0 To r.GetUpperBound(1)
-				n(i, j) = r(i, j)
-			Next j
-		Next i
-		r = n
-	End Sub
 End Module

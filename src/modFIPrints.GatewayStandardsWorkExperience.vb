@@ -96,7 +96,7 @@ Partial Module modFIPrints
                         If myTable.Rows.Count > 0 Then
                             For iCnt3 = 0 To myTable.Rows.Count - 1
                                 iCnt = iCnt + 1
-                                GrowGridRows(strGRIDS, iCnt)
+                                If iCnt > UBound(strGRIDS, 1) Then strGRIDS = grow_rows(strGRIDS, iCnt * 2)
                                 iYear = iYear + 1
                                 strGRIDS(iCnt, 0) = lYear.ToString
                                 strGRIDS(iCnt, 1) = myTable.Rows(iCnt3).Item(0).ToString
@@ -120,7 +120,7 @@ Partial Module modFIPrints
                                 If myTable.Rows.Count > 0 Then
                                     For iCnt3 = 0 To myTable.Rows.Count - 1
                                         iCnt2 = iCnt2 + 1
-                                        If iCnt2 > UBound(array, 1) Then array = GrowRows(array, iCnt2 * 2)
+                                        If iCnt2 > UBound(array, 1) Then array = grow_rows(array, iCnt2 * 2)
                                         array(iCnt2, 0) = "" & lYear.ToString
                                         array(iCnt2, 1) = "" & myTable.Rows(iCnt3).Item(0)
                                         ' The SELECT lists Credits before Level, so items 1 and 2
@@ -172,7 +172,7 @@ Partial Module modFIPrints
                         If myTable.Rows.Count > 0 Then
                             For iCnt3 = 0 To myTable.Rows.Count - 1
                                 iCnt = iCnt + 1
-                                GrowGridRows(strGRIDS, iCnt)
+                                If iCnt > UBound(strGRIDS, 1) Then strGRIDS = grow_rows(strGRIDS, iCnt * 2)
                                 iYear = iYear + 1
                                 strGRIDS(iCnt, 0) = lYear.ToString
                                 strGRIDS(iCnt, 1) = myTable.Rows(iCnt3).Item(0).ToString
@@ -217,7 +217,7 @@ Partial Module modFIPrints
                                         myCMD.Dispose()
                                         If temp <> "X" And bStarted = True Then
                                             iCnt2 = iCnt2 + 1
-                                            If iCnt2 > UBound(array, 1) Then array = GrowRows(array, iCnt2 * 2)
+                                            If iCnt2 > UBound(array, 1) Then array = grow_rows(array, iCnt2 * 2)
                                             array(iCnt2, 0) = "" & lYear.ToString
                                             array(iCnt2, 1) = "" & myTable.Rows(iCnt3).Item(0)
                                             array(iCnt2, 2) = "" & myTable.Rows(iCnt3).Item(2)
@@ -447,14 +447,6 @@ Partial Module modFIPrints
         wdata.Dispose()
         myWDABase.Dispose()
         cpd.RenderBlockText(vbCr)
-    End Sub
-
-    Private Sub GrowGridRows(ByRef grids(,) As String, ByVal iRow As Integer)
-        If iRow > grids.GetUpperBound(0) Then
-            Dim newGrids(iRow * 2, 1) As String
-            System.Array.Copy(grids, newGrids, grids.Length)
-            grids = newGrids
-        End If
     End Sub
 
 End Module

@@ -44,7 +44,7 @@ Partial Module modFIPrints
                     da.Fill(dt1)
                     g = 0
                     If dt1.Rows.Count > 0 Then
-                        If n + dt1.Rows.Count > sStarCourses.GetUpperBound(0) Then sStarCourses = GrowStarCourses(sStarCourses, n + dt1.Rows.Count)
+                        If n + dt1.Rows.Count > sStarCourses.GetUpperBound(0) Then sStarCourses = grow_rows(sStarCourses, n + dt1.Rows.Count)
                         For c = 0 To dt1.Rows.Count - 1
                             n = n + 1
                             g = g + 1
@@ -282,16 +282,5 @@ Partial Module modFIPrints
             cpd.RenderBlockText(vbCr)
         End If
     End Sub
-
-    Private Function GrowStarCourses(ByVal a(,) As String, ByVal rows As Integer) As String(,)
-        Dim b(rows, a.GetUpperBound(1)) As String
-        Dim i, m As Integer
-        For i = 0 To a.GetUpperBound(0)
-            For m = 0 To a.GetUpperBound(1)
-                b(i, m) = a(i, m)
-            Next m
-        Next i
-        Return b
-    End Function
 
 End Module

@@ -54,7 +54,7 @@ Partial Module modFIPrints
                 If dTable.Rows.Count > 0 Then
                     For i = 0 To dTable.Rows.Count - 1
                         ind1 = ind1 + 1
-                        If ind1 > UBound(vStars, 1) Then vStars = GrowRows(vStars, ind1 * 2)
+                        If ind1 > UBound(vStars, 1) Then vStars = grow_rows(vStars, ind1 * 2)
                         n_cou = n_cou + 1
                         vStars(ind1, 0) = yy.ToString
                         vStars(ind1, 1) = dTable.Rows(i).Item(0).ToString
@@ -80,7 +80,7 @@ Partial Module modFIPrints
                         If dtbl.Rows.Count > 0 Then
                             For ii = 0 To dtbl.Rows.Count - 1
                                 k = k + 1
-                                If k > UBound(vKim, 1) Then vKim = GrowRows(vKim, k * 2)
+                                If k > UBound(vKim, 1) Then vKim = grow_rows(vKim, k * 2)
                                 vKim(k, 0) = "" & yy.ToString
                                 ' The query returns Code, Credits, Level, Domain, Title, but the
                                 ' rows are stored in print order: year, code, level, credits,
@@ -222,17 +222,6 @@ Partial Module modFIPrints
             cpd.RenderBlockText(vbCr)
         End If
     End Sub
-
-    Private Function GrowRows(ByVal src(,) As String, ByVal rows As Integer) As String(,)
-        Dim dst(rows, UBound(src, 2)) As String
-        Dim r, c As Integer
-        For r = 0 To UBound(src, 1)
-            For c = 0 To UBound(src, 2)
-                dst(r, c) = src(r, c)
-            Next
-        Next
-        Return dst
-    End Function
 
 #End Region
 
