@@ -10,10 +10,6 @@ Public Class PrintingTests
         Return fi.My.MyProject.Forms.frmFIPrints
     End Function
 
-    Private Shared Function pages(ByVal f As fi.frmFIPrints) As List(Of String)
-        Return f.cpd1.Pages.Select(Function(p) Text.RegularExpressions.Regex.Replace(p.Text, "\s+", " ")).ToList()
-    End Function
-
     Private Shared Sub pick(ByVal l As ListBox, ByVal ParamArray sItems() As String)
         For Each s As String In sItems
             l.SetSelected(l.Items.IndexOf(s), True)

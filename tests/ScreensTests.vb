@@ -77,7 +77,7 @@ Public Class ScreensTests
             raise(f, "cmdSelect_Click")
             raise(f, "cmdProcPrint_Click")
             ' The merge puts a space before each value (modFI.Join), so runs of spaces count as one.
-            Dim pages = f.cpd1.Pages.Select(Function(p) Text.RegularExpressions.Regex.Replace(p.Text, "\s+", " ")).ToList()
+            Dim pages As List(Of String) = TestSupport.pages(f)
             Assert.Equal(2, pages.Count)
             Assert.Contains("Entry score report for Jane Brown", pages(0))
             Assert.Contains("NCEA Entry Score calculation", pages(0))
@@ -124,7 +124,7 @@ Public Class ScreensTests
             f.lstStudents.SetSelected(0, True)
             f.lstStudents.SetSelected(1, True)
             raise(f, "cmdProcPrint_Click")
-            Dim pages = f.cpd1.Pages.Select(Function(p) Text.RegularExpressions.Regex.Replace(p.Text, "\s+", " ")).ToList()
+            Dim pages As List(Of String) = TestSupport.pages(f)
             Assert.Equal(2, pages.Count)
             Assert.Contains("Placement letter for Jane Brown", pages(0))
             Assert.Contains("Placement letter for Aroha Ngata", pages(1))

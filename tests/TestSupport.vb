@@ -66,4 +66,9 @@ Friend Module TestSupport
             If s <> "" Then GetType(FlexCell.Grid).GetMethod(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, New Object() {e})
         Next
     End Sub
+
+    ' The printed pages' text, each run of white space as one space.
+    Friend Function pages(ByVal f As fi.frmFIPrints) As List(Of String)
+        Return f.cpd1.Pages.Select(Function(p) Text.RegularExpressions.Regex.Replace(p.Text, "\s+", " ")).ToList()
+    End Function
 End Module
