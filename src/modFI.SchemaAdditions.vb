@@ -113,11 +113,8 @@ L0:
             oUDL.InitialiseDataAdapter()
             Dim oDT As New DataTable
             oUDL.FillDataTable(oDT)
-            ' A query that fails, as on a missing table, or that returns no columns marks
-            ' Messages for creation.
-            If oDT.Columns.Count = 0 Then
-                DBA = True
-            End If
+            ' Only a query that fails, as on a missing table, marks Messages for creation: an
+            ' existing empty table is kept.
 
             oUDL.Dispose()
         Catch
@@ -285,11 +282,8 @@ L0:
             oUDL.InitialiseDataAdapter()
             Dim oDT As New DataTable
             oUDL.FillDataTable(oDT)
-            ' A query that fails, as on a missing table, or that returns no columns marks
-            ' UDLists for creation.
-            If oDT.Columns.Count = 0 Then
-                DBA = True
-            End If
+            ' Only a query that fails, as on a missing table, marks UDLists for creation: an
+            ' existing empty table is kept.
 
             oUDL.Dispose()
         Catch
