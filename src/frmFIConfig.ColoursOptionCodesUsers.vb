@@ -12,7 +12,7 @@ Partial Public Class frmFIConfig
         ' Only a value containing a backslash is used to open the dialog there; the "Not using
         ' Star" marker text is never passed as a folder.
         If InStr(txtStarPath.Text, "\") > 0 Then FolderBrowserDialog1.SelectedPath = txtStarPath.Text
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         ' Case-insensitive: any chosen path containing "\star" in any letter case passes this
         ' first check.
         If InStr(UCase(FolderBrowserDialog1.SelectedPath), "\STAR") > 0 Then
@@ -36,7 +36,7 @@ Partial Public Class frmFIConfig
             sStarPath = "Not using Star "
             optStar2.Checked = True
         End If
-        ' Runs on all three outcomes, so a failed pick replaces the saved path with the "Not using
+        ' Runs on all three outcomes (a cancel ends above), so a failed pick replaces the saved path with the "Not using
         ' Star" marker.
         save_default("StarPath", sStarPath)
     End Sub
@@ -287,7 +287,7 @@ Partial Public Class frmFIConfig
                             End If
                         End If
                         If bCheck = False Then
-                            If r < 47 Then
+                            If iRow > 0 And iRow < 47 Then
                                 ' Works from the bottom up so each cell is copied before it is
                                 ' overwritten. Row 47's old text is dropped, and the blank ends up
                                 ' at iRow.

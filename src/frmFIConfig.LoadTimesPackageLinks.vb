@@ -218,9 +218,9 @@ Partial Public Class frmFIConfig
 
     Private Sub txtCMPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCMPath.Click
 
-        FolderBrowserDialog1.ShowDialog()
-        ' The folder must contain "\CM" in any case and hold cm.mdb. Otherwise the stored CMPath
-        ' is cleared to "".
+        ' A cancelled dialog keeps the stored CMPath. Otherwise the folder must contain "\CM" in
+        ' any case and hold cm.mdb, or the stored CMPath is cleared to "".
+        If FolderBrowserDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If InStr(UCase(FolderBrowserDialog1.SelectedPath), "\CM") > 0 Then
             Dim ssel As String = FolderBrowserDialog1.SelectedPath
             ' A trailing backslash is trimmed so the path can be joined with "\cm.mdb".
@@ -250,7 +250,7 @@ Partial Public Class frmFIConfig
         If InStr(txtGatewayPath.Text, "\") > 0 Then
 
         End If
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         If InStr(UCase(FolderBrowserDialog1.SelectedPath), "\GW") > 0 Then
             Dim sselect As String = FolderBrowserDialog1.SelectedPath
             If sRight(sselect, 1) = "\" Then
@@ -271,7 +271,7 @@ Partial Public Class frmFIConfig
             MsgBox("Not a valid \gw path" & vbCr & "Please seek assistance from your IT person if neccesary")
             sGatewayPath = "Not using Gateway" : optgateway2.Checked = True
         End If
-        ' The Gateway path is saved on every outcome, success or failure.
+        ' The Gateway path is saved on every outcome but a cancel, success or failure.
         save_default("GatewayPath", sGatewayPath)
     End Sub
 

@@ -385,13 +385,13 @@ Partial Public Class frmFIPrints
             calculate_literacy_and_numeracy = "No"
             i2 = sTotalstandards(7)
             ' Request 197 passes when list 5 alone reaches 4, or lists 5 and 7 together do. When
-            ' the pair is needed, i2 becomes 2×list7 − 4. Example: list 5 = 1 and list 7 = 3
-            ' passes and leaves i2 = 2 for the 198 test.
+            ' the pair is needed, i2 becomes list5 + list7 − 4. Example: list 5 = 1 and list 7 = 3
+            ' passes and leaves i2 = 0 for the 198 test.
             If sTotalstandards(5) > 3 Then
                 If iRequest = 197 Then calculate_literacy_and_numeracy = "Passed"
             ElseIf sTotalstandards(5) + sTotalstandards(7) > 3 Then
                 If iRequest = 197 Then calculate_literacy_and_numeracy = "Passed"
-                i2 = i2 + sTotalstandards(7) - 4
+                i2 = i2 + sTotalstandards(5) - 4
             End If
             If sTotalstandards(6) > 3 Then
                 If iRequest = 198 Then calculate_literacy_and_numeracy = "Passed"

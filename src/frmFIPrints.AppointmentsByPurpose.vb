@@ -124,6 +124,8 @@ Partial Public Class frmFIPrints
 
                                     dtStudent = New DataTable
                                     rsStudent.FillDataTable(dtStudent)
+                                    ' A student no longer in Students is counted as non-student.
+                                    iCol = 28
                                     If dtStudent.Rows.Count > 0 Then
                                         sYearlevel = dtStudent.Rows(0)(0)
                                         sGender = dtStudent.Rows(0)(1)

@@ -211,6 +211,8 @@ Partial Public Class frmFIPrints
 
           End If
         Next row
+        ' Only the filled rows are kept, so the sort and the print loop see no blank rows.
+        grdAnalysis.Rows = row1 + 1
       End If
       ocb.Dispose()
 
@@ -528,6 +530,8 @@ Partial Public Class frmFIPrints
             End If
           End If
         Next row
+        ' Only the filled rows are kept, so the sort and the print loop see no blank rows.
+        grdAnalysis.Rows = row1 + 1
       End If
       ocb.Dispose()
 

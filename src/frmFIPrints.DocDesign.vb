@@ -4,10 +4,10 @@ Partial Public Class frmFIPrints
     Private Sub grdDocs_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles grdDocs.Click
         ' Get started linking data to text in doc
         Dim iRow As Integer = grdDocs.MouseRow
-        ' iDocrow takes the clicked row before the header check, so it changes even when no
-        ' document row was hit.
-        iDocrow = iRow
+        ' iDocrow takes only a document row, so a click on the header or below the rows keeps
+        ' the loaded document's row.
         If iRow > 0 Then
+            iDocrow = iRow
             ' bLoading stays True while the controls are filled, so the title and option handlers
             ' neither copy values back to the grid nor save.
             bLoading = True

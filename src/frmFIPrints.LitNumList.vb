@@ -159,6 +159,8 @@ Partial Public Class frmFIPrints
                         grdAnalysis.Cell(iR, 3).Text = "" + dr.Item(5).ToString
                     End If
                 Next
+                ' Only the filled rows are kept, so the sort and the print loop see no blank rows.
+                grdAnalysis.Rows = iR + 1
             End If
 
             myData.Dispose()

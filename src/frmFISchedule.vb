@@ -502,11 +502,12 @@ show_appointments_setup:
         Else
             ' Clicked on a row so display the appointment for that line if any
             iRowLast = vsfDay.MouseRow
-            ' A MouseRow of -1 is treated as the last row, so a drag released below the grid runs
-            ' to the end.
+            ' A MouseRow of -1 is treated as the last row, so a drag pressed or released below the
+            ' grid runs to the end.
             If iRowLast = -1 Then
                 iRowLast = vsfDay.Rows - 1
             End If
+            If iRowFirst = -1 Then iRowFirst = vsfDay.Rows - 1
             ' Swapped so an upward drag gives the same range as a downward one.
             If iRowLast < iRowFirst Then
                 iHold = iRowFirst

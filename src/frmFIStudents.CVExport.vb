@@ -59,7 +59,7 @@ Partial Public Class frmFIStudents
                 ' courses, placements, pathways and subjects are left out because their parsers
                 ' use "|" as the field separator. Entry 52 is included, so an event's parts print
                 ' on one line.
-                Case 52, 61 To 66, 69 To 75, 78 To 84, 87 To 93, 96 To 102, 105 To 111, 114 To 120, 123, 191 To 199
+                Case 52, 61 To 66, 69 To 75, 78 To 84, 87 To 93, 96 To 102, 105 To 111, 114 To 120, 123, 191 To 196, 199
                     p1 = InStr(temp, "|")
                     Do While p1 > 0
                         ' The Mid statement overwrites the "|" in place with one space, so the

@@ -595,7 +595,7 @@ Partial Public Class frmFIStudents
         Dim doc As New C1.C1PrintDocument.C1PrintDocument
         Dim o = doc
 
-        o.DefaultUnit = UnitTypeEnum.Inch
+        o.DefaultUnit = UnitTypeEnum.Mm
         o.PageHeader.Height = 20
         o.PageFooter.Height = 20
 

@@ -146,19 +146,32 @@ Partial Public Class frmFIUtils
                     ' Duplicates are found by family name, first names and birth date, not by SMS
                     ' number.
                     If t.Rows.Count > 1 Then
+                        ' One row stays: the first without the exported number, or the first row
+                        ' when all hold it. Only the other rows holding the number are deleted.
+                        Dim lKeep As Long = -1, iGone As Integer = 0
+                        For Each oRow As DataRow In t.Rows
+                            If "" & oRow("SMS Number") = sms Then
+                                iGone += 1
+                            ElseIf lKeep = -1 Then
+                                lKeep = oRow("ID")
+                            End If
+                        Next
+                        If lKeep = -1 Then lKeep = t.Rows(0)("ID") : iGone -= 1
                         t.Dispose()
                         sa.Dispose()
 
-                        lst1.Items.Add("Duplicate removed")
-                        If lst1.Items.Count > 20 Then
-                            lst1.TopIndex = lst1.Items.Count - 20
+                        If iGone > 0 Then
+                            lst1.Items.Add("Duplicate removed")
+                            If lst1.Items.Count > 20 Then
+                                lst1.TopIndex = lst1.Items.Count - 20
+                            End If
+                            lst1.Refresh()
+                            d = d + iGone
                         End If
-                        lst1.Refresh()
-                        d = d + 1
 
-                        ' The delete must come before the update; the other way round, every
-                        ' matching row would carry the exported number and all would be deleted.
-                        sSQL = "Delete * from [Students] where [Family name] = '" & twinapostrophes(familyname) & "' and [First names] = '" & twinapostrophes(firstname) & "' and [Date of Birth] = '" & twinapostrophes(dob) & "' and [SMS Number] = '" & twinapostrophes(sms) & "'"
+                        ' The delete comes first; the update then gives the row that stays the
+                        ' exported number.
+                        sSQL = "Delete * from [Students] where [Family name] = '" & twinapostrophes(familyname) & "' and [First names] = '" & twinapostrophes(firstname) & "' and [Date of Birth] = '" & twinapostrophes(dob) & "' and [SMS Number] = '" & twinapostrophes(sms) & "' and [ID] <> " & lKeep
                         sd = New WDABase
                         sd.update(sSQL)
                         sd.Dispose()

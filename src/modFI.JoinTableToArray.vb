@@ -103,10 +103,11 @@ Partial Module modFI
       s2 = VB.Left(s2, b - 1)
     End If
 		
-		'changing all \f0 but \f10 according to remap
+		'changing all \f0 but \f10 according to remap; Chr(1) marks a done reference until the end
     For c = l2 To 0 Step -1
-      s2 = Replace(s2, "\f" & c, "\f" & RemapArr(c), 1, -1)
+      s2 = Replace(s2, "\f" & c, "\f" & Chr(1) & RemapArr(c), 1, -1)
     Next
+    s2 = Replace(s2, "\f" & Chr(1), "\f")
 		
 		' joining rtf
 		Join = s1 & s2

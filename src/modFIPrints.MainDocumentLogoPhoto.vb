@@ -104,7 +104,13 @@ Partial Module modFIPrints
                         render_photograph(cpd, lrec, ltoppos, 2)
                     Case ("Spec.table(201)")
                         ltoppos = cpd.LastRenderedInfo.RenderedArea.Bottom
-                        render_personal_qualities(cpd, lrec, ltoppos)
+                        ' 201 is the personal qualities table in employer letters and Goals 14 in
+                        ' student documents, which have no employer.
+                        If lEmprec > 0 Then
+                            render_personal_qualities(cpd, lrec, ltoppos)
+                        Else
+                            render_goals(cpd, lrec, ltoppos, 201)
+                        End If
                     Case ("Spec.table(202)")
                         ltoppos = cpd.LastRenderedInfo.RenderedArea.Bottom
                         render_vocational(cpd, lrec, ltoppos)

@@ -157,7 +157,7 @@ Partial Module modFIPrints
                     Case 91
                         fname = "Achievements13"
                         coltitle = "Year 13 Achievements"
-                    Case 137
+                    Case 100
                         fname = "Achievements14"
                         coltitle = "Year 14 Achievements"
                 End Select
@@ -337,7 +337,7 @@ Partial Module modFIPrints
                     Case 92
                         fname = "Goals13"
                         coltitle = "Year 13 Goals"
-                    Case 138
+                    Case 101
                         fname = "Goals14"
                         coltitle = "Year 14 Goals"
                 End Select

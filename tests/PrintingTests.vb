@@ -97,6 +97,29 @@ Public Class PrintingTests
         End Try
     End Sub
 
+    ' Analysis by purpose: an appointment whose student is no longer on file counts as non-student.
+    <Fact>
+    Public Sub Appointments_analysis_by_purpose_counts_a_removed_students_appointment_as_non_student()
+        Dim f As fi.frmFIPrints = open_prints()
+        student("Brown", "Tom", "10", "10A", "Dest10", "", "M")
+        query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[Purpose],[User]) Select '03/03/2025', '9.00am', 'Brown, Tom', [ID], 'Initial interview', 'x' From [Students]")
+        query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[Purpose],[User]) Values ('04/03/2025', '9.00am', 'Lee, Sam', 999, 'Initial interview', 'x')")
+        Try
+            f.Show()
+            raise(f, "cmdPredesignedanalyses_Click")
+            f.lstAnalyses.SelectedIndex = 3
+            f.optPurpose.Checked = True
+            f.dtp1.Value = New Date(2025, 3, 1)
+            f.dtp2.Value = New Date(2025, 3, 31)
+            f.cmbUsers.Text = "All advisors"
+            raise(f, "cmdPrintAnalyses_Click")
+            ' Year 10 males are column 10, non-students column 28.
+            Assert.Equal("Initial interview|1|1", String.Join("|", {0, 10, 28}.Select(Function(c) f.grdAnalysis.Cell(2, c).Text)))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Student_export_after_user_designed_lists_shows_the_groups_and_writes_a_text_file_for_each_student_of_the_chosen_year()
         Dim f As fi.frmFIPrints = open_prints()
@@ -177,6 +200,19 @@ Public Class PrintingTests
         End Try
     End Sub
 
+    ' Level 2 writing (198) takes list 6 credits plus what lists 5 and 7 leave after reading's 4.
+    <Fact>
+    Public Sub Level_2_writing_counts_only_the_reading_credits_left_over()
+        Dim f As fi.frmFIPrints = open_prints()
+        Try
+            Dim m As Reflection.MethodInfo = f.GetType().GetMethod("calculate_literacy_and_numeracy", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim sPassed As String = "x|90724|y|1|A~x|90721|y|3|A~x|90720|y|2|A~"
+            Assert.Equal("Passed No", m.Invoke(f, {sPassed, 197}) & " " & m.Invoke(f, {sPassed, 198}))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Interests_analysis_counts_favourite_and_best_subjects()
         Dim f As fi.frmFIPrints = open_prints()
@@ -221,6 +257,10 @@ Public Class PrintingTests
             click(f.grdTables, 2, 1)
             r.Rtf = query("Select [Contents] from [Documents] Where [Title] = ?", "Title").Rows(0)(0).ToString
             Assert.Equal("{Spec.table(95)} ", r.Lines(0))
+            ' A click below the documents keeps the loaded one, so its type is still saved.
+            click(f.grdDocs, -1, 1)
+            f.optEmployer.Checked = True
+            Assert.Equal("Employer", query("Select [Type] from [Documents] Where [Title] = ?", "Title").Rows(0)(0))
         Finally
             f.Dispose()
         End Try

@@ -350,6 +350,27 @@ Public Class RecordsTests
         End Try
     End Sub
 
+    ' A folder dialog for the CM, Gateway or Star path that is cancelled keeps the stored path.
+    <Fact>
+    Public Sub A_cancelled_path_dialog_keeps_the_stored_CM_Gateway_and_Star_paths()
+        new_database()
+        log_on()
+        fi.modFI.save_default("CMPath", "C:\cm")
+        fi.modFI.save_default("GatewayPath", "C:\gw")
+        fi.modFI.save_default("StarPath", "C:\star")
+        Dim c As fi.frmFIConfig = open_config()
+        Try
+            For Each sBox As String In {"txtCMPath_Click", "txtGatewayPath_Click", "txtStarPath_Click"}
+                answer("Cancel")
+                raise(c, sBox)
+            Next
+        Finally
+            c.Close()
+            fi.My.MyProject.Forms.frmFIMain = Nothing
+        End Try
+        Assert.Equal("C:\cm|C:\gw|C:\star", String.Join("|", {"CMPath", "GatewayPath", "StarPath"}.Select(AddressOf fi.modFI.get_default)))
+    End Sub
+
     ' Student-module rights are kept per year. (Their reader, frmFIStudents.load_student_settings,
     ' acts only for a student logon, which this program never makes.)
     <Fact>

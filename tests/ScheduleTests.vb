@@ -64,6 +64,11 @@ Public Class ScheduleTests
             click(f.vsfmonth, rc(0), rc(1), True)
             Assert.Equal(0, f.TabControl1.SelectedIndex)
             Assert.Equal("3 interviews listed", f.lblCount.Text)
+            ' A drag pressed below the slots and released on the first shows the range's first booking.
+            For Each s As String In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
+                GetType(FlexCell.Grid).GetMethod(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.vsfDay, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 10, If(s = "OnMouseDown", 5000, f.vsfDay.Row(0).Height + 5), 0)})
+            Next
+            Assert.Equal("Jane Brown", f.txtStudent.Text)
             click(f.vsfDay, 3, 1)
             f.cmbOthers.Text = "Planning meeting"
         Finally
@@ -177,6 +182,10 @@ Public Class ScheduleTests
             f.Show()
             raise(f, "Button1_Click_1")
             Assert.Equal("8.00am", f.vsfSched.Cell(1, 1).Text)
+            ' A right-click on Monday's heading changes nothing; one on a time puts a blank above it.
+            click(f.vsfSched, 0, 1, oButton:=MouseButtons.Right)
+            click(f.vsfSched, 1, 1, oButton:=MouseButtons.Right)
+            Assert.Equal("|8.00am", f.vsfSched.Cell(1, 1).Text & "|" & f.vsfSched.Cell(2, 1).Text)
             ' Today's first slot changed, its second cleared: the gap closes up.
             f.vsfSched.Cell(1, d).Text = "7.45am"
             f.vsfSched.Cell(2, d).Text = ""

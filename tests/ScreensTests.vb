@@ -64,8 +64,9 @@ Public Class ScreensTests
         ' 5 reading and writing credits this year.
         run("Update [Students] Set [Date of Birth] = ?, [NZQA] = ? Where [Family name] = ?", Format(Today.AddDays(1).AddYears(-16), "dd/MM/yyyy"),
             "2020|90724 Reading|2|1|A|~" & Today.Year & "|90721 Reading and writing|2|5|M|~", "Brown")
+        run("Update [Students] Set [Goals14] = ? Where [Family name] = ?", "01/02/2026|Get a part-time job|01/06/2026||Going well" & ChrW(241), "Brown")
         run("Insert Into [Documents] ([Title],[Type],[Contents],[Logo],[Position],[Size],[Format]) Values (?,?,?,?,?,?,?)", "Entry score letter", "Student",
-            "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}\viewkind4\uc1\pard\fs20\par Entry score report for \{Spec.col(102)\} \{Spec.col(101)\} \par Age \{Spec.col(299)\} \par\{Spec.table(113)\} \par\{Spec.table(110)\} \par\{Spec.table(112)\} \par Careers Adviser\par}",
+            "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}\viewkind4\uc1\pard\fs20\par Entry score report for \{Spec.col(102)\} \{Spec.col(101)\} \par Age \{Spec.col(299)\} \par\{Spec.table(113)\} \par\{Spec.table(110)\} \par\{Spec.table(112)\} \par Careers Adviser\par\{Spec.table(201)\} \par}",
             "", "0", "1", 0)
         Dim f As fi.frmFIPrints = fi.My.MyProject.Forms.frmFIPrints
         Try
@@ -89,6 +90,9 @@ Public Class ScreensTests
             ' leaves 2, too few for writing.
             Assert.Contains("Standards Summary (All years) Level Standards Taken Standards Achieved Credits Taken Credits Achieved 1 2 2 2 6 6 3 4 5", pages(0))
             Assert.Contains("Level 2 Reading Passed Level 2 Writing UE Numeracy", pages(0))
+            ' In a student document 201 is Goals 14.
+            Assert.Contains("Year 14 Goals", pages(0))
+            Assert.Contains("Get a part-time job", pages(0))
             Assert.Contains("Entry score report for Aroha Ngata", pages(1))
             Assert.Contains("48 pts", pages(1))
             Assert.DoesNotContain("Jane", pages(1))
@@ -97,6 +101,15 @@ Public Class ScreensTests
             ' The hidden main window that lstDocs_Click used: its message timer must not outlive the test.
             fi.My.MyProject.Forms.frmFIMain = Nothing
         End Try
+    End Sub
+
+    ' Merging two RTF pieces joins their font tables; the second piece's fonts point at the joined
+    ' table, each font once, even where one font's new number is another's old one.
+    <Fact>
+    Public Sub Merged_rtf_pieces_keep_each_texts_own_font()
+        Dim s As String = fi.modFI.Join("{\rtf1{\fonttbl{\f0\fnil Arial;}}\f0 One}", "{\rtf1{\fonttbl{\f0\fnil Times;}{\f1\fnil Arial;}}\f0 Two \f1 Three}}")
+        Assert.Contains("{\fonttbl{\f0\fnil Arial;}{\f1\fnil Times;}}", s)
+        Assert.EndsWith("\f1 Two \f0 Three}", s)
     End Sub
 
     ' Employer letters: the highlighted employers' placements are listed, and each selected one gets a letter.
@@ -110,7 +123,7 @@ Public Class ScreensTests
             run("Insert Into [Experiences2] ([Student ID],[Title],[Employer ID]) Select s.[ID], 'Placement', e.[ID] From [Students] s, [Employers] e Where s.[Family name] = ? And e.[Employer] = ?", s(0), s(2))
         Next
         run("Insert Into [Documents] ([Title],[Type],[Contents],[Logo],[Position],[Size],[Format]) Values (?,?,?,?,?,?,?)", "Placement letter", "Employer",
-            "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}\viewkind4\uc1\pard\fs20\par Placement letter for \{Spec.col(102)\} \{Spec.col(101)\} \par}",
+            "{\rtf1\ansi\ansicpg1252\deff0\deflang1033{\fonttbl{\f0\fnil\fcharset0 Arial;}}\viewkind4\uc1\pard\fs20\par Placement letter for \{Spec.col(102)\} \{Spec.col(101)\} \par\{Spec.table(201)\} \par}",
             "", "0", "1", 0)
         Dim f As fi.frmFIPrints = fi.My.MyProject.Forms.frmFIPrints
         Try
@@ -127,6 +140,8 @@ Public Class ScreensTests
             Dim pages As List(Of String) = TestSupport.pages(f)
             Assert.Equal(2, pages.Count)
             Assert.Contains("Placement letter for Jane Brown", pages(0))
+            ' In an employer letter 201 is the personal qualities table.
+            Assert.Contains("Personal Qualities", pages(0))
             Assert.Contains("Placement letter for Aroha Ngata", pages(1))
         Finally
             f.Dispose()

@@ -209,4 +209,23 @@ Public Class StudentsTests
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal("11A angata", String.Join(" ", dt.Rows(0).ItemArray))
     End Sub
+
+    ' The CV export writes each goal's fields on their own lines, Year 14's as the other years'.
+    <Fact>
+    Public Sub CV_export_lists_each_year_14_goal_field_on_its_own_line()
+        Dim sFolder As String = new_data()
+        run("Insert Into [Students] ([Family name],[First names],[Yearlevel],[Goals14]) Values (?,?,?,?)", "Hill", "Tom", "14", "01/02/2026|Get a part-time job|01/06/2026||Going well" & ChrW(241))
+        Dim f As fi.frmFIStudents = open_students()
+        Try
+            pick(f, "Hill")
+            f.sfd1.InitialDirectory = sFolder
+            answer("Save")
+            answer("OK")
+            raise(f, "cmdExport4CV_Click")
+        Finally
+            f.Close()
+        End Try
+        Dim sText As String = File.ReadAllText(Path.Combine(sFolder, "hillt.txt"))
+        Assert.Contains("Year 14 Goals : " & vbCrLf & vbCrLf & "   Date 01/02/2026" & vbCrLf & "   Goal Get a part-time job" & vbCrLf, sText)
+    End Sub
 End Class

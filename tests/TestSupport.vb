@@ -56,16 +56,33 @@ Friend Module TestSupport
 
     ' A left click on a grid cell through the grid's own mouse handling (the grid is not scrolled).
     ' It lands near the cell's left edge, which is inside the grid even where a wide column runs
-    ' past the grid's visible width.
-    Friend Sub click(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer, Optional ByVal bDouble As Boolean = False)
-        Dim x As Integer = Math.Min(g.Column(c).Width \ 2, 10), y As Integer = g.Row(r).Height \ 2
+    ' past the grid's visible width. Row -1 is a click below the rows.
+    Friend Sub click(ByVal g As FlexCell.Grid, ByVal r As Integer, ByVal c As Integer, Optional ByVal bDouble As Boolean = False, Optional ByVal oButton As MouseButtons = MouseButtons.Left)
+        Dim x As Integer = Math.Min(g.Column(c).Width \ 2, 10), y As Integer = If(r < 0, Short.MaxValue, g.Row(r).Height \ 2)
         For i As Integer = 0 To c - 1 : x += g.Column(i).Width : Next
         For i As Integer = 0 To r - 1 : y += g.Row(i).Height : Next
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        Dim e As New MouseEventArgs(oButton, 1, x, y, 0)
         For Each s As String In {"OnMouseDown", "OnMouseUp", "OnClick", If(bDouble, "OnDoubleClick", "")}
             If s <> "" Then GetType(FlexCell.Grid).GetMethod(s, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, New Object() {e})
         Next
     End Sub
+
+    ' Answers the next modal dialog (a message box, a folder or file dialog) by clicking its button
+    ' with this text, as a user would.
+    Friend Sub answer(ByVal sButton As String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   Dim b As Button = buttons(f).FirstOrDefault(Function(x) x.Text.Replace("&", "") = sButton)
+                                   If b IsNot Nothing Then t.Dispose() : b.PerformClick() : Return
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Function buttons(ByVal c As Control) As IEnumerable(Of Button)
+        Return c.Controls.OfType(Of Button).Concat(c.Controls.Cast(Of Control).SelectMany(AddressOf buttons))
+    End Function
 
     ' The printed pages' text, each run of white space as one space.
     Friend Function pages(ByVal f As fi.frmFIPrints) As List(Of String)

@@ -187,6 +187,28 @@ Public Class UtilitiesTests
         End Try
     End Sub
 
+    ' Duplicate removal: of two rows for one student, one stays even when both hold the exported
+    ' SMS number; rows that don't hold it are not counted as removed.
+    <Fact>
+    Public Sub Duplicate_removal_keeps_one_row_of_each_student_and_counts_only_rows_removed()
+        Dim sFolder As String = new_database()
+        For Each s As String In {"Ngata|Aroha|555", "Ngata|Aroha|555", "Hill|Tom|", "Hill|Tom|"}
+            run("Insert Into [Students] ([Family name],[First names],[Date of Birth],[SMS Number]) Values (?,?,?,?)", s.Split("|"c)(0), s.Split("|"c)(1), "01/02/2008", s.Split("|"c)(2))
+        Next
+        File.WriteAllText(Path.Combine(sFolder, "selbetor.csv"),
+            "S,555,x,Ngata,x,x,x,Aroha,x,x,x,x,x,x,x,x,01/02/2008" & vbCrLf & "S,777,x,Hill,x,x,x,Tom,x,x,x,x,x,x,x,x,01/02/2008" & vbCrLf)
+        Dim f As fi.frmFIUtils = open_utils()
+        Try
+            answer("OK")
+            raise(f, "cmdTelriza_Click")
+            Assert.Equal(1, query("Select [ID] from [Students] where [Family name] = ?", "Ngata").Rows.Count)
+            Assert.Equal(2, query("Select [ID] from [Students] where [SMS Number] = ?", "777").Rows.Count)
+            Assert.Equal(1, f.lst1.Items.Cast(Of String).Count(Function(s) s = "Duplicate removed"))
+        Finally
+            close_utils(f)
+        End Try
+    End Sub
+
     ' Compact and repair: old appointments go, fi.mdb is swapped for its compacted copy (Timer2-4
     ' run one after another), the backups stay.
     <Fact>
