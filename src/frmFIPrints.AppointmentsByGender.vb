@@ -104,9 +104,9 @@ Partial Public Class frmFIPrints
 								Student.FillDataTable(StudentTable)
 								'Set the appropriate Cell text
 								If StudentTable.Rows.Count > 0 Then
-									s_Year = StudentTable.Rows(0)(0)
-									s_Gender = StudentTable.Rows(0)(1)
-									s_Ethnicity = get_ethnicity(StudentTable.Rows(0)(2))
+									s_Year = "" & StudentTable.Rows(0)(0)
+									s_Gender = "" & StudentTable.Rows(0)(1)
+									s_Ethnicity = get_ethnicity("" & StudentTable.Rows(0)(2))
 									' Year 7 maps to grid row 2 and year 14 to row 9. A year
 									' outside 7–14 falls outside the year rows.
 									si_grdCol = Val(s_Year) - 5

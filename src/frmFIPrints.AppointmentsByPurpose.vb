@@ -127,9 +127,9 @@ Partial Public Class frmFIPrints
                                     ' A student no longer in Students is counted as non-student.
                                     iCol = 28
                                     If dtStudent.Rows.Count > 0 Then
-                                        sYearlevel = dtStudent.Rows(0)(0)
-                                        sGender = dtStudent.Rows(0)(1)
-                                        sEthnicity = get_ethnicity(dtStudent.Rows(0)(2))
+                                        sYearlevel = "" & dtStudent.Rows(0)(0)
+                                        sGender = "" & dtStudent.Rows(0)(1)
+                                        sEthnicity = get_ethnicity("" & dtStudent.Rows(0)(2))
                                         ' The grid groups each year level as an M, F, T triple
                                         ' starting at columns 1, 4, 7 and so on up to 22. Columns
                                         ' 25 to 27 hold overall counts and 28 non-students. An

@@ -81,6 +81,9 @@ Public Class PrintingTests
         For Each sDate As String In {"03/03/2025", "04/03/2025"}
             query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[User]) Select ?, '9.00am', 'Brown, Tom', [ID], 'x' From [Students]", sDate)
         Next
+        ' A year 11 student whose gender and ethnicity were never entered.
+        run("Insert Into [Students] ([Family name],[First names],[Yearlevel]) Values (?,?,?)", "Lee", "Sam", "11")
+        query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[User]) Select '05/03/2025', '9.00am', 'Lee, Sam', [ID], 'x' From [Students] Where [Family name] = 'Lee'")
         Try
             f.Show()
             raise(f, "cmdPredesignedanalyses_Click")
@@ -101,7 +104,8 @@ Public Class PrintingTests
     <Fact>
     Public Sub Appointments_analysis_by_purpose_counts_a_removed_students_appointment_as_non_student()
         Dim f As fi.frmFIPrints = open_prints()
-        student("Brown", "Tom", "10", "10A", "Dest10", "", "M")
+        ' Tom's ethnicity was never entered.
+        run("Insert Into [Students] ([Family name],[First names],[Yearlevel],[Gender]) Values (?,?,?,?)", "Brown", "Tom", "10", "M")
         query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[Purpose],[User]) Select '03/03/2025', '9.00am', 'Brown, Tom', [ID], 'Initial interview', 'x' From [Students]")
         query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[Purpose],[User]) Values ('04/03/2025', '9.00am', 'Lee, Sam', 999, 'Initial interview', 'x')")
         Try
