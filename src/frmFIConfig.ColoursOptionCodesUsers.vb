@@ -36,8 +36,8 @@ Partial Public Class frmFIConfig
             sStarPath = "Not using Star "
             optStar2.Checked = True
         End If
-        ' Runs on all three outcomes (a cancel ends above), so a failed pick replaces the saved path with the "Not using
-        ' Star" marker.
+        ' Runs on all three outcomes (a cancel ends above), so a failed pick replaces the saved
+        ' path with the "Not using Star" marker.
         save_default("StarPath", sStarPath)
     End Sub
 

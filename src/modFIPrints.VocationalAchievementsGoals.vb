@@ -129,7 +129,7 @@ Partial Module modFIPrints
                             lfield = 91
                         Case "14"
                             coltitle = "Year 14 Achievements"
-                            lfield = 137
+                            lfield = 100
                     End Select
                     fname = "Achievements" & stemp
                 End If
@@ -309,7 +309,7 @@ Partial Module modFIPrints
                             lfield = 92
                         Case "14"
                             coltitle = "Year 14 Goals"
-                            lfield = 138
+                            lfield = 101
                     End Select
                     fname = "Goals" & stemp
                 End If
