@@ -480,7 +480,7 @@ Partial Public Class frmFIPrints
             ' With no matching student, year and group stay empty. "||" is never in the year list,
             ' so such appointments are dropped.
             If dtt2.Rows.Count > 0 Then
-              sYearLevel = dtt2.Rows(0).Item(0)
+              sYearLevel = "" & dtt2.Rows(0).Item(0)
               sgroup = "" & dtt2.Rows(0).Item(1)
             End If
             dtt2.Dispose()

@@ -386,10 +386,10 @@ Partial Public Class frmFIPrints
                                     ElseIf iElements(5) + iElements(7) > 3 Then
                                         sPassed = "Passed"
                                         ' iTmp changes only when element 7 was needed for column
-                                        ' 14, and it becomes twice the combined element 7 less 4.
-                                        ' With element 5 at 2 and element 7 at 3, iTmp is 2, so
-                                        ' column 15 then needs element 6 of at least 2.
-                                        iTmp = iTmp + iElements(7) - 4
+                                        ' 14, and it becomes what elements 5 and 7 leave over 4.
+                                        ' With element 5 at 2 and element 7 at 3, iTmp is 1, so
+                                        ' column 15 then needs element 6 of at least 3.
+                                        iTmp = iTmp + iElements(5) - 4
                                     End If
                                     If iElements(6) > 3 Then
                                         sPassed1 = "Passed"

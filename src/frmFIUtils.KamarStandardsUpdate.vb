@@ -157,7 +157,7 @@ Partial Public Class frmFIUtils
 											.Cell(.Rows - 1, j).Text = sLeft(A, i - 1)
 											If j = 3 Then
 												If InStr(.Cell(.Rows - 1, j).Text, " ") > 0 Then
-													.Cell(.Rows - 1, j).Text = sLeft(.Cell(.Rows - 1, j).Text, InStr(.Cell(.Rows - 1, j).Text, " "))
+													.Cell(.Rows - 1, j).Text = sLeft(.Cell(.Rows - 1, j).Text, InStr(.Cell(.Rows - 1, j).Text, " ") - 1)
 												End If
 											End If
 											A = sRight(A, Len(A) - i)

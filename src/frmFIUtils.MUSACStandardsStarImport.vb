@@ -120,10 +120,10 @@ Partial Public Class frmFIUtils
                             Do While iFirst > 0
                                 iColCounter = iColCounter + 1
                                 grdHold.Cell(grdHold.Rows - 1, iColCounter).Text = sLeft(sPart, iFirst - 1)
-                                ' The code column is cut back at its first space.
+                                ' The code column is cut back to the text before its first space.
                                 If iColCounter = 3 Then
                                     If InStr(.Cell(.Rows - 1, iColCounter).Text, " ") > 0 Then
-                                        grdHold.Cell(grdHold.Rows - 1, iColCounter).Text = sLeft(grdHold.Cell(grdHold.Rows - 1, iColCounter).Text, InStr(grdHold.Cell(grdHold.Rows - 1, iColCounter).Text, " "))
+                                        grdHold.Cell(grdHold.Rows - 1, iColCounter).Text = sLeft(grdHold.Cell(grdHold.Rows - 1, iColCounter).Text, InStr(grdHold.Cell(grdHold.Rows - 1, iColCounter).Text, " ") - 1)
                                     End If
                                 End If
                                 sPart = sRight(sPart, Len(sPart) - iFirst)

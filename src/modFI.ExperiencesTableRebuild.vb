@@ -91,8 +91,8 @@ Partial Module modFI
         End Try
 
         If blnSuccess Then
-            ' An error on any row ends the whole copy without a message. Rows already inserted
-            ' stay in Experiences2, because no transaction wraps them.
+            ' A row that cannot be inserted is skipped without a message and the copy goes on with
+            ' the next. An error reading the old rows copies nothing.
             Try
                 'find all existing records
                 Dim i As Integer
@@ -288,6 +288,7 @@ Partial Module modFI
                         ' icnt is reused to hold the number of rows affected, and that number is
                         ' not checked.
                         icnt = datX.Command.ExecuteNonQuery
+                        Catch
                         Finally
                             If datX.Command IsNot Nothing Then datX.Command.Dispose()
                             datX.Dispose()

@@ -48,6 +48,7 @@ Partial Module modFI
 
             oleDbadapter.Dispose()
             oledbcmd.Dispose()
+            oledbcon.Close()
 
         Catch oerror As Exception
             bsuccess = False
@@ -74,6 +75,7 @@ Partial Module modFI
 
             i = ALRITRACommand.ExecuteNonQuery()
             ALRITRACommand.Dispose()
+            ALRITRAConnection.Close()
 
             If i = 0 Then
                 bSuccess = False
@@ -102,6 +104,7 @@ Partial Module modFI
 
             i = ALRITRACommand.ExecuteNonQuery()
             ALRITRACommand.Dispose()
+            ALRITRAConnection.Close()
 
             If i = 0 Then
                 bSuccess = False

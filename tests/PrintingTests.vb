@@ -183,8 +183,9 @@ Public Class PrintingTests
         Dim f As fi.frmFIPrints = open_prints()
         File.AppendAllText(Path.Combine(fi.modFI.sDbasepath, "standards.txt"), "90001*1*English*Read texts*1*6*Y*I*x*x*x*English*" & vbCrLf & "90002*1*English*Write texts*1*5*Y*I*x*x*x*English*" & vbCrLf)
         student("Hill", "Tom", "11", "11C", "NZQA", "English|90001 Read texts|1|6|M|6~English|90002|1|5|A|5~")
-        student("Ngata", "Aroha", "12", "12B", "NZQA", "English|90002 Write texts|1|5|E|5~")
+        student("Ngata", "Aroha", "12", "12B", "NZQA", "English|90002 Write texts|1|5|E|5~English|90724|2|1|A|1~English|90721|2|3|A|3~English|90720|2|2|A|2~")
         ' Each year's page lists its own students; results stored with a title count (6 + 5).
+        ' Aroha's reading passes with elements 5 and 7 (1 + 3), so none are left for writing (2).
         Try
             f.Show()
             raise(f, "cmdPredesignedlists_Click")
@@ -198,7 +199,31 @@ Public Class PrintingTests
             Assert.Contains("details for year 11", p(0))
             Assert.Contains("Hill, Tom 11C 11 Passed Students : 1", p(0))
             Assert.Contains("details for year 12", p(1))
-            Assert.Contains("Ngata, Aroha 12B 5 Students : 1", p(1))
+            Assert.Contains("Ngata, Aroha 12B 5 1 2 3 Passed Students : 1", p(1))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    ' Appointments list by year: a student whose year was never entered is left out of the chosen year.
+    <Fact>
+    Public Sub Appointments_list_by_year_prints_only_the_chosen_years_appointments()
+        Dim f As fi.frmFIPrints = open_prints()
+        run("Insert Into [Students] ([Family name],[First names],[Yearlevel]) Values (?,?,?)", "Brown", "Tom", "10")
+        run("Insert Into [Students] ([Family name],[First names]) Values (?,?)", "Lee", "Sam")
+        query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[Purpose],[User]) Select '03/03/2025', '9.00am', [Family name], [ID], 'Course planning', 'x' From [Students]")
+        Try
+            f.Show()
+            raise(f, "cmdPredesignedlists_Click")
+            f.lstLists.SelectedIndex = 3
+            f.optFormat2.Checked = True
+            pick(f.lstYears, "Year 10")
+            f.dtp3.Value = New Date(2025, 3, 1)
+            f.dtp4.Value = New Date(2025, 3, 31)
+            raise(f, "cmdPrintLists_Click")
+            Dim p = pages(f)
+            Assert.Contains("Brown x 10 03/03/2025 9.00am Course planning Students : 1", p(0))
+            Assert.DoesNotContain("Lee", String.Join(" ", p))
         Finally
             f.Dispose()
         End Try

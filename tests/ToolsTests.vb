@@ -227,13 +227,14 @@ Public Class ToolsTests
     End Sub
 
     ' MUSAC update from cm.mdb [Cells9]: a new standard is looked up in Standards, a better result
-    ' replaces a worse one, X removes a standard, and years not ticked are left alone.
+    ' replaces a worse one, X removes a standard (stored with its title after the code too), and
+    ' years not ticked are left alone.
     <Fact>
     Public Sub Musac_update_merges_the_cells9_results_into_each_students_record()
         Dim sFolder As String = new_database("91001*2*Mathematics*Apply numeric reasoning*1*4*I*x*x*x*x*Mathematics*" & vbCrLf &
                                              "90925*3*English*Read texts*1*3*E*x*x*x*x*English*" & vbCrLf)
         Dim lJane As Long = student("Brown", "Jane", "12", "1001", "NZQA", "2022|90925|1|3|A|3|E|English|Read texts~")
-        Dim lTom As Long = student("Hill", "Tom", "12", "1002", "NZQA", "2022|91003|1|4|N||I|Science|Old~")
+        Dim lTom As Long = student("Hill", "Tom", "12", "1002", "NZQA", "2022|91003 Old|1|4|N||I|Science|Old~")
         Dim lAnn As Long = student("Smith", "Ann", "13", "1003", "NZQA", "")
         Dim sCells As String = "CREATE TABLE [Cells9] ([Syllabus] TEXT, [Row] TEXT, [c2] TEXT, [c3] TEXT, [c4] TEXT, [c5] TEXT, [Result] TEXT, [c7] TEXT, [c8] TEXT, [c9] TEXT, [c10] TEXT, [c11] TEXT, [Year] TEXT)" & vbLf
         For Each s As String In {"9100102,1001,M,2023", "9092503,1001,E,", "9100301,1002,X,", "9100102,1003,A,2023"}

@@ -109,6 +109,14 @@ Public Class UtilitiesTests
         End Try
     End Function
 
+    ' The number of files of this process that are open .mdb databases.
+    Private Shared Function open_databases() As Integer
+        Dim p As Process = Process.Start(New ProcessStartInfo("bash", "-c ""ls -l /proc/$PPID/fd""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim s As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return s.Split(ChrW(10)).Count(Function(x) x.EndsWith(".mdb"))
+    End Function
+
     <Fact>
     Public Sub Archive_transfer_moves_the_ticked_shown_students_and_their_appointments_out_of_fi_mdb()
         Dim sFolder As String = new_database()
@@ -129,7 +137,10 @@ Public Class UtilitiesTests
             ' Year 13 shown only, all shown ticked, transfer to the right.
             f.CheckBox7.Checked = True
             raise(f, "cmdSelect1_Click")
+            Dim iOpen As Integer = open_databases()
             raise(f, "Button1_Click")
+            ' Every connection that the transfer opened is closed again.
+            Assert.Equal(iOpen, open_databases())
             Assert.Equal(2, f.grdDbase1.Rows)
             Assert.Equal("Hill, Tom", f.grdDbase1.Cell(1, 2).Text)
             Assert.Equal("Brown, Jane", f.grdDbase2.Cell(1, 2).Text)
@@ -152,12 +163,13 @@ Public Class UtilitiesTests
     End Sub
 
     ' NZQA update from KAMAR's selbetor.csv (utils.md 4): new results are looked up in Standards,
-    ' better results replace worse ones, X removes a standard, and years not ticked are left alone.
+    ' better results replace worse ones, X removes a standard (stored with its title after the code
+    ' too), and years not ticked are left alone.
     <Fact>
     Public Sub Kamar_NZQA_update_merges_the_export_results_into_each_students_record()
         Dim sFolder As String = new_database("91001*2*Mathematics*Apply numeric reasoning*1*4*I*x*x*x*x*Mathematics*" & vbCrLf &
                                              "90925*3*English*Read texts*1*3*E*x*x*x*x*English*" & vbCrLf)
-        Dim lJane As Long = student("Smith", "Jane", "12", "F", "NZ European", "NZQA", "2022|90925|1|3|A|3|E|English|Read texts~2022|91003|1|4|N||I|Science|Old~")
+        Dim lJane As Long = student("Smith", "Jane", "12", "F", "NZ European", "NZQA", "2022|90925|1|3|A|3|E|English|Read texts~2022|91003 Old|1|4|N||I|Science|Old~")
         Dim lTom As Long = student("Brown", "Tom", "11", "M", "European", "NZQA", "")
         Dim lAnn As Long = student("Hill", "Ann", "13", "F", "European", "NZQA", "")
         File.WriteAllText(Path.Combine(sFolder, "selbetor.csv"),
