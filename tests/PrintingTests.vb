@@ -74,6 +74,18 @@ Public Class PrintingTests
 
     ' Appointments analysis: a student seen on two days counts twice, under the ethnic group that
     ' the student's Kamar ethnicity belongs to.
+    ' The staff/student appointments analysis for March 2025, all advisors, by the chosen option.
+    Private Shared Sub print_appointments_analysis(ByVal f As fi.frmFIPrints, ByVal o As RadioButton)
+        f.Show()
+        raise(f, "cmdPredesignedanalyses_Click")
+        f.lstAnalyses.SelectedIndex = 3
+        o.Checked = True
+        f.dtp1.Value = New Date(2025, 3, 1)
+        f.dtp2.Value = New Date(2025, 3, 31)
+        f.cmbUsers.Text = "All advisors"
+        raise(f, "cmdPrintAnalyses_Click")
+    End Sub
+
     <Fact>
     Public Sub Appointments_analysis_counts_a_students_appointments_on_two_days_under_the_students_ethnic_group()
         Dim f As fi.frmFIPrints = open_prints()
@@ -85,14 +97,7 @@ Public Class PrintingTests
         run("Insert Into [Students] ([Family name],[First names],[Yearlevel]) Values (?,?,?)", "Lee", "Sam", "11")
         query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[User]) Select '05/03/2025', '9.00am', 'Lee, Sam', [ID], 'x' From [Students] Where [Family name] = 'Lee'")
         Try
-            f.Show()
-            raise(f, "cmdPredesignedanalyses_Click")
-            f.lstAnalyses.SelectedIndex = 3
-            f.optGender.Checked = True
-            f.dtp1.Value = New Date(2025, 3, 1)
-            f.dtp2.Value = New Date(2025, 3, 31)
-            f.cmbUsers.Text = "All advisors"
-            raise(f, "cmdPrintAnalyses_Click")
+            print_appointments_analysis(f, f.optGender)
             ' Year 10 is grid column 5; Asian males are row 10.
             Assert.Equal("2", f.grdAnalysis.Cell(5, 10).Text)
         Finally
@@ -109,14 +114,7 @@ Public Class PrintingTests
         query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[Purpose],[User]) Select '03/03/2025', '9.00am', 'Brown, Tom', [ID], 'Initial interview', 'x' From [Students]")
         query("Insert Into [Appointments] ([Appointment_date],[Appointment_time],[Student],[Student_ID],[Purpose],[User]) Values ('04/03/2025', '9.00am', 'Lee, Sam', 999, 'Initial interview', 'x')")
         Try
-            f.Show()
-            raise(f, "cmdPredesignedanalyses_Click")
-            f.lstAnalyses.SelectedIndex = 3
-            f.optPurpose.Checked = True
-            f.dtp1.Value = New Date(2025, 3, 1)
-            f.dtp2.Value = New Date(2025, 3, 31)
-            f.cmbUsers.Text = "All advisors"
-            raise(f, "cmdPrintAnalyses_Click")
+            print_appointments_analysis(f, f.optPurpose)
             ' Year 10 males are column 10, non-students column 28.
             Assert.Equal("Initial interview|1|1", String.Join("|", {0, 10, 28}.Select(Function(c) f.grdAnalysis.Cell(2, c).Text)))
         Finally
