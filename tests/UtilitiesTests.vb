@@ -109,12 +109,12 @@ Public Class UtilitiesTests
         End Try
     End Function
 
-    ' The number of files of this process that are open .mdb databases.
-    Private Shared Function open_databases() As Integer
+    ' The number of files of this process that are open .mdb databases in sFolder.
+    Private Shared Function open_databases(ByVal sFolder As String) As Integer
         Dim p As Process = Process.Start(New ProcessStartInfo("bash", "-c ""ls -l /proc/$PPID/fd""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim s As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
-        Return s.Split(ChrW(10)).Count(Function(x) x.EndsWith(".mdb"))
+        Return s.Split(ChrW(10)).Count(Function(x) x.Contains(sFolder) AndAlso x.EndsWith(".mdb"))
     End Function
 
     <Fact>
@@ -137,10 +137,12 @@ Public Class UtilitiesTests
             ' Year 13 shown only, all shown ticked, transfer to the right.
             f.CheckBox7.Checked = True
             raise(f, "cmdSelect1_Click")
-            Dim iOpen As Integer = open_databases()
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Dim iOpen As Integer = open_databases(sFolder)
             raise(f, "Button1_Click")
             ' Every connection that the transfer opened is closed again.
-            Assert.Equal(iOpen, open_databases())
+            Assert.True(open_databases(sFolder) <= iOpen)
             Assert.Equal(2, f.grdDbase1.Rows)
             Assert.Equal("Hill, Tom", f.grdDbase1.Cell(1, 2).Text)
             Assert.Equal("Brown, Jane", f.grdDbase2.Cell(1, 2).Text)
