@@ -72,8 +72,6 @@ Public Class PrintingTests
         End Try
     End Sub
 
-    ' Appointments analysis: a student seen on two days counts twice, under the ethnic group that
-    ' the student's Kamar ethnicity belongs to.
     ' The staff/student appointments analysis for March 2025, all advisors, by the chosen option.
     Private Shared Sub print_appointments_analysis(ByVal f As fi.frmFIPrints, ByVal o As RadioButton)
         f.Show()
@@ -86,6 +84,8 @@ Public Class PrintingTests
         raise(f, "cmdPrintAnalyses_Click")
     End Sub
 
+    ' Appointments analysis: a student seen on two days counts twice, under the ethnic group that
+    ' the student's Kamar ethnicity belongs to.
     <Fact>
     Public Sub Appointments_analysis_counts_a_students_appointments_on_two_days_under_the_students_ethnic_group()
         Dim f As fi.frmFIPrints = open_prints()
